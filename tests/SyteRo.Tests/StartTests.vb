@@ -1,0 +1,30 @@
+Imports System.IO
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub StartCopiesTheTraderDatabaseAndLoadsTheListsThatEveryAdapterReads()
+        PointOptionsAtShare()
+        StartAndStop()
+
+        Assert.True(File.Exists(Path.Combine(Home, "TraderDB", "TRADEROLD.FDB")))
+        Assert.Equal(3, Directory.GetFiles(Path.Combine(Home, "TraderDB", "Images"), "*.jpg").Length)
+        Assert.Equal(9, Count("STORES"))
+        Assert.Equal(3, Count("SEASON"))
+        Assert.Equal(3, Count("DEPARTMENT"))
+        Assert.Equal(4, Count("BRANDS"))
+
+        ' Every table adapter reads the reports database the program set up, so a column that the
+        ' schema and an adapter disagree on fails here.
+        SyteRo.My.MySettings.Default("CSSyteRo") = ReportsConnection()
+        Dim ds As New SyteRo.DSSyteRo()
+        Dim adapters = GetType(SyteRo.DSSyteRo).Assembly.GetTypes().Where(Function(t) t.Namespace = "SyteRo.DSSyteRoTableAdapters").ToList()
+        Assert.Equal(26, adapters.Count)
+        For Each t As Type In adapters
+            Dim adapter As Object = Activator.CreateInstance(t)
+            Dim table As DataTable = ds.Tables(t.Name.Replace("TableAdapter", ""))
+            CallByName(adapter, "Fill", CallType.Method, table)
+        Next
+        Assert.Equal(9, ds.STORES.Count)
+    End Sub
+End Class
