@@ -58,6 +58,7 @@ Partial Class SyteRoMainForm
         Me.Inventory123ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.InventoryByValueByQuantityToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.InventoryGlobalReportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.InventoryGlobalSOHReportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.InventoryReplenishmentToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.InventoryTopSellersToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
@@ -272,7 +273,7 @@ Partial Class SyteRoMainForm
         '
         'InventoryReportsToolStripMenuItem
         '
-        Me.InventoryReportsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Inventory123ToolStripMenuItem, Me.InventoryByValueByQuantityToolStripMenuItem, Me.InventoryGlobalReportToolStripMenuItem, Me.InventoryReplenishmentToolStripMenuItem, Me.InventoryTopSellersToolStripMenuItem})
+        Me.InventoryReportsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Inventory123ToolStripMenuItem, Me.InventoryByValueByQuantityToolStripMenuItem, Me.InventoryGlobalReportToolStripMenuItem, Me.InventoryGlobalSOHReportToolStripMenuItem, Me.InventoryReplenishmentToolStripMenuItem, Me.InventoryTopSellersToolStripMenuItem})
         Me.InventoryReportsToolStripMenuItem.Name = "InventoryReportsToolStripMenuItem"
         Me.InventoryReportsToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
         Me.InventoryReportsToolStripMenuItem.Text = "Inventory Reports"
@@ -294,6 +295,12 @@ Partial Class SyteRoMainForm
         Me.InventoryGlobalReportToolStripMenuItem.Name = "InventoryGlobalReportToolStripMenuItem"
         Me.InventoryGlobalReportToolStripMenuItem.Size = New System.Drawing.Size(236, 22)
         Me.InventoryGlobalReportToolStripMenuItem.Text = "Inventory Global"
+        '
+        'InventoryGlobalSOHReportToolStripMenuItem
+        '
+        Me.InventoryGlobalSOHReportToolStripMenuItem.Name = "InventoryGlobalSOHReportToolStripMenuItem"
+        Me.InventoryGlobalSOHReportToolStripMenuItem.Size = New System.Drawing.Size(236, 22)
+        Me.InventoryGlobalSOHReportToolStripMenuItem.Text = "Inventory Global SOH"
         '
         'InventoryReplenishmentToolStripMenuItem
         '
@@ -474,6 +481,7 @@ Partial Class SyteRoMainForm
     Friend WithEvents Inventory123ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InventoryByValueByQuantityToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InventoryGlobalReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InventoryGlobalSOHReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InventoryReplenishmentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InventoryTopSellersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UEPriceDiscountOverrideReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -1172,12 +1172,12 @@ Public Class SyteRoMainForm
     End Sub
 
     ''' <summary>
-    ''' Each branch maps the current logo to the next brand, in the order Cre@tivity, DMF, ART, IHK,
+    ''' Each branch maps the current brand (SelectDB) to the next one, in the order Cre@tivity, DMF, ART, IHK,
     ''' AGT and back to Cre@tivity. Only the local paths are set here. The remote paths come from
     ''' SelectedIndexChanged, which the SelectedIndex assignment raises when the index changes.
     ''' </summary>
     Private Sub SwitchDatabaseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SwitchDatabaseToolStripMenuItem.Click
-        If Me.BackgroundImage Is My.Resources.CreativityLogo Then
+        If My.Settings.SelectDB = "Cre@tivity" Then
             Me.BackgroundImage = My.Resources.DMFLogo
             My.Settings.Item("SelectDB") = "DMF"
             My.Settings.Save()
@@ -1190,7 +1190,7 @@ Public Class SyteRoMainForm
                     Exit For
                 End If
             Next C
-        ElseIf Me.BackgroundImage Is My.Resources.DMFLogo Then
+        ElseIf My.Settings.SelectDB = "DMF" Then
             Me.BackgroundImage = My.Resources.ARTLogo
             My.Settings.Item("SelectDB") = "ART"
             My.Settings.Save()
@@ -1203,7 +1203,7 @@ Public Class SyteRoMainForm
                     Exit For
                 End If
             Next C
-        ElseIf Me.BackgroundImage Is My.Resources.ARTLogo Then
+        ElseIf My.Settings.SelectDB = "ART" Then
             Me.BackgroundImage = My.Resources.IHKLogo
             My.Settings.Item("SelectDB") = "IHK"
             My.Settings.Save()
@@ -1216,7 +1216,7 @@ Public Class SyteRoMainForm
                     Exit For
                 End If
             Next C
-        ElseIf Me.BackgroundImage Is My.Resources.IHKLogo Then
+        ElseIf My.Settings.SelectDB = "IHK" Then
             Me.BackgroundImage = My.Resources.AGTLogo
             My.Settings.Item("SelectDB") = "AGT"
             My.Settings.Save()
@@ -1229,7 +1229,7 @@ Public Class SyteRoMainForm
                     Exit For
                 End If
             Next C
-        ElseIf Me.BackgroundImage Is My.Resources.AGTLogo Then
+        ElseIf My.Settings.SelectDB = "AGT" Then
             Me.BackgroundImage = My.Resources.CreativityLogo
             My.Settings.Item("SelectDB") = "Cre@tivity"
             My.Settings.Save()
@@ -1590,6 +1590,13 @@ Public Class SyteRoMainForm
 
     Private Sub InventoryGlobalReportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InventoryGlobalReportToolStripMenuItem.Click
         RepChoice = "SyteRoInventoryGlobalReportForm"
+
+        SyteRoSelectionForm.MdiParent = Me
+        SyteRoSelectionForm.Show()
+    End Sub
+
+    Private Sub InventoryGlobalSOHReportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InventoryGlobalSOHReportToolStripMenuItem.Click
+        RepChoice = "SyteRoInventoryGlobalSOHReportForm"
 
         SyteRoSelectionForm.MdiParent = Me
         SyteRoSelectionForm.Show()

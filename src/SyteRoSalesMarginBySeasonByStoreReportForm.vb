@@ -114,6 +114,27 @@ Partial Public Class SyteRoSalesMarginBySeasonByStoreReportForm
     Friend WithEvents RPT_SALESMARGINBYSEASONBYSTORETableAdapter As SyteRo.DSSyteRoTableAdapters.RPT_SALESMARGINBYSEASONBYSTORETableAdapter
     Friend WithEvents RPT_SALESMARGINBYSEASONBYSTOREPTableAdapter As SyteRo.DSSyteRoTableAdapters.RPT_SALESMARGINBYSEASONBYSTOREPTableAdapter
 
+    Private Sub SyteRoSalesMarginBySeasonByStoreReportForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        SyteRoSalesMarginBySeasonByStoreReportViewer.LocalReport.SetParameters(New ReportParameter("DateFrom", CStr(SyteRoSelectionForm.DateFrom)))
+        SyteRoSalesMarginBySeasonByStoreReportViewer.LocalReport.SetParameters(New ReportParameter("DateTo", CStr(SyteRoSelectionForm.DateTo)))
+
+        Dim Rows As Dictionary(Of String, Decimal()) = SyteRoSalesMarginBySeasonReportForm.LoadSeasonRows()
+
+        ' The P table holds each season's rows store by store.
+        Using CN As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
+            CN.Open()
+            SyteRoSalesMarginBySeasonReportForm.WriteSeasonTable(CN, "RPT_SALESMARGINBYSEASONBYSTORE", Rows, Function(Store) True, False)
+            SyteRoSalesMarginBySeasonReportForm.WriteSeasonTable(CN, "RPT_SALESMARGINBYSEASONBYSTOREP", Rows, Function(Store) True, True)
+        End Using
+
+        SyteRoMainForm.lblStatus.Text = "Ready."
+
+        Me.RPT_SALESMARGINBYSEASONBYSTORETableAdapter.Fill(Me.DSSyteRo.RPT_SALESMARGINBYSEASONBYSTORE)
+        Me.RPT_SALESMARGINBYSEASONBYSTOREPTableAdapter.Fill(Me.DSSyteRo.RPT_SALESMARGINBYSEASONBYSTOREP)
+
+        SyteRoSalesMarginBySeasonByStoreReportViewer.RefreshReport()
+    End Sub
+
     ''' <summary>
     ''' Runs on every close, however the window is shut. If the open or either delete throws, the
     ''' exception leaves this handler and the disposal and main-window reset below do not run.

@@ -31,6 +31,8 @@ Public Class SyteRoSelectionForm
             reportName = "Sales Comparison Report"
         ElseIf SyteRoMainForm.RepChoice = "SyteRoSalesMarginByStoreReportForm" Then
             reportName = "Sales Margin By Store Report"
+        ElseIf SyteRoMainForm.RepChoice = "SyteRoFootcountReportForm" Then
+            reportName = "Footcount Report"
         ElseIf SyteRoMainForm.RepChoice = "SyteRoSalesMarginByDepartmentReportForm" Then
             reportName = "Sales Margin By Department Report"
         ElseIf SyteRoMainForm.RepChoice = "SyteRoSalesMarginBySeasonReportForm" Then
@@ -49,6 +51,8 @@ Public Class SyteRoSelectionForm
             reportName = "Inventory 123 Report"
         ElseIf SyteRoMainForm.RepChoice = "SyteRoInventoryGlobalReportForm" Then
             reportName = "Inventory Global Report"
+        ElseIf SyteRoMainForm.RepChoice = "SyteRoInventoryGlobalSOHReportForm" Then
+            reportName = "Inventory Global SOH Report"
         ElseIf SyteRoMainForm.RepChoice = "SyteRoUEProductListingReportForm" Then
             reportName = "UE Product Listing Report"
         ElseIf SyteRoMainForm.RepChoice = "SyteRoUEPriceAndDiscountOverrideReportForm" Then

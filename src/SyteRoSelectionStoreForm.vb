@@ -73,7 +73,7 @@ Public Class SyteRoSelectionStoreForm
                     ElseIf SyteRoMainForm.RepChoice = "SyteRoInventory123ReportForm" Then
                         GrdStores.Rows.Add(storeName, strSQL)
 
-                    ElseIf SyteRoMainForm.RepChoice = "SyteRoInventoryGlobalReportForm" Then
+                    ElseIf SyteRoMainForm.RepChoice = "SyteRoInventoryGlobalReportForm" Or SyteRoMainForm.RepChoice = "SyteRoInventoryGlobalSOHReportForm" Then
                         GrdStores.Rows.Add(storeName, strSQL)
 
                     ElseIf SyteRoMainForm.RepChoice = "SyteRoUEProductListingReportForm" Or SyteRoMainForm.RepChoice = "SyteRoUEPriceAndDiscountOverrideReportForm" Then
@@ -85,7 +85,7 @@ Public Class SyteRoSelectionStoreForm
                     ElseIf SyteRoMainForm.RepChoice = "SyteRoInventoryTopSellersReportForm" Then
                         GrdStores.Rows.Add(storeName, strSQL)
 
-                    ElseIf SyteRoMainForm.RepChoice = "SyteRoSalesByItemReportForm" Then
+                    ElseIf SyteRoMainForm.RepChoice = "SyteRoSalesByItemReportForm" Or SyteRoMainForm.RepChoice = "SyteRoFootcountReportForm" Then
                         GrdStores.Rows.Add(storeName, strSQL)
 
                     ElseIf SyteRoMainForm.RepChoice = "SyteRoSalesBySupplierReportForm" Then
