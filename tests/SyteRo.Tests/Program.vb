@@ -42,6 +42,7 @@ Friend Module Program
     Public Sub PointOptionsAtShare()
         If Directory.Exists(Home) Then Directory.Delete(Home, True)
         Directory.CreateDirectory(Home)
+        Directory.CreateDirectory(Environment.GetEnvironmentVariable("FIREBIRD_LOCK"))
         Using first As Process = Launch()
             Assert.True(WaitFor(Function() UserConfig() IsNot Nothing, 60), "The program wrote no settings.")
             Threading.Thread.Sleep(500)
