@@ -4,6 +4,19 @@ Imports FirebirdSql.Data.FirebirdClient
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+''' <summary>The program started once, as StartAndStop leaves it, for every test of the collection.</summary>
+Public Class Started
+    Public Sub New()
+        PointOptionsAtShare()
+        StartAndStop()
+    End Sub
+End Class
+
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of Started)
+End Class
+
 ''' <summary>
 ''' Starts the program as its users do (mono, under the test's X display) with a home folder of its
 ''' own and its options pointing at the stand-in trader share on this machine.
@@ -76,8 +89,49 @@ Friend Module Program
         Return "character set=WIN1251;data source=localhost;initial catalog=" & Path.Combine(Home, "SyteRo", "SYTERO.FDB") & ";user id=SYSDBA;password=masterkey;server type=1"
     End Function
 
+    ''' <summary>The connections the started program set for the Cre@tivity brand.</summary>
+    Public Sub UseStartedProgram()
+        SyteRo.My.MySettings.Default("CSReports") = ReportsConnection()
+        SyteRo.My.MySettings.Default("CSSyteRo") = ReportsConnection()
+        SyteRo.My.MySettings.Default("CSTrader") = ReportsConnection().Replace(Path.Combine("SyteRo", "SYTERO.FDB"), Path.Combine("TraderDB", "TRADEROLD.FDB"))
+    End Sub
+
+    ''' <summary>
+    ''' Runs a report in the tests' own child process (see Child) with the selection form's fields
+    ''' given as Control=Text, and returns what it showed.
+    ''' </summary>
+    Public Function Report(repChoice As String, ParamArray fields As String()) As DataSet
+        Dim output As String = Path.Combine(Path.GetTempPath(), "syterotest-shown.xml")
+        File.Delete(output)
+        Dim arguments As String = String.Join(" ", {output, repChoice}.Concat(fields).Select(Function(a) """" & a & """"))
+        Dim info As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SyteRo.Tests.exe") & """ " & arguments) With {.UseShellExecute = False}
+        info.EnvironmentVariables("HOME") = Home
+        info.EnvironmentVariables("MONO_IOMAP") = "all"
+        info.EnvironmentVariables("LANG") = "en_ZA.UTF-8"
+        Using child As Process = Process.Start(info)
+            If Not child.WaitForExit(120000) Then
+                child.Kill()
+                Assert.True(False, repChoice & " did not finish within two minutes.")
+            End If
+        End Using
+        Dim shown As New DataSet()
+        shown.ReadXml(output, XmlReadMode.ReadSchema)
+        For Each failure As String In {"Exception", "ErrorLabel"}
+            If shown.Tables.Contains(failure) Then Assert.True(False, CStr(shown.Tables(failure).Rows(0)(0)))
+        Next
+        Return shown
+    End Function
+
+    ''' <summary>
+    ''' The reports database as the tests' own process opens it: without pooling, so the file is
+    ''' let go at once for the children (embedded Firebird opens it for one process at a time).
+    ''' </summary>
+    Public Function TestConnection() As String
+        Return ReportsConnection() & ";pooling=false"
+    End Function
+
     Public Function Count(table As String) As Integer
-        Using con As New FbConnection(ReportsConnection())
+        Using con As New FbConnection(TestConnection())
             con.Open()
             Using cmd As New FbCommand("SELECT COUNT(*) FROM " & table, con)
                 Return CInt(cmd.ExecuteScalar())

@@ -1,12 +1,10 @@
 Imports System.IO
 
+<Collection("Program")>
 Public Class StartTests
 
     <Fact>
     Public Sub StartCopiesTheTraderDatabaseAndLoadsTheListsThatEveryAdapterReads()
-        PointOptionsAtShare()
-        StartAndStop()
-
         Assert.True(File.Exists(Path.Combine(Home, "TraderDB", "TRADEROLD.FDB")))
         Assert.Equal(3, Directory.GetFiles(Path.Combine(Home, "TraderDB", "Images"), "*.jpg").Length)
         Assert.Equal(9, Count("STORES"))
@@ -16,7 +14,7 @@ Public Class StartTests
 
         ' Every table adapter reads the reports database the program set up, so a column that the
         ' schema and an adapter disagree on fails here.
-        SyteRo.My.MySettings.Default("CSSyteRo") = ReportsConnection()
+        SyteRo.My.MySettings.Default("CSSyteRo") = TestConnection()
         Dim ds As New SyteRo.DSSyteRo()
         Dim adapters = GetType(SyteRo.DSSyteRo).Assembly.GetTypes().Where(Function(t) t.Namespace = "SyteRo.DSSyteRoTableAdapters").ToList()
         Assert.Equal(26, adapters.Count)
