@@ -268,13 +268,13 @@ Public Class SyteRoMainForm
             ' CSTrader is saved only after both the database copy and the image extraction
             ' succeed, so ClrStores reads the copy that was just made. The catalog is the brand's
             ' local file, for example MyDocuments\TraderDB\TRADERDMF.FDB for DMF.
-            My.Settings.Item("CSTrader") = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1"
+            My.Settings.Item("CSTrader") = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1;pooling=false"
             My.Settings.Save()
             strTraderLocalDbDate = My.Computer.FileSystem.GetFileInfo(strTraderLocalDb)
             lblTraderDate.Text = "Trader Date: " & strTraderLocalDbDate.LastWriteTime
 
         ElseIf My.Computer.FileSystem.FileExists(strTraderLocalDb) = True And SrvAvail = False Then
-            My.Settings.Item("CSTrader") = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1"
+            My.Settings.Item("CSTrader") = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1;pooling=false"
             My.Settings.Save()
             strTraderLocalDbDate = My.Computer.FileSystem.GetFileInfo(strTraderLocalDb)
             lblTraderDate.Text = "Trader Date: " & strTraderLocalDbDate.LastWriteTime
@@ -316,12 +316,12 @@ Public Class SyteRoMainForm
                         Exit Sub
                     End If
                 End If
-                My.Settings.Item("CSTrader") = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1"
+                My.Settings.Item("CSTrader") = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1;pooling=false"
                 My.Settings.Save()
                 strTraderLocalDbDate = My.Computer.FileSystem.GetFileInfo(strTraderLocalDb)
                 lblTraderDate.Text = "Trader Date: " & strTraderLocalDbDate.LastWriteTime
             Else
-                My.Settings.Item("CSTrader") = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1"
+                My.Settings.Item("CSTrader") = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1;pooling=false"
                 My.Settings.Save()
                 strTraderLocalDbDate = My.Computer.FileSystem.GetFileInfo(strTraderLocalDb)
                 lblTraderDate.Text = "Trader Date: " & strTraderLocalDbDate.LastWriteTime
@@ -683,14 +683,14 @@ Public Class SyteRoMainForm
         Application.DoEvents()
         strSyteRoAppDB = Application.StartupPath & "\SYTERO.FDB"
         If My.Computer.FileSystem.FileExists(strSyteRoLocalDB) Then
-            My.Settings.Item("CSReports") = "character set=WIN1251;data source=localhost;initial catalog=" + strSyteRoLocalDB.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1"
-            My.Settings.Item("CSSyteRo") = "character set=WIN1251;data source=localhost;initial catalog=" + strSyteRoLocalDB.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1"
+            My.Settings.Item("CSReports") = "character set=WIN1251;data source=localhost;initial catalog=" + strSyteRoLocalDB.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1;pooling=false"
+            My.Settings.Item("CSSyteRo") = "character set=WIN1251;data source=localhost;initial catalog=" + strSyteRoLocalDB.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1;pooling=false"
             My.Settings.Save()
         Else
             Try
                 My.Computer.FileSystem.CopyFile(strSyteRoAppDB, strSyteRoLocalDB, True)
-                My.Settings.Item("CSReports") = "character set=WIN1251;data source=localhost;initial catalog=" + strSyteRoLocalDB.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1"
-                My.Settings.Item("CSSyteRo") = "character set=WIN1251;data source=localhost;initial catalog=" + strSyteRoLocalDB.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1"
+                My.Settings.Item("CSReports") = "character set=WIN1251;data source=localhost;initial catalog=" + strSyteRoLocalDB.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1;pooling=false"
+                My.Settings.Item("CSSyteRo") = "character set=WIN1251;data source=localhost;initial catalog=" + strSyteRoLocalDB.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;server type=1;pooling=false"
                 My.Settings.Save()
             Catch error_ As Exception
                 MessageBox.Show("Error: " & vbCrLf & error_.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -806,7 +806,7 @@ Public Class SyteRoMainForm
                             ' The backup name takes the current day as VB date text with any "/"
                             ' removed, so one backup per day is kept and a second backup that day
                             ' overwrites it.
-                            My.Computer.FileSystem.CopyFile(strSyteRoLocalDB, Replace(strBackup + "\SyteRo" & Date.Now.Date & ".FDB", "/", ""), True)
+                            My.Computer.FileSystem.CopyFile(strSyteRoLocalDB, strBackup + "\SyteRo" & Replace(Date.Now.Date, "/", "") & ".FDB", True)
                         End If
                     End If
                     lblStatus.Text = "Update copy file"
@@ -1147,7 +1147,7 @@ Public Class SyteRoMainForm
                         Application.DoEvents()
                         ' This is the same day-stamped backup name as at startup, so a second
                         ' backup on the same day overwrites the first.
-                        My.Computer.FileSystem.CopyFile(strSyteRoLocalDB, Replace(strBackup + "\SyteRo" & Date.Now.Date & ".FDB", "/", ""), True)
+                        My.Computer.FileSystem.CopyFile(strSyteRoLocalDB, strBackup + "\SyteRo" & Replace(Date.Now.Date, "/", "") & ".FDB", True)
                     End If
                 End If
                 lblStatus.Text = "Update copy file"
@@ -1433,7 +1433,7 @@ Public Class SyteRoMainForm
         ' The handler builds its own connection string from strTraderLocalDb because CSTrader is
         ' saved only after both workers finish. During this run, CSTrader can still point at
         ' another brand's file.
-        strConnect = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;Server Type=1"
+        strConnect = "character set=WIN1251;data source=localhost;initial catalog=" + strTraderLocalDb.Replace("\", Path.DirectorySeparatorChar) + ";user id=SYSDBA;password=masterkey;Server Type=1;pooling=false"
         con.ConnectionString = strConnect
         con.Open()
 

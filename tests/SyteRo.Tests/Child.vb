@@ -6,7 +6,8 @@ Imports System.Reflection
 ''' here, so a hang or a pool left behind ends with the process. It answers message boxes as a user
 ''' would (Yes, or OK) and writes what the screen showed (the report viewer's grids, parameters and
 ''' errors, every message box) to a file as a DataSet.
-''' Arguments: the output file, the report's RepChoice, then Control=Text pairs for the selection form.
+''' Arguments: the output file, the report's RepChoice, then Control=Text pairs for the selection
+''' form; or a main-window job (see Jobs).
 ''' </summary>
 Friend Module Child
     Private ReadOnly Shown As New DataSet("Shown")
@@ -18,8 +19,11 @@ Friend Module Child
         AddHandler answer.Tick, Sub() AnswerMessageBoxes(messages)
         answer.Start()
         Try
-            Program.UseStartedProgram()
-            RunReport(args(1), args.Skip(2).ToArray())
+            If args(1) = "Options" OrElse args(1) = "Main" Then
+                Jobs.Run(args(1), args.Skip(2).ToArray(), Shown)
+            Else
+                RunReport(args(1), args.Skip(2).ToArray())
+            End If
         Catch ex As Exception
             Dim errors As DataTable = Shown.Tables.Add("Exception")
             errors.Columns.Add("Text")
@@ -32,6 +36,7 @@ Friend Module Child
 
     ''' <summary>Fills the selection form as a user does and clicks OK, then reads the report shown.</summary>
     Private Sub RunReport(repChoice As String, fields As String())
+        Program.UseStartedProgram()
         Dim main As SyteRo.SyteRoMainForm = SyteRo.My.MyProject.Forms.SyteRoMainForm
         main.RepChoice = repChoice
         Dim selection As SyteRo.SyteRoSelectionForm = SyteRo.My.MyProject.Forms.SyteRoSelectionForm
@@ -95,9 +100,8 @@ Friend Module Child
             If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
             Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             messages.Rows.Add(f.Text & ": " & CStr(text.GetValue(f)))
-            Dim buttons As List(Of Button) = f.Controls.OfType(Of Button)().ToList()
-            Dim chosen As Button = If(buttons.FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes), buttons.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK))
-            If chosen Is Nothing Then f.Close() Else chosen.PerformClick()
+            ' Its first button is Yes or OK.
+            f.Controls.OfType(Of Button)().First().PerformClick()
         Next
     End Sub
 End Module

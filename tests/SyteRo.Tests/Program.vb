@@ -86,7 +86,7 @@ Friend Module Program
     End Sub
 
     Public Function ReportsConnection() As String
-        Return "character set=WIN1251;data source=localhost;initial catalog=" & Path.Combine(Home, "SyteRo", "SYTERO.FDB") & ";user id=SYSDBA;password=masterkey;server type=1"
+        Return "character set=WIN1251;data source=localhost;initial catalog=" & Path.Combine(Home, "SyteRo", "SYTERO.FDB") & ";user id=SYSDBA;password=masterkey;server type=1;pooling=false"
     End Function
 
     ''' <summary>The connections the started program set for the Cre@tivity brand.</summary>
@@ -101,37 +101,65 @@ Friend Module Program
     ''' given as Control=Text, and returns what it showed.
     ''' </summary>
     Public Function Report(repChoice As String, ParamArray fields As String()) As DataSet
-        Dim output As String = Path.Combine(Path.GetTempPath(), "syterotest-shown.xml")
-        File.Delete(output)
-        Dim arguments As String = String.Join(" ", {output, repChoice}.Concat(fields).Select(Function(a) """" & a & """"))
-        Dim info As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SyteRo.Tests.exe") & """ " & arguments) With {.UseShellExecute = False}
-        info.EnvironmentVariables("HOME") = Home
-        info.EnvironmentVariables("MONO_IOMAP") = "all"
-        info.EnvironmentVariables("LANG") = "en_ZA.UTF-8"
-        Using child As Process = Process.Start(info)
-            If Not child.WaitForExit(120000) Then
-                child.Kill()
-                Assert.True(False, repChoice & " did not finish within two minutes.")
-            End If
-        End Using
-        Dim shown As New DataSet()
-        shown.ReadXml(output, XmlReadMode.ReadSchema)
+        Dim shown As DataSet = RunChild(Home, {repChoice}.Concat(fields))
         For Each failure As String In {"Exception", "ErrorLabel"}
             If shown.Tables.Contains(failure) Then Assert.True(False, CStr(shown.Tables(failure).Rows(0)(0)))
         Next
         Return shown
     End Function
 
-    ''' <summary>
-    ''' The reports database as the tests' own process opens it: without pooling, so the file is
-    ''' let go at once for the children (embedded Firebird opens it for one process at a time).
-    ''' </summary>
-    Public Function TestConnection() As String
-        Return ReportsConnection() & ";pooling=false"
+    ''' <summary>The home folder of a main-window job: a copy of the started program's.</summary>
+    Public ReadOnly JobHome As String = Path.Combine(Path.GetTempPath(), "syterotest-job")
+
+    ''' <summary>Runs a main-window job (see Jobs) in a copy of the started program's home.</summary>
+    Public Function Job(name As String, ParamArray steps As String()) As DataSet
+        If Directory.Exists(JobHome) Then Directory.Delete(JobHome, True)
+        For Each folder As String In Directory.GetDirectories(Home, "*", SearchOption.AllDirectories)
+            Directory.CreateDirectory(folder.Replace(Home, JobHome))
+        Next
+        For Each file As String In Directory.GetFiles(Home, "*", SearchOption.AllDirectories)
+            IO.File.Copy(file, file.Replace(Home, JobHome))
+        Next
+        Dim shown As DataSet = RunChild(JobHome, {name}.Concat(steps))
+        If shown.Tables.Contains("Exception") Then Assert.True(False, CStr(shown.Tables("Exception").Rows(0)(0)))
+        Return shown
     End Function
 
-    Public Function Count(table As String) As Integer
-        Using con As New FbConnection(TestConnection())
+    ''' <summary>A setting or status value that a job recorded.</summary>
+    Public Function State(shown As DataSet, name As String) As String
+        Return CStr(shown.Tables("State").Select("Name = '" & name & "'")(0)("Value"))
+    End Function
+
+    ''' <summary>The texts of the message boxes shown, caption first.</summary>
+    Public Function Messages(shown As DataSet) As List(Of String)
+        Return shown.Tables("Messages").AsEnumerable().Select(Function(r) CStr(r("Text"))).ToList()
+    End Function
+
+    Private Function RunChild(childHome As String, arguments As IEnumerable(Of String)) As DataSet
+        Dim output As String = Path.Combine(Path.GetTempPath(), "syterotest-shown.xml")
+        File.Delete(output)
+        ' Mono splits the command line as a shell does: inside quotes a backslash escapes the next one.
+        Dim quoted As String = String.Join(" ", {output}.Concat(arguments).Select(Function(a) """" & a.Replace("\", "\\") & """"))
+        Dim info As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SyteRo.Tests.exe") & """ " & quoted) With {.UseShellExecute = False}
+        info.EnvironmentVariables("HOME") = childHome
+        info.EnvironmentVariables("MONO_IOMAP") = "all"
+        info.EnvironmentVariables("LANG") = "en_ZA.UTF-8"
+        Using child As Process = Process.Start(info)
+            If Not child.WaitForExit(180000) Then
+                child.Kill()
+                Assert.True(False, String.Join(" ", arguments) & ": did not finish within three minutes.")
+            End If
+        End Using
+        Dim shown As New DataSet()
+        shown.ReadXml(output, XmlReadMode.ReadSchema)
+        Return shown
+    End Function
+
+    ''' <summary>Rows in a table of the reports database, or of another Firebird file.</summary>
+    Public Function Count(table As String, Optional database As String = Nothing) As Integer
+        Dim connection As String = ReportsConnection()
+        If database IsNot Nothing Then connection = connection.Replace(Path.Combine(Home, "SyteRo", "SYTERO.FDB"), database)
+        Using con As New FbConnection(connection)
             con.Open()
             Using cmd As New FbCommand("SELECT COUNT(*) FROM " & table, con)
                 Return CInt(cmd.ExecuteScalar())

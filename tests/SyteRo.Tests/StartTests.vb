@@ -14,7 +14,7 @@ Public Class StartTests
 
         ' Every table adapter reads the reports database the program set up, so a column that the
         ' schema and an adapter disagree on fails here.
-        SyteRo.My.MySettings.Default("CSSyteRo") = TestConnection()
+        SyteRo.My.MySettings.Default("CSSyteRo") = ReportsConnection()
         Dim ds As New SyteRo.DSSyteRo()
         Dim adapters = GetType(SyteRo.DSSyteRo).Assembly.GetTypes().Where(Function(t) t.Namespace = "SyteRo.DSSyteRoTableAdapters").ToList()
         Assert.Equal(26, adapters.Count)
