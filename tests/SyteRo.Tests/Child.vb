@@ -7,7 +7,8 @@ Imports System.Reflection
 ''' would (Yes, or OK) and writes what the screen showed (the report viewer's grids, parameters and
 ''' errors, every message box) to a file as a DataSet.
 ''' Arguments: the output file, the report's RepChoice, then Control=Text pairs for the selection
-''' form; or a main-window job (see Jobs).
+''' form and its pickers (Click=Button clicks; a picker's grid takes the names to select, joined by
+''' ";"); or a main-window job (see Jobs).
 ''' </summary>
 Friend Module Child
     Private ReadOnly Shown As New DataSet("Shown")
@@ -45,12 +46,19 @@ Friend Module Child
         For Each field As String In fields
             Dim name As String = field.Substring(0, field.IndexOf("="c))
             Dim value As String = field.Substring(name.Length + 1)
-            Dim control As Control = selection.Controls.Find(name, True).Single()
-            If TypeOf control Is DateTimePicker Then
-                CType(control, DateTimePicker).Value = Date.Parse(value, Globalization.CultureInfo.InvariantCulture)
+            If name = "Click" Then
+                CType(Find(value), Button).PerformClick()
+            ElseIf TypeOf Find(name) Is DateTimePicker Then
+                CType(Find(name), DateTimePicker).Value = Date.Parse(value, Globalization.CultureInfo.InvariantCulture)
+            ElseIf TypeOf Find(name) Is DataGridView Then
+                ' A picker's list: the rows whose first cell is one of the names are selected.
+                For Each row As DataGridViewRow In CType(Find(name), DataGridView).Rows
+                    row.Selected = value.Split(";"c).Contains(CStr(row.Cells(0).Value))
+                Next
             Else
-                control.Text = value
+                Find(name).Text = value
             End If
+            Application.DoEvents()
         Next
         selection.BtnOk.PerformClick()
         ' OK makes the report by name and opens it inside the main window, which is not shown here
@@ -69,6 +77,11 @@ Friend Module Child
             Next
         Next
     End Sub
+
+    ''' <summary>The control of that name on the form opened last (a picker before the selection form).</summary>
+    Private Function Find(name As String) As Control
+        Return Application.OpenForms.Cast(Of Form)().Reverse().Where(Function(f) f.Visible).SelectMany(Function(f) f.Controls.Find(name, True)).First()
+    End Function
 
     Private Function Viewers(parent As Control) As IEnumerable(Of Microsoft.Reporting.WinForms.ReportViewer)
         Dim found As New List(Of Microsoft.Reporting.WinForms.ReportViewer)
