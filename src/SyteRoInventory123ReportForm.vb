@@ -506,6 +506,9 @@ Public Class SyteRoInventory123ReportForm
             System.Windows.Forms.Application.DoEvents()
         End Try
 
+        Me.SyteRoInventory123ReportViewer.LocalReport.SetParameters(rpDateFrom)
+        Me.SyteRoInventory123ReportViewer.LocalReport.SetParameters(rpDateTo)
+
         Me.RPT_INVENTORY123TableAdapter.Fill(Me.DSSyteRo.RPT_INVENTORY123)
 
         Me.SyteRoInventory123ReportViewer.RefreshReport()

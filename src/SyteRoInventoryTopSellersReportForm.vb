@@ -37,8 +37,8 @@ Public Class SyteRoInventoryTopSellersReportForm
         Dim TraStoreID, TraTraStoreIDFO, TraTraStoreIDPO, TraTraStoreIDSB, TraTraStoreIDRR, TraStoreIDRAPC, TraStoreIDRAPA As String
         Dim TraTransactionDateFrom, TraTransactionDateTo, MelviliaSoh, TraTimeFrom, TraTimeTo, TraSeasonID, TraDepartmentID, TraQty As String
 
-        TraTraStoreIDFO = ""
-        TraTraStoreIDPO = ""
+        TraTraStoreIDFO = "0"
+        TraTraStoreIDPO = "0"
         TraTraStoreIDSB = ""
         TraTraStoreIDRR = ""
         TraStoreIDRAPC = ""
