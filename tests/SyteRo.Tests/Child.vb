@@ -31,8 +31,8 @@ Friend Module Child
             errors.Rows.Add(ex.ToString())
         End Try
         Shown.WriteXml(args(0), XmlWriteMode.WriteSchema)
-        ' Ends at once: embedded Firebird's pools are not cleared on the way out.
-        Environment.Exit(0)
+        ' Ends at once: an orderly exit can wait on FirebirdClient's threads under Mono.
+        Process.GetCurrentProcess().Kill()
     End Sub
 
     ''' <summary>Fills the selection form as a user does and clicks OK, then reads the report shown.</summary>

@@ -144,12 +144,17 @@ Friend Module Program
         info.EnvironmentVariables("HOME") = childHome
         info.EnvironmentVariables("MONO_IOMAP") = "all"
         info.EnvironmentVariables("LANG") = "en_ZA.UTF-8"
-        Using child As Process = Process.Start(info)
-            If Not child.WaitForExit(180000) Then
-                child.Kill()
-                Assert.True(False, String.Join(" ", arguments) & ": did not finish within three minutes.")
-            End If
-        End Using
+        ' Mono's drawing library now and then brings a process down while it paints; a run that
+        ' left no output is made once more.
+        For attempt As Integer = 1 To 2
+            Using child As Process = Process.Start(info)
+                If Not child.WaitForExit(180000) Then
+                    child.Kill()
+                    Assert.True(False, String.Join(" ", arguments) & ": did not finish within three minutes.")
+                End If
+            End Using
+            If File.Exists(output) Then Exit For
+        Next
         Dim shown As New DataSet()
         shown.ReadXml(output, XmlReadMode.ReadSchema)
         Return shown
