@@ -259,7 +259,6 @@ Public Class SyteRoSalesComparisonReportForm
                     conn.Dispose()
                     commandRpt.Dispose()
                     command.Dispose()
-                    FbConnection.ClearAllPools()
                     SyteRoMainForm.PrgMain.Value = 0
                 End Try
             End Using
@@ -392,7 +391,6 @@ Public Class SyteRoSalesComparisonReportForm
                 conn.Close()
                 conn.Dispose()
                 command.Dispose()
-                FbConnection.ClearAllPools()
                 SyteRoMainForm.PrgMain.Value = 0
             End Using
 
@@ -530,7 +528,6 @@ Public Class SyteRoSalesComparisonReportForm
                 conn.Close()
                 conn.Dispose()
                 command.Dispose()
-                FbConnection.ClearAllPools()
                 SyteRoMainForm.PrgMain.Value = 0
             End Using
 
@@ -650,7 +647,6 @@ Public Class SyteRoSalesComparisonReportForm
                 conn.Close()
                 conn.Dispose()
                 command.Dispose()
-                FbConnection.ClearAllPools()
                 SyteRoMainForm.PrgMain.Value = 0
             End Using
 
@@ -902,13 +898,11 @@ Public Class SyteRoSalesComparisonReportForm
                 conn.Close()
                 conn.Dispose()
                 command.Dispose()
-                FbConnection.ClearAllPools()
                 SyteRoMainForm.PrgMain.Value = 0
             End Using
             SyteRoMainForm.lblStatus.Text = "Ready."
             Application.DoEvents()
         Finally
-            FbConnection.ClearAllPools()
             SyteRoMainForm.PrgMain.Maximum = 100
             SyteRoMainForm.PrgMain.Value = 0
             SyteRoMainForm.lblStatus.Text = "Ready."
