@@ -198,6 +198,14 @@ Public Class SyteRoMarkdownReportForm
             IntegrityWhsSoh = "0"
             INDPRC = "1"
 
+        Else
+            ' Other brands (Cre@tivity): the store ids the Sup and SOH markdown reports use.
+            INDORGItem = "33"
+            INDMIXItem = "36"
+            INDVALUEItem = "43"
+            DMFSOHItem = "22"
+            IntegrityWhsSoh = "49"
+            INDPRC = "1"
 
         End If
         Try

@@ -280,7 +280,7 @@ Public Class SyteRoMarkdownSOHReportForm
             "(PL_STORE_ID in (33) AND PM_PRODUCTCODE = PL_PRODUCTCODE AND " &
              "(PL_SUBTYPE1=PXC_COLOURCODE or (PXC_COLOURCODE is null and PL_SUBTYPE1='')) AND " &
              "(PL_SUBTYPE2=PXS_SIZECODE or (PXS_SIZECODE is null and PL_SUBTYPE2=''))), " &
-             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd2, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd2, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
+             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd2, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID1 = CT_CODE AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd2, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
             "GROUP BY PM_PRODUCTCODE ORDER BY PM_PRODUCTCODE"
 
             cmd7.CommandText = "SELECT PM_PRODUCTCODE, Max(CT_NAME), Max(CT_TYPE), Max(PM_USERFIELD1), Max(PM_CATEGORY_ID4), Max(PB_NAME), " &
@@ -311,7 +311,7 @@ Public Class SyteRoMarkdownSOHReportForm
             "(PL_STORE_ID in (36) AND PM_PRODUCTCODE = PL_PRODUCTCODE AND " &
              "(PL_SUBTYPE1=PXC_COLOURCODE or (PXC_COLOURCODE is null and PL_SUBTYPE1='')) AND " &
              "(PL_SUBTYPE2=PXS_SIZECODE or (PXS_SIZECODE is null and PL_SUBTYPE2=''))), " &
-             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd4, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd4, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
+             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd4, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID1 = CT_CODE AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd4, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
             "GROUP BY PM_PRODUCTCODE ORDER BY PM_PRODUCTCODE"
 
 
@@ -328,7 +328,7 @@ Public Class SyteRoMarkdownSOHReportForm
             "(PL_STORE_ID in (49) AND PM_PRODUCTCODE = PL_PRODUCTCODE AND " &
              "(PL_SUBTYPE1=PXC_COLOURCODE or (PXC_COLOURCODE is null and PL_SUBTYPE1='')) AND " &
              "(PL_SUBTYPE2=PXS_SIZECODE or (PXS_SIZECODE is null and PL_SUBTYPE2=''))), " &
-             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd5, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd5, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
+             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd5, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID1 = CT_CODE AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd5, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
              "GROUP BY PM_PRODUCTCODE ORDER BY PM_PRODUCTCODE"
 
 
@@ -349,7 +349,7 @@ Public Class SyteRoMarkdownSOHReportForm
             "(PL_STORE_ID in (" & AddListParameters(cmd3, "STORE", tra_storeid) & ") AND PM_PRODUCTCODE = PL_PRODUCTCODE AND " &
              "(PL_SUBTYPE1=PXC_COLOURCODE or (PXC_COLOURCODE is null and PL_SUBTYPE1='')) AND " &
              "(PL_SUBTYPE2=PXS_SIZECODE or (PXS_SIZECODE is null and PL_SUBTYPE2=''))), " &
-             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd3, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd3, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
+             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd3, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID1 = CT_CODE AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd3, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
              "GROUP BY PM_PRODUCTCODE ORDER BY PM_PRODUCTCODE"
 
 
@@ -525,7 +525,7 @@ Public Class SyteRoMarkdownSOHReportForm
             "(PL_STORE_ID = ST_ID AND PM_PRODUCTCODE = PL_PRODUCTCODE AND " &
              "(PL_SUBTYPE1 = PXC_COLOURCODE Or (PXC_COLOURCODE Is null AND PL_SUBTYPE1 ='')) AND " &
              "(PL_SUBTYPE2 = PXS_SIZECODE Or (PXS_SIZECODE Is null AND PL_SUBTYPE2 =''))), " &
-             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd12, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd12, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
+             "CATEGORY WHERE PM_CATEGORY_ID1 IN (" & AddListParameters(cmd12, "DEPT", tra_deptid) & ") AND PM_CATEGORY_ID1 = CT_CODE AND PM_CATEGORY_ID4 IN (" & AddListParameters(cmd12, "SEAS", tra_seasid) & ") AND CT_TYPE = 0 AND (ps_allowedit <> 1) " &
              "GROUP BY ST_NAME, ST_ID, PM_PRODUCTCODE, PXC_COLOURCODE, PXS_SIZECODE " &
              "ORDER BY 3"
 
