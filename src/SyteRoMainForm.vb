@@ -1429,7 +1429,7 @@ Public Class SyteRoMainForm
         '***
         '*** Connect to firebird
         '***
-        lblStatus.Text = "Connect to firebird."
+        Me.Invoke(Sub() lblStatus.Text = "Connect to firebird.")
         ' The handler builds its own connection string from strTraderLocalDb because CSTrader is
         ' saved only after both workers finish. During this run, CSTrader can still point at
         ' another brand's file.
@@ -1442,7 +1442,7 @@ Public Class SyteRoMainForm
         cmd.CommandText = strSql
         myreader = cmd.ExecuteReader
 
-        lblStatus.Text = "Creating images:"
+        Me.Invoke(Sub() lblStatus.Text = "Creating images:")
 
         Do While myreader.Read
             If Me.BkwImages.CancellationPending Then
@@ -1455,7 +1455,8 @@ Public Class SyteRoMainForm
             If filename.Contains("/") Then filename = Replace(filename, "/", "-")
             filePath = Path.Combine(strImageDir, filename)
 
-            lblStatus.Text = "Creating images: " + myreader("PI_PRODUCTCODE").ToString() + ".jpg"
+            Dim imageStatus As String = "Creating images: " + myreader("PI_PRODUCTCODE").ToString() + ".jpg"
+            Me.Invoke(Sub() lblStatus.Text = imageStatus)
             ' Files that already exist are never rewritten. An image that changed in the database
             ' reaches disk only after its file is removed.
             If Not File.Exists(filePath) Then

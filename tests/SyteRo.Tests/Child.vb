@@ -19,6 +19,12 @@ Friend Module Child
         Dim answer As New Timer With {.Interval = 100}
         AddHandler answer.Tick, Sub() AnswerMessageBoxes(messages)
         answer.Start()
+        ' An exception in a message handler (Mono's drawing of the status bar now and then fails while
+        ' the workers report progress) is kept, and the program goes on, as after .NET's Continue;
+        ' Mono would otherwise close every window.
+        Dim threadExceptions As DataTable = Shown.Tables.Add("ThreadExceptions")
+        threadExceptions.Columns.Add("Text")
+        AddHandler Application.ThreadException, Sub(sender, e) threadExceptions.Rows.Add(e.Exception.ToString())
         Try
             If args(1) = "Options" OrElse args(1) = "Main" Then
                 Jobs.Run(args(1), args.Skip(2).ToArray(), Shown)

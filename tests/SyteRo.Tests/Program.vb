@@ -121,7 +121,7 @@ Friend Module Program
             IO.File.Copy(file, file.Replace(Home, JobHome))
         Next
         Dim shown As DataSet = RunChild(JobHome, {name}.Concat(steps))
-        If shown.Tables.Contains("Exception") Then Assert.True(False, CStr(shown.Tables("Exception").Rows(0)(0)))
+        If shown.Tables.Contains("Exception") Then Assert.True(False, String.Join(vbLf, Messages(shown)) & vbLf & CStr(shown.Tables("Exception").Rows(0)(0)))
         Return shown
     End Function
 
