@@ -36,12 +36,14 @@ Public Class SyteRoMarkdownReportForm
 
     Private Sub SyteRoMarkdownReportForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim DBTrader As String = ""
-        Dim INDORGItem As String = ""
-        Dim INDMIXItem As String = ""
-        Dim IntegrityWhsSoh As String = ""
-        Dim INDVALUEItem As String = ""
-        Dim DMFSOHItem As String = ""
-        Dim INDPRC As String = ""
+        ' Brands the branches below do not name (Cre@tivity) keep the store ids that the Sup and
+        ' SOH markdown reports use for every brand.
+        Dim INDORGItem As String = "33"
+        Dim INDMIXItem As String = "36"
+        Dim IntegrityWhsSoh As String = "49"
+        Dim INDVALUEItem As String = "43"
+        Dim DMFSOHItem As String = "22"
+        Dim INDPRC As String = "1"
         Dim DBInd As String = ""
         Dim Cateforie As String = ""
 
@@ -196,15 +198,6 @@ Public Class SyteRoMarkdownReportForm
             INDVALUEItem = "0"
             DMFSOHItem = "0"
             IntegrityWhsSoh = "0"
-            INDPRC = "1"
-
-        Else
-            ' Other brands (Cre@tivity): the store ids the Sup and SOH markdown reports use.
-            INDORGItem = "33"
-            INDMIXItem = "36"
-            INDVALUEItem = "43"
-            DMFSOHItem = "22"
-            IntegrityWhsSoh = "49"
             INDPRC = "1"
 
         End If
