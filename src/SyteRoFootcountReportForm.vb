@@ -24,10 +24,11 @@ Public Class SyteRoFootcountReportForm
             conTrader.Open()
             Using cmdTrader As New FbCommand("SELECT ST_NAME, TH_TRANSACTION_DATE, COUNT(*) AS FOOTCOUNT " &
                 "FROM SALES_TRANSACTION_HEADER JOIN STORES ON (ST_ID=TH_STORE_ID) " &
-                "WHERE TH_STORE_ID IN (" & SyteRoSelectionForm.TraStoreID & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
+                "WHERE TH_STORE_ID IN (@STORES) AND TH_TYPE IN (0,1,2,3,34,35) AND " &
                 "(TH_TRANSACTION_DATE > @DFROM OR (TH_TRANSACTION_DATE = @DFROM AND TH_TRANSACTION_TIME >= @TFROM)) AND " &
                 "(TH_TRANSACTION_DATE < @DTO OR (TH_TRANSACTION_DATE = @DTO AND TH_TRANSACTION_TIME <= @TTO)) " &
                 "GROUP BY ST_NAME, TH_TRANSACTION_DATE ORDER BY ST_NAME, TH_TRANSACTION_DATE", conTrader)
+                cmdTrader.CommandText = cmdTrader.CommandText.Replace("@STORES", SyteRoInventoryReplenishmentReportForm.AddInListParameters(cmdTrader, "STORE", SyteRoSelectionForm.TraStoreID))
                 cmdTrader.Parameters.AddWithValue("@DFROM", SyteRoSelectionForm.DateFrom)
                 cmdTrader.Parameters.AddWithValue("@DTO", SyteRoSelectionForm.DateTo)
                 cmdTrader.Parameters.AddWithValue("@TFROM", TimeSpan.Parse(SyteRoSelectionForm.TimeFrom))

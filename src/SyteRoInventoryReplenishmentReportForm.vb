@@ -4,7 +4,7 @@ Imports FirebirdSql.Data.FirebirdClient
 Public Class SyteRoInventoryReplenishmentReportForm
     Private Const V As Integer = 1
 
-    Private Shared Function AddInListParameters(cmd As FbCommand, prefix As String, list As String) As String
+    Friend Shared Function AddInListParameters(cmd As FbCommand, prefix As String, list As String) As String
         Dim names As New List(Of String)
         Dim item As New System.Text.StringBuilder()
         Dim inQuotes As Boolean = False

@@ -15,9 +15,11 @@ Public Class SyteRoOptionsForm
         ' GetField returns Nothing and SetValue throws.
         Dim field As System.Reflection.FieldInfo = dialogType.GetField("rootFolder", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
         ' The raw value is written into the field directly, so the browser opens at that special
-        ' folder.
-        field.SetValue(oFolderBrowserDialog, CType(18, Environment.SpecialFolder))
+        ' folder. Unix has no such folder, so there the browser keeps its default root.
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then field.SetValue(oFolderBrowserDialog, CType(18, Environment.SpecialFolder))
         If oFolderBrowserDialog.ShowDialog = DialogResult.OK Then
+            ' A share picked on Unix as /host/share/... is handed on as \\host\share\..., the form the callers parse.
+            If oFolderBrowserDialog.SelectedPath.StartsWith("/") Then Return "\" & oFolderBrowserDialog.SelectedPath.Replace("/", "\")
             Return oFolderBrowserDialog.SelectedPath
         Else
             Return ""

@@ -41,7 +41,7 @@ Public Class SyteRoSalesComparisonByDepReportForm
             "SUM(-TD_SIGN * TD_QTY) AS TD_LINE_QTY, SUM(-TD_SIGN * TD_LINE_VALUE_EXCLUSIVE) AS TD_LINE_VALUE_EXCLUSIVE, SUM(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE - TD_COST_VALUE)) AS TD_GROSS_PROFIT " &
             "FROM SALES_TRANSACTION_HEADER JOIN SALES_TRANSACTION_DETAIL ON (TD_TYPE=TH_TYPE AND TD_STORE_ID=TH_STORE_ID AND TD_DOCUMENT_ID=TH_ID) " &
             "JOIN STORES ON (ST_ID=TH_STORE_ID) LEFT OUTER JOIN CATEGORY C1 ON (C1.CT_CODE=TD_CATEGORY_ID1 AND C1.CT_TYPE='0') " &
-            "WHERE TH_STORE_ID IN (" & SyteRoSelectionForm.TraStoreID & ") AND TH_TYPE IN (0,1,2,3,34,35)" &
+            "WHERE TH_STORE_ID IN (@STORES) AND TH_TYPE IN (0,1,2,3,34,35)" &
             " AND (TH_TRANSACTION_DATE > @DATEFROM OR (TH_TRANSACTION_DATE = @DATEFROM AND TH_TRANSACTION_TIME >= @TIMEFROM))" &
             " AND (TH_TRANSACTION_DATE < @DATETO OR (TH_TRANSACTION_DATE = @DATETO AND TH_TRANSACTION_TIME <= @TIMETO))" &
             String.Format(filter, "TD_CATEGORY_ID")
@@ -52,7 +52,7 @@ Public Class SyteRoSalesComparisonByDepReportForm
             "LEFT OUTER JOIN PRODUCT_PACKS ON (PK_PRODUCTCODE=PM_PRODUCTCODE AND PK_COSTINGPACK <> 0) " &
             "JOIN PRODUCT_LEDGER ON (PL_PRODUCTCODE=PM_PRODUCTCODE) JOIN STORES ON (ST_ID=PL_STORE_ID) " &
             "LEFT OUTER JOIN CATEGORY C1 ON (C1.CT_CODE=PM_CATEGORY_ID1 AND C1.CT_TYPE='0') " &
-            "WHERE PL_STORE_ID IN (" & SyteRoSelectionForm.TraStoreID & ") AND (PL_QTYONHAND + PL_QTYINTRANSIT) > 0.005 AND (PS_ALLOWEDIT <> 1)" &
+            "WHERE PL_STORE_ID IN (@STORES) AND (PL_QTYONHAND + PL_QTYINTRANSIT) > 0.005 AND (PS_ALLOWEDIT <> 1)" &
             String.Format(filter, "PM_CATEGORY_ID")
 
         SyteRoMainForm.lblStatus.Text = "Loading sales comparison by department data"
@@ -116,6 +116,7 @@ Public Class SyteRoSalesComparisonByDepReportForm
     ''' figures at the given places.
     ''' </summary>
     Private Sub ReadInto(command As FbCommand, rows As SortedDictionary(Of String, Decimal()), places As Integer(), Optional dateFrom As Date = Nothing, Optional dateTo As Date = Nothing)
+        command.CommandText = command.CommandText.Replace("@STORES", SyteRoInventoryReplenishmentReportForm.AddInListParameters(command, "STORE", SyteRoSelectionForm.TraStoreID))
         command.Parameters.AddWithValue("@DEPARTMENTS", SyteRoSelectionForm.TraDepartmentID)
         command.Parameters.AddWithValue("@SEASONS", SyteRoSelectionForm.TraSeasonID)
         If dateTo <> Nothing Then

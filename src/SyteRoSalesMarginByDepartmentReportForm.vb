@@ -867,14 +867,14 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                 If MonthFwdCvr.StartsWith(",") Then MonthFwdCvr = "0" & MonthFwdCvr
 
                 ' RPT TOTS
-                RPT_TOT_SOH = FormatNumber(RPT_TOT_SOH, 0, False, False, False)
-                RPT_TOT_CONTR_SOH_VAL = FormatNumber(RPT_TOT_CONTR_SOH_VAL, 0, False, False, False)
-                RPT_TOT_LIN = FormatNumber(RPT_TOT_LIN, 0, False, False, False)
+                If RPT_TOT_SOH <> 0 Then RPT_TOT_SOH = FormatNumber(RPT_TOT_SOH, 0, False, False, False)
+                If RPT_TOT_CONTR_SOH_VAL <> 0 Then RPT_TOT_CONTR_SOH_VAL = FormatNumber(RPT_TOT_CONTR_SOH_VAL, 0, False, False, False)
+                If RPT_TOT_LIN <> 0 Then RPT_TOT_LIN = FormatNumber(RPT_TOT_LIN, 0, False, False, False)
                 If RPT_TOT_DISC <> 0 Then
                     RPT_TOT_DISC = FormatNumber(RPT_TOT_DISC, 0, False, False, False)
                 End If
 
-                RPT_TOT_GP = FormatNumber(RPT_TOT_GP, 0, False, False, False)
+                If RPT_TOT_GP <> 0 Then RPT_TOT_GP = FormatNumber(RPT_TOT_GP, 0, False, False, False)
                 Dim TotSellOff4WK As String = RPT_TOT_SELL_OFF
                 TotSellOff4WK = FormatPercent(TotSellOff4WK, 2).ToString
                 RPT_TOT_WK_FWD_CVR = FormatNumber(RPT_TOT_WK_FWD_CVR, 2, False, False, False)
@@ -885,8 +885,8 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                 Dim TotSalesValExc4WK As String = FormatCurrency(RPT_TOT_LIN_4WK, 0, TriState.True, TriState.False, TriState.True)
                 Dim TotSalesValExc18WK As String = FormatCurrency(RPT_TOT_LIN_18WK, 0, TriState.True, TriState.False, TriState.True)
 
-                RPT_TOT_UNT_MTD = FormatNumber(RPT_TOT_UNT_MTD, 0, False, False, False)
-                RPT_TOT_LIN_MTD = FormatNumber(RPT_TOT_LIN_MTD, 0, False, False, False)
+                If RPT_TOT_UNT_MTD <> 0 Then RPT_TOT_UNT_MTD = FormatNumber(RPT_TOT_UNT_MTD, 0, False, False, False)
+                If RPT_TOT_LIN_MTD <> 0 Then RPT_TOT_LIN_MTD = FormatNumber(RPT_TOT_LIN_MTD, 0, False, False, False)
 
                 Try
 

@@ -859,7 +859,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                 Else
                     StTD_LINE_QTY_1Y = Dr1Year.Item(ordTD_LINE_QTY)
                 End If
-                StTD_LINE_QTY_1Y = FormatNumber(StTD_LINE_QTY_1Y, 0, TriState.False, TriState.False, TriState.False)
+                If Not StTD_LINE_QTY_1Y = "0" Then StTD_LINE_QTY_1Y = FormatNumber(StTD_LINE_QTY_1Y, 0, TriState.False, TriState.False, TriState.False)
                 Try
                     CmdReports.CommandText = "update RPT_SALESMARGINBYSTORE set " &
                     "TD_LINE_QTY_1Y=@TD_LINE_QTY_1Y " &
@@ -1060,16 +1060,16 @@ Public Class SyteRoSalesMarginByStoreReportForm
                 StMONTH_FWD_CVR = FormatNumber(dMONTH_FWD_CVR, 2, TriState.False, TriState.False, TriState.False)
                 If StMONTH_FWD_CVR.StartsWith(",") Then StMONTH_FWD_CVR = "0" & StMONTH_FWD_CVR
                 If StMONTH_FWD_CVR.StartsWith("-") Then StMONTH_FWD_CVR = "0"
-                dPL_QTYONHAND_CONT_TOT = CDec(FormatNumber(dPL_QTYONHAND_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
-                dPM_RETAILVALUE_CONT_TOT = CDec(FormatNumber(dPM_RETAILVALUE_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
-                dPM_COSTVALUE_CONT_TOT = CDec(FormatNumber(dPM_COSTVALUE_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
-                dTD_LINE_QTY_CONT_TOT = CDec(FormatNumber(dTD_LINE_QTY_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
-                dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT = CDec(FormatNumber(dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
+                If Not dPL_QTYONHAND_CONT_TOT = 0 Then dPL_QTYONHAND_CONT_TOT = CDec(FormatNumber(dPL_QTYONHAND_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
+                If Not dPM_RETAILVALUE_CONT_TOT = 0 Then dPM_RETAILVALUE_CONT_TOT = CDec(FormatNumber(dPM_RETAILVALUE_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
+                If Not dPM_COSTVALUE_CONT_TOT = 0 Then dPM_COSTVALUE_CONT_TOT = CDec(FormatNumber(dPM_COSTVALUE_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
+                If Not dTD_LINE_QTY_CONT_TOT = 0 Then dTD_LINE_QTY_CONT_TOT = CDec(FormatNumber(dTD_LINE_QTY_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
+                If Not dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT = 0 Then dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT = CDec(FormatNumber(dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
                 If Not dTD_DISCOUNT_AMOUNT_TOT = 0 Then dTD_DISCOUNT_AMOUNT_TOT = CDec(FormatNumber(dTD_DISCOUNT_AMOUNT_TOT, 0, TriState.False, TriState.False, TriState.False))
-                dTD_GROSS_PROFIT_CONT_TOT = CDec(FormatNumber(dTD_GROSS_PROFIT_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
-                dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT = CDec(FormatNumber(dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT, 0, TriState.False, TriState.False, TriState.False))
-                dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT = CDec(FormatNumber(dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT, 0, TriState.False, TriState.False, TriState.False).ToString)
-                dTD_LINE_QTY_1Y_TOT = CDec(FormatNumber(dTD_LINE_QTY_1Y_TOT, 0, TriState.False, TriState.False, TriState.False).ToString)
+                If Not dTD_GROSS_PROFIT_CONT_TOT = 0 Then dTD_GROSS_PROFIT_CONT_TOT = CDec(FormatNumber(dTD_GROSS_PROFIT_CONT_TOT, 0, TriState.False, TriState.False, TriState.False))
+                If Not dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT = 0 Then dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT = CDec(FormatNumber(dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT, 0, TriState.False, TriState.False, TriState.False))
+                If Not dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT = 0 Then dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT = CDec(FormatNumber(dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT, 0, TriState.False, TriState.False, TriState.False).ToString)
+                If Not dTD_LINE_QTY_1Y_TOT = 0 Then dTD_LINE_QTY_1Y_TOT = CDec(FormatNumber(dTD_LINE_QTY_1Y_TOT, 0, TriState.False, TriState.False, TriState.False).ToString)
                 StSELL_OFF_4WK_TOT = dSELL_OFF_4WK_TOT
                 StSELL_OFF_4WK_TOT = FormatPercent(StSELL_OFF_4WK_TOT, 2, TriState.False, TriState.False, TriState.False).ToString
                 dWEEK_FWD_CVR_TOT = CDec(FormatNumber(dWEEK_FWD_CVR_TOT, 2, TriState.False, TriState.False, TriState.False))

@@ -12,6 +12,8 @@ Imports System.Reflection
 ''' </summary>
 Friend Module Child
     Private ReadOnly Shown As New DataSet("Shown")
+    ''' <summary>The folder that Mono's folder browser picks when it opens (a job's Pick= step).</summary>
+    Friend Picked As String
 
     Public Sub Main(args As String())
         Dim messages As DataTable = Shown.Tables.Add("Messages")
@@ -113,9 +115,17 @@ Friend Module Child
         Next
     End Sub
 
-    ''' <summary>Mono's message box is a form of its own; its text is kept and Yes or OK is clicked.</summary>
+    ''' <summary>
+    ''' Mono's message box is a form of its own; its text is kept and Yes or OK is clicked. Its folder
+    ''' browser is one too: the Picked folder is chosen in its tree and OK is clicked.
+    ''' </summary>
     Private Sub AnswerMessageBoxes(messages As DataTable)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Dim tree As TreeView = f.Controls.OfType(Of TreeView)().FirstOrDefault()
+            If f.Visible AndAlso tree IsNot Nothing AndAlso tree.GetType().Name = "FolderBrowserTreeView" Then
+                tree.GetType().GetProperty("SelectedPath", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).SetValue(tree, Picked)
+                f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+            End If
             If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
             Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             messages.Rows.Add(f.Text & ": " & CStr(text.GetValue(f)))

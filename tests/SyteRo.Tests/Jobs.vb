@@ -2,7 +2,7 @@
 ''' Main-window jobs for Child. "Options" opens Tools > Options' dialog; "Main" shows the main
 ''' window, whose Shown is the program's start (its options pointed at the test share first, as a
 ''' user sets them), then acts on the menu. Steps are Name=Text (a text box or the brand combo) or
-''' Click=Name (a button or menu item), done in order; the settings and status are then recorded.
+''' Click=Name (a button or menu item), done in order (Pick=Folder sets the folder browser's choice); the settings and status are then recorded.
 ''' </summary>
 Friend Module Jobs
     Public Sub Run(job As String, steps As String(), shown As DataSet)
@@ -29,7 +29,9 @@ Friend Module Jobs
         For Each [step] As String In steps
             Dim name As String = [step].Substring(0, [step].IndexOf("="c))
             Dim value As String = [step].Substring(name.Length + 1)
-            If name = "Click" Then
+            If name = "Pick" Then
+                Child.Picked = value
+            ElseIf name = "Click" Then
                 CallByName(Member(form, value), "PerformClick", CallType.Method)
             ElseIf TypeOf Member(form, name) Is ToolStripComboBox Then
                 CType(Member(form, name), ToolStripComboBox).SelectedItem = value

@@ -51,6 +51,16 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub OptionsBrowseButtonsTakeTheServerAndPathOfThePickedFolder()
+        ' The folder comes back as a UNC path (\\tmp\syterotest-job\TraderDB): the host goes to the name, the rest to the path.
+        Dim picked As String = Path.Combine(JobHome, "TraderDB")
+        Dim shown As DataSet = Job("Options", "Pick=" & picked, "Click=ButCreativityDBServerName", "Click=ButCreativityDBServerPath")
+        Assert.Empty(Messages(shown))
+        Assert.Equal("\\" & picked.Split("/"c)(1), State(shown, "CreativityDBServerName"))
+        Assert.Equal("\" & picked.Replace("/", "\"), State(shown, "CreativityDBServerName") & State(shown, "CreativityDBServerPath"))
+    End Sub
+
+    <Fact>
     Public Sub OptionsDefaultsFillOnlyTheEmptyBoxes()
         Dim shown As DataSet = Job("Options", "txtCreativityDBServerName=\\mine", "Click=ButDefault")
         Assert.Equal("\\mine", State(shown, "CreativityDBServerName"))

@@ -25,10 +25,26 @@ Public Class SalesMarginReportsTests
     End Sub
 
     <Fact>
+    Public Sub ByStoreOpensForADayWithNoSalesAYearBefore()
+        ' 2025-12-10 has no sales, so last year's units and their total are 0; only Riverside sold on 2026-12-10 (sale 1006).
+        Dim rows As DataTable = Report("SyteRoSalesMarginByStoreReportForm", "DtpDateFrom=2026-12-10", "DtpDateTo=2026-12-10").Tables("DSSyteRo")
+        Assert.Equal({"4", "411", "126", "4", "411", "126"}, Figures(rows, "ST_NAME = 'SHOPCO @ RIVERSIDE'"))
+        Assert.Equal({"0", "0"}, {CStr(rows.Rows(0)("TD_LINE_QTY_1Y")), CStr(rows.Rows(0)("TD_LINE_QTY_1Y_TOT"))})
+    End Sub
+
+    <Fact>
     Public Sub ByDepartmentShowsEachDepartmentsSales()
         Dim rows As DataTable = Run("SyteRoSalesMarginByDepartmentReportForm").Tables("DSSyteRo")
         ' ELECTRICAL is KT001: 1 + 2 + 1 units, 350 + 630 + 304.35 excl, cost 250 + 500 + 250.
         Assert.Equal({"4", "1284", "284", "50", "4885", "1775"}, Figures(rows, "C1_CT_NAME_C1_CT_CODE = 'ELECTRICAL (20)'"))
+    End Sub
+
+    <Fact>
+    Public Sub ByDepartmentOpensForADayWithoutSales()
+        ' Nothing was sold on 2026-12-12: the three departments with stock show, with sales totals of 0.
+        Dim rows As DataTable = Report("SyteRoSalesMarginByDepartmentReportForm", "DtpDateFrom=2026-12-12", "DtpDateTo=2026-12-12").Tables("DSSyteRo")
+        Assert.Equal(3, rows.Rows.Count)
+        Assert.Equal({"0", "0", "0"}, Sales.Skip(3).Select(Function(c) CStr(rows.Rows(0)(c))).ToArray())
     End Sub
 
     <Fact>
