@@ -211,6 +211,7 @@ Public Class SyteRoInventory123ReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     System.Windows.Forms.Application.DoEvents()
+                    Exit Sub
                 End Try
 
             End While
@@ -294,6 +295,7 @@ Public Class SyteRoInventory123ReportForm
                 SyteRoMainForm.PrgMain.Value = 0
                 SyteRoMainForm.lblStatus.Text = "Ready."
                 System.Windows.Forms.Application.DoEvents()
+                Exit Sub
             End Try
 
             sdrReport.Close()
@@ -442,6 +444,7 @@ Public Class SyteRoInventory123ReportForm
                 SyteRoMainForm.PrgMain.Value = 0
                 SyteRoMainForm.lblStatus.Text = "Ready."
                 System.Windows.Forms.Application.DoEvents()
+                Exit Sub
             End Try
 
             sdrReport.Close()
