@@ -52,8 +52,8 @@ Public Class SyteRoInventoryByValueByQtyReportForm
         Dim TraOnVal As String = SyteRoSelectionForm.TraVal
         Dim TraOhqty As String = SyteRoSelectionForm.TraSoh
 
-        If TraOnVal = "" Or Not IsNumeric(TraOnVal) Then TraOnVal = "1"
-        If TraOhqty = "" Or Not IsNumeric(TraOhqty) Then TraOhqty = "1"
+        If TraOnVal = "" Or Not IsNumeric(TraOnVal) Then TraOnVal = "1" Else TraOnVal = CDbl(TraOnVal).ToString(System.Globalization.CultureInfo.InvariantCulture)
+        If TraOhqty = "" Or Not IsNumeric(TraOhqty) Then TraOhqty = "1" Else TraOhqty = CDbl(TraOhqty).ToString(System.Globalization.CultureInfo.InvariantCulture)
         Dim pt_DateFrom As New ReportParameter("DateFrom", DateFrom)
         Dim pt_DateTo As New ReportParameter("DateTo", DateTo)
         SyteRoInventoryByValueByQtyReportViewer.LocalReport.SetParameters(pt_DateFrom)
@@ -253,7 +253,7 @@ Public Class SyteRoInventoryByValueByQtyReportForm
                             PM_STDSELLINGPRICE = FBTraderDataReader.Item(PM_STDSELLINGPRICE_Ord)
                         End If
                         If PM_STDSELLINGPRICE <> 0 Then
-                            PM_STDSELLINGPRICE = Format(PM_STDSELLINGPRICE, "0,00")
+                            PM_STDSELLINGPRICE = Format(PM_STDSELLINGPRICE, "0.00")
                         End If
 
                         'PM_CURRENTCOSTPRICE
@@ -264,7 +264,7 @@ Public Class SyteRoInventoryByValueByQtyReportForm
                             PM_CURRENTCOSTPRICE = FBTraderDataReader.Item(PM_CURRENTCOSTPRICE_Ord)
                         End If
                         If PM_CURRENTCOSTPRICE <> 0 Then
-                            PM_CURRENTCOSTPRICE = Format(PM_CURRENTCOSTPRICE, "0,00")
+                            PM_CURRENTCOSTPRICE = Format(PM_CURRENTCOSTPRICE, "0.00")
                         End If
 
                         'PM_AVGCOSTPRICE
@@ -275,7 +275,7 @@ Public Class SyteRoInventoryByValueByQtyReportForm
                             PM_AVGCOSTPRICE = FBTraderDataReader.Item(PM_AVGCOSTPRICE_Ord)
                         End If
                         If PM_AVGCOSTPRICE <> 0 Then
-                            PM_AVGCOSTPRICE = Format(PM_AVGCOSTPRICE, "0,00")
+                            PM_AVGCOSTPRICE = Format(PM_AVGCOSTPRICE, "0.00")
                         End If
 
                         'PM_LASTCOSTPRICE
@@ -286,7 +286,7 @@ Public Class SyteRoInventoryByValueByQtyReportForm
                             PM_LASTCOSTPRICE = FBTraderDataReader.Item(PM_LASTCOSTPRICE_Ord)
                         End If
                         If PM_LASTCOSTPRICE <> 0 Then
-                            PM_LASTCOSTPRICE = Format(PM_LASTCOSTPRICE, "0,00")
+                            PM_LASTCOSTPRICE = Format(PM_LASTCOSTPRICE, "0.00")
                         End If
 
                         'PM_USERFIELD2
@@ -363,14 +363,14 @@ Public Class SyteRoInventoryByValueByQtyReportForm
                             FBProductReportsCommand.Parameters.Clear()
                             FBProductReportsCommand.Parameters.AddWithValue("@PM_PRODUCTCODE", PM_PRODUCTCODE)
                             FBProductReportsCommand.Parameters.AddWithValue("@PM_DESCRIPTION", PM_DESCRIPTION)
-                            FBProductReportsCommand.Parameters.AddWithValue("@PM_STDSELLINGPRICE", CStr(PM_STDSELLINGPRICE))
-                            FBProductReportsCommand.Parameters.AddWithValue("@PM_CURRENTCOSTPRICE", CStr(PM_CURRENTCOSTPRICE))
-                            FBProductReportsCommand.Parameters.AddWithValue("@PM_AVGCOSTPRICE", CStr(PM_AVGCOSTPRICE))
-                            FBProductReportsCommand.Parameters.AddWithValue("@PM_LASTCOSTPRICE", CStr(PM_LASTCOSTPRICE))
+                            FBProductReportsCommand.Parameters.AddWithValue("@PM_STDSELLINGPRICE", PM_STDSELLINGPRICE)
+                            FBProductReportsCommand.Parameters.AddWithValue("@PM_CURRENTCOSTPRICE", PM_CURRENTCOSTPRICE)
+                            FBProductReportsCommand.Parameters.AddWithValue("@PM_AVGCOSTPRICE", PM_AVGCOSTPRICE)
+                            FBProductReportsCommand.Parameters.AddWithValue("@PM_LASTCOSTPRICE", PM_LASTCOSTPRICE)
                             FBProductReportsCommand.Parameters.AddWithValue("@PM_USERFIELD2", PM_USERFIELD2)
                             FBProductReportsCommand.Parameters.AddWithValue("@PB_NAME", PB_NAME)
                             FBProductReportsCommand.Parameters.AddWithValue("@ST_NAME", ST_NAME)
-                            FBProductReportsCommand.Parameters.AddWithValue("@PL_QTYONHAND", CStr(PL_QTYONHAND))
+                            FBProductReportsCommand.Parameters.AddWithValue("@PL_QTYONHAND", PL_QTYONHAND)
                             FBProductReportsCommand.ExecuteNonQuery()
 
                             SyteRoMainForm.lblStatus.Text = "Loading inventory by value by quantity data <" & Count & ">"
@@ -430,6 +430,7 @@ Public Class SyteRoInventoryByValueByQtyReportForm
         Catch ex As Exception
             Dim dte() As System.Data.DataRow = DSSyteRo.RPT_INVENTORYBYVALUEBYQTY.GetErrors
             System.Diagnostics.Debug.WriteLine("YourDataTable Errors:" & dte.Length)
+            If dte.Length = 0 Then MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             For i As Integer = 0 To dte.Length - 1
                 For Each dc As System.Data.DataColumn In dte(i).GetColumnsInError()
                     System.Diagnostics.Debug.WriteLine(dc.ColumnName & ":" & dte(i).GetColumnError(dc))
