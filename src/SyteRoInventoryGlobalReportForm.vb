@@ -63,12 +63,12 @@ Public Class SyteRoInventoryGlobalReportForm
         Dim FBCommandLevel2_ST As New FbCommand
         Dim FBCommandLevel2_FR As New FbCommand
         Dim FBCommandLevel2_GR As New FbCommand
-        FBConnectionLevel1.Open()
-        FBConnectionLevel2_ST.Open()
-        FBConnectionLevel2_FR.Open()
-        FBConnectionLevel2_GR.Open()
 
         Try
+            FBConnectionLevel1.Open()
+            FBConnectionLevel2_ST.Open()
+            FBConnectionLevel2_FR.Open()
+            FBConnectionLevel2_GR.Open()
             FBCommandLevel1.Connection = FBConnectionLevel1
             FBCommandLevel2_ST.Connection = FBConnectionLevel2_ST
             FBCommandLevel2_FR.Connection = FBConnectionLevel2_FR
@@ -306,7 +306,7 @@ Public Class SyteRoInventoryGlobalReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
-                    Exit While
+                    Exit Sub
                 End Try
             End While
             FBDataReaderLevel2_ST.Close()
@@ -368,7 +368,7 @@ Public Class SyteRoInventoryGlobalReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
-                    Exit While
+                    Exit Sub
                 End Try
             End While
             FBDataReaderLevel2_FR.Close()
@@ -429,7 +429,7 @@ Public Class SyteRoInventoryGlobalReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
-                    Exit While
+                    Exit Sub
                 End Try
             End While
             FBDataReaderLevel2_GR.Close()
