@@ -74,11 +74,11 @@ Public Class SyteRoInventoryGlobalSOHReportForm
         Dim iCmdTraderStores As New FirebirdSql.Data.FirebirdClient.FbCommand
         Dim iCmdTraderWR As New FirebirdSql.Data.FirebirdClient.FbCommand
         Dim iCmdTraderWG As New FirebirdSql.Data.FirebirdClient.FbCommand
-        iConnReports.Open()
-        iConnTraderStores.Open()
-        iConnTraderWR.Open()
-        iConnTraderWG.Open()
         Try
+            iConnReports.Open()
+            iConnTraderStores.Open()
+            iConnTraderWR.Open()
+            iConnTraderWG.Open()
             iCmdReports.Connection = iConnReports
             iCmdTraderStores.Connection = iConnTraderStores
             iCmdTraderWR.Connection = iConnTraderWR
