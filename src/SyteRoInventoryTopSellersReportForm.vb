@@ -234,8 +234,9 @@ Public Class SyteRoInventoryTopSellersReportForm
 
                         Try
 
-                            SQLReportsCommand1.CommandText = "INSERT INTO RPT_INVENTORYTOPSELLERS (TD_PRODUCTCODE, TD_DESCRIPTION, TD_LINE_QTY, TD_LINE_VALUE_EXCLUSIVE, TD_LINE_VALUE, TD_COST_VALUE, TD_GROSS_PROFIT, GPPERCENT, TD_SUBTYPE1, TD_SUBTYPE2) values(@TD_PRODUCTCODE, @TD_DESCRIPTION, @TD_LINE_QTY, @TD_LINE_VALUE_EXCLUSIVE, @TD_LINE_VALUE, @TD_COST_VALUE, @TD_GROSS_PROFIT, @GPPERCENT, @TD_SUBTYPE1, @TD_SUBTYPE2)"
+                            SQLReportsCommand1.CommandText = "INSERT INTO RPT_INVENTORYTOPSELLERS (TD_LINENO, TD_PRODUCTCODE, TD_DESCRIPTION, TD_LINE_QTY, TD_LINE_VALUE_EXCLUSIVE, TD_LINE_VALUE, TD_COST_VALUE, TD_GROSS_PROFIT, GPPERCENT, TD_SUBTYPE1, TD_SUBTYPE2) values(@TD_LINENO, @TD_PRODUCTCODE, @TD_DESCRIPTION, @TD_LINE_QTY, @TD_LINE_VALUE_EXCLUSIVE, @TD_LINE_VALUE, @TD_COST_VALUE, @TD_GROSS_PROFIT, @GPPERCENT, @TD_SUBTYPE1, @TD_SUBTYPE2)"
                             SQLReportsCommand1.Parameters.Clear()
+                            SQLReportsCommand1.Parameters.AddWithValue("@TD_LINENO", CStr(Content))
                             SQLReportsCommand1.Parameters.AddWithValue("@TD_PRODUCTCODE", TraPRODUCTCODE)
                             SQLReportsCommand1.Parameters.AddWithValue("@TD_DESCRIPTION", TraTD_DESCRIPTION)
                             SQLReportsCommand1.Parameters.AddWithValue("@TD_LINE_QTY", TraTD_LINE_QTY)
@@ -275,7 +276,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
                     Loop
 
@@ -383,7 +384,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
 
                     Loop
@@ -501,7 +502,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
 
                     Loop
@@ -610,7 +611,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
 
                     Loop
@@ -647,7 +648,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                     SQLReportsConnectionLineNumber.Open()
                     SQLReportsCommandLineNumber.Connection = SQLReportsConnectionLineNumber
 
-                    SQLReportsCommandLineNumber.CommandText = "SELECT TD_LINENO, TD_PRODUCTCODE, TD_SUBTYPE1, TD_SUBTYPE2, TD_DESCRIPTION, PL_QTYONHAND_GLO, PL_QTYONHAND_RET, PL_QTYONHAND_STO, PL_QTYONHAND_TOT, TD_LINE_QTY, TD_LINE_VALUE_EXCLUSIVE, TD_LINE_VALUE, TD_COST_VALUE, TD_GROSS_PROFIT, GPPERCENT, TD_QTY_CQ, TH_TRANSACTION_DATE_CQ, US_NAME_CQ FROM RPT_INVENTORYTOPSELLERS"
+                    SQLReportsCommandLineNumber.CommandText = "SELECT TD_LINENO, TD_PRODUCTCODE, TD_SUBTYPE1, TD_SUBTYPE2, TD_DESCRIPTION, PL_QTYONHAND_GLO, PL_QTYONHAND_RET, PL_QTYONHAND_STO, PL_QTYONHAND_TOT, TD_LINE_QTY, TD_LINE_VALUE_EXCLUSIVE, TD_LINE_VALUE, TD_COST_VALUE, TD_GROSS_PROFIT, GPPERCENT, TD_QTY_CQ, TH_TRANSACTION_DATE_CQ, US_NAME_CQ FROM RPT_INVENTORYTOPSELLERS ORDER BY CAST(TD_LINENO AS INTEGER)"
 
                     SyteRoMainForm.lblStatus.Text = "Loading inventory line number"
                     Application.DoEvents()
@@ -702,7 +703,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
                     Loop
 
@@ -817,7 +818,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
                     Loop
 
@@ -884,6 +885,7 @@ Public Class SyteRoInventoryTopSellersReportForm
             Dim TraErrors() As DataRow = Me.DSSyteRo.RPT_INVENTORYTOPSELLERS.GetErrors()
 
             Debug.WriteLine("YourDataTable Errors:" & TraErrors.Length())
+            If TraErrors.Length = 0 Then MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             For i As Integer = 0 To TraErrors.Length() - 1
                 Dim tabColumnsWithErrors() As DataColumn = TraErrors(i).GetColumnsInError()
                 For Each col As DataColumn In tabColumnsWithErrors
