@@ -350,7 +350,7 @@ Public Class SyteRoMarkdownReportForm
                                 If System.Text.RegularExpressions.Regex.IsMatch(PMMARKDOWN, "^[0-9.,]+$") Then
                                     If PMMARKDOWN.Contains(".") Then
 
-                                        PMMARKDOWNDEC = Replace(PMMARKDOWN, ".", ",")
+                                        PMMARKDOWNDEC = Replace(PMMARKDOWN, ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                                     Else
                                         PMMARKDOWNDEC = CDec(PMMARKDOWN)
                                     End If
@@ -393,7 +393,7 @@ Public Class SyteRoMarkdownReportForm
                             PMCOSTPRICE = DMFread.Item(PmCostCol)
                             If PMCOSTPRICE.Contains(".") Then
 
-                                PMCOSTPRICEDEC = Replace(PMCOSTPRICE, ".", ",")
+                                PMCOSTPRICEDEC = Replace(PMCOSTPRICE, ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                             Else
                                 PMCOSTPRICEDEC = CDec(PMCOSTPRICE)
                             End If
@@ -411,7 +411,7 @@ Public Class SyteRoMarkdownReportForm
                             PMSELLPRICE = DMFread.Item(PmSellCol)
                             If PMSELLPRICE.Contains(".") Then
 
-                                PMSELLPRICEDEC = Replace(PMSELLPRICE, ".", ",")
+                                PMSELLPRICEDEC = Replace(PMSELLPRICE, ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                                 If PMSELLPRICE.Contains(" ") Then
                                     PMSELLPRICEDEC = Replace(PMSELLPRICE, " ", "")
                                 End If
@@ -450,7 +450,7 @@ Public Class SyteRoMarkdownReportForm
                             PMYTD = DMFread.Item(PMYTDCol)
                             If PMYTD.Contains(".") Then
 
-                                PMYTDDEC = Replace(PMYTD, ".", ",")
+                                PMYTDDEC = Replace(PMYTD, ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                             Else
                                 PMYTDDEC = CDec(PMYTD)
                             End If
@@ -481,7 +481,7 @@ Public Class SyteRoMarkdownReportForm
                             PmYtdvalue = DMFread.Item(PMYTDVALUECol)
                             If PmYtdvalue.Contains(".") Then
 
-                                PmYtdvalueDEC = Replace(PmYtdvalue, ".", ",")
+                                PmYtdvalueDEC = Replace(PmYtdvalue, ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                             Else
                                 PmYtdvalueDEC = CDec(PmYtdvalue)
                             End If
@@ -1316,9 +1316,11 @@ Public Class SyteRoMarkdownReportForm
                     ItemLosewh.Open()
                     sqlc.Open()
                     Dim PMLOSECODE As String
+                    Dim PrevLoseCode As String = ""
+                    Dim LoseQty As String = "0"
                     ItemLose.Connection = sqlc
                     ItemLose.CommandText = "SELECT MAX(TT_NAME) As TT_NAME, MAX(TH_TRANSACTION_DATE) As TH_TRANSACTION_DATE, MAX(TH_TRANSACTION_TIME) As TH_TRANSACTION_TIME, MAX(TH_TRANSACTION_TOTAL * -TH_SIGN) As TH_TRANSACTION_TOTAL, MAX(ST_ID) As ST_ID, MAX(ST_NAME) As ST_NAME, (TD_PRODUCTCODE) AS TD_PRODUCTCODE, MAX(TD_DESCRIPTION || ' ' || TD_COLOUR_PACK_SERIAL) AS TD_DESCRIPTION, SUM(TD_QTY * TD_SIGN) As TD_QTY, SUM(TD_LINE_VALUE * TD_SIGN) As TD_LINE_VALUE, MAX(C1.CT_NAME || ' (' || TD_CATEGORY_ID1 || ')') AS C1_CT_NAME_C1_CT_CODE, MAX(C2.CT_NAME || ' (' || TD_CATEGORY_ID2 || ')') AS C2_CT_NAME_C2_CT_CODE, MAX(C3.CT_NAME || ' (' || TD_CATEGORY_ID3 || ')') AS C3_CT_NAME_C3_CT_CODE, MAX(C4.CT_NAME || ' (' || TD_CATEGORY_ID4 || ')') AS C4_CT_NAME_C4_CT_CODE, MAX(TD_CATEGORY_ID1) As C1_CAT_CODE, MAX(TD_CATEGORY_ID2) As C2_CAT_CODE, MAX(TD_CATEGORY_ID3) As C3_CAT_CODE, MAX(TD_CATEGORY_ID4) As C4_CAT_CODE FROM INVENTORY_JOURNAL_DETAIL d Join INVENTORY_JOURNAL_HEADER On (TH_TYPE=TD_TYPE And TH_STORE_ID=TD_STORE_ID And TH_ID=TD_DOCUMENT_ID) Left OUTER JOIN JOURNAL_REASONS On (JR_ID=TD_REASON_ID And JR_TYPE=0) Join TRANSACTION_TYPES On (TT_ID=TH_TYPE) Left OUTER JOIN STORES On (ST_ID=TH_STORE_ID) Left OUTER JOIN CATEGORY As C1 On (C1.CT_CODE=TD_CATEGORY_ID1 And C1.CT_TYPE='0') Left OUTER JOIN CATEGORY AS C2 ON (C2.CT_CODE=TD_CATEGORY_ID2 And C2.CT_TYPE='1') Left OUTER JOIN CATEGORY AS C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 And C3.CT_TYPE='2') Left OUTER JOIN CATEGORY AS C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 And C4.CT_TYPE='3') WHERE TH_TYPE In (6, 7) " _
-        & " And TD_CATEGORY_ID1 IN (" + Cateforie + ") AND TD_CATEGORY_ID4 IN (" + DBInd + ") AND ST_ID IN (" + DBTrader + "," + INDMIXItem + "," + INDORGItem + ") AND TH_TRANSACTION_DATE > '" + Datefromstr + "' OR (TH_TRANSACTION_DATE = '" + Datefromstr + "' AND TH_TRANSACTION_TIME >= '" + TimeFromStr + "') AND TH_TRANSACTION_DATE < '" + DateToStr + "' OR (TH_TRANSACTION_DATE = '" + DateToStr + "' AND TH_TRANSACTION_TIME <= '" + TimeToStr + "') Group BY TD_TYPE, TD_STORE_ID, TD_DOCUMENT_ID, TD_PRODUCTCODE, TD_SUB_TYPE1, TD_SUB_TYPE2 ORDER BY MAX(TD_PRODUCTCODE), MAX((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR WHERE PXC_PRODUCTCODE= D.TD_PRODUCTCODE And PXC_COLOURCODE = D.TD_SUB_TYPE1)), MAX((SELECT (PXS_SORT) FROM PRODUCT_SIZE WHERE PXS_PRODUCTCODE= D.TD_PRODUCTCODE And PXS_SIZECODE = D.TD_SUB_TYPE2)) "
+        & " And TD_CATEGORY_ID1 IN (" + Cateforie + ") AND TD_CATEGORY_ID4 IN (" + DBInd + ") AND ST_ID IN (" + DBTrader + "," + INDMIXItem + "," + INDORGItem + ") AND (TH_TRANSACTION_DATE > '" + Datefromstr + "' OR (TH_TRANSACTION_DATE = '" + Datefromstr + "' AND TH_TRANSACTION_TIME >= '" + TimeFromStr + "')) AND (TH_TRANSACTION_DATE < '" + DateToStr + "' OR (TH_TRANSACTION_DATE = '" + DateToStr + "' AND TH_TRANSACTION_TIME <= '" + TimeToStr + "')) Group BY TD_TYPE, TD_STORE_ID, TD_DOCUMENT_ID, TD_PRODUCTCODE, TD_SUB_TYPE1, TD_SUB_TYPE2 ORDER BY MAX(TD_PRODUCTCODE), MAX((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR WHERE PXC_PRODUCTCODE= D.TD_PRODUCTCODE And PXC_COLOURCODE = D.TD_SUB_TYPE1)), MAX((SELECT (PXS_SORT) FROM PRODUCT_SIZE WHERE PXS_PRODUCTCODE= D.TD_PRODUCTCODE And PXS_SIZECODE = D.TD_SUB_TYPE2)) "
 
                     Dim Lds As FbDataReader = ItemLose.ExecuteReader
                     Dim itemcount As Integer = 0
@@ -1335,28 +1337,28 @@ Public Class SyteRoMarkdownReportForm
                         Else
                             PMLOSECODE = Lds.Item(PrColum)
                         End If
+                        If PMLOSECODE <> PrevLoseCode Then
+                            scanlossesneg = "0"
+                            scanlossespos = "0"
+                            PrevLoseCode = PMLOSECODE
+                        End If
                         Dim XQtyCol As Integer = Lds.GetOrdinal("TD_QTY")
                         If Lds.IsDBNull(XQtyCol) Then
                             PMLOSE = "0"
                         Else
                             PMLOSE = Lds.Item(XQtyCol)
 
-                            If PMLOSE < "0" Then
-                                scanlossesneg = PMLOSE
-                            ElseIf PMLOSE > "0" Then
-                                scanlossespos = PMLOSE
-
-                            ElseIf PMLOSE = "0" Then
-                                scanlossesneg = "0"
-                                scanlossespos = "0"
+                            If CDbl(PMLOSE) < 0 Then
+                                scanlossesneg = CStr(CDbl(scanlossesneg) + CDbl(PMLOSE))
+                            ElseIf CDbl(PMLOSE) > 0 Then
+                                scanlossespos = CStr(CDbl(scanlossespos) + CDbl(PMLOSE))
                             End If
+                        End If
 
-                            If scanlossespos > "0" And scanlossesneg < "0" Then
-                                scanlossesneg = scanlossespos - scanlossesneg
-                            Else
-                                scanlossesneg = "0"
-
-                            End If
+                        If CDbl(scanlossespos) > 0 And CDbl(scanlossesneg) < 0 Then
+                            LoseQty = CStr(CDbl(scanlossespos) - CDbl(scanlossesneg))
+                        Else
+                            LoseQty = "0"
                         End If
                         Try
 
@@ -1364,7 +1366,7 @@ Public Class SyteRoMarkdownReportForm
                             ItemLosewhcommand.CommandText = "update RPT_MARKDOWN Set TD_QTY_L=@QTY" _
                                                             & " WHERE PM_PRODUCTCODE =@CODE"
                             ItemLosewhcommand.Parameters.Clear()
-                            ItemLosewhcommand.Parameters.AddWithValue("@QTY", scanlossesneg)
+                            ItemLosewhcommand.Parameters.AddWithValue("@QTY", LoseQty)
                             ItemLosewhcommand.Parameters.AddWithValue("@CODE", PMLOSECODE)
 
 
@@ -1467,8 +1469,14 @@ Public Class SyteRoMarkdownReportForm
 
                         End If
 
-                        Dim CaSumDiff As Double = CDbl(PMYTD) - CDbl(PmYtdvalue)
-                        CaSumDiff = (CaSumDiff / CDbl(PMYTD))
+                        Dim SalesYtd As Double = Double.Parse(PMYTD, System.Globalization.NumberStyles.Currency, New System.Globalization.CultureInfo("en-za"))
+                        Dim CostYtd As Double = Double.Parse(PmYtdvalue, System.Globalization.NumberStyles.Currency, New System.Globalization.CultureInfo("en-za"))
+                        Dim CaSumDiff As Double = SalesYtd - CostYtd
+                        If SalesYtd <> 0 Then
+                            CaSumDiff = (CaSumDiff / SalesYtd)
+                        Else
+                            CaSumDiff = 0
+                        End If
 
                         If IsDBNull(CaSumDiff) Or IsNothing(CaSumDiff) Then
                             CaSumDiff = 0
@@ -1553,6 +1561,7 @@ Public Class SyteRoMarkdownReportForm
 
             Dim errs() As DataRow = DSSyteRo.RPT_MARKDOWN.GetErrors()
             Debug.WriteLine("YourDataTable Errors:" & errs.Length)
+            If errs.Length = 0 Then MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             For i As Integer = 0 To errs.Length - 1
                 Dim cols() As DataColumn = errs(i).GetColumnsInError()
                 For Each col As DataColumn In cols
