@@ -386,6 +386,7 @@ Public Class SyteRoMarkdownSupReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
+                    Exit Sub
                 End Try
 
             End While
@@ -429,6 +430,7 @@ Public Class SyteRoMarkdownSupReportForm
                     linkEnterprise08a.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             readerEnterprise08ht.Close()
@@ -471,6 +473,7 @@ Public Class SyteRoMarkdownSupReportForm
                     linkEnterprise08c.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             readerEnterprise08SOH.Close()
@@ -513,6 +516,7 @@ Public Class SyteRoMarkdownSupReportForm
                     linkEnterprise08e.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             readerEnterprise08OW.Close()
@@ -555,6 +559,7 @@ Public Class SyteRoMarkdownSupReportForm
                     linkEnterprise08f.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             readerEnterprise08AS.Close()
@@ -604,6 +609,7 @@ Public Class SyteRoMarkdownSupReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
+                    Exit Sub
                 End Try
             End While
             readerEnterprise08.Close()
