@@ -117,9 +117,8 @@ Public Class SyteRoOptionsForm
             ' gives "srv\share\db".
             myString = Replace(txtCreativityDBServerName.Text, "\\", "")
             ' Keeps the text up to the first remaining backslash, so "srv\share\db" becomes "srv".
-            ' The selection must lie below the host (contain a further "\"), because InStr returns
-            ' 0 otherwise and Left is then given -1.
-            myString = Strings.Left(myString, InStr(myString, "\") - 1)
+            ' A bare host with no further "\" is kept whole.
+            myString = Strings.Left(myString, InStr(myString & "\", "\") - 1)
             ' Puts the UNC prefix back, giving "\\srv". Only the host part is stored as the server
             ' name.
             myString = "\\" + myString
@@ -141,7 +140,7 @@ Public Class SyteRoOptionsForm
         If txtDmfDBServerName.Text <> "" Then
             ' Same host extraction as the Creativity handler: "\\srv\share\db" becomes "\\srv".
             myString = Replace(txtDmfDBServerName.Text, "\\", "")
-            myString = Strings.Left(myString, InStr(myString, "\") - 1)
+            myString = Strings.Left(myString, InStr(myString & "\", "\") - 1)
             myString = "\\" + myString
             txtDmfDBServerName.Text = myString
             My.Settings("DmfDBServerName") = txtDmfDBServerName.Text
@@ -160,7 +159,7 @@ Public Class SyteRoOptionsForm
         If txtArtDBServerName.Text <> "" Then
             ' Same host extraction as the Creativity handler.
             myString = Replace(txtArtDBServerName.Text, "\\", "")
-            myString = Strings.Left(myString, InStr(myString, "\") - 1)
+            myString = Strings.Left(myString, InStr(myString & "\", "\") - 1)
             myString = "\\" + myString
             txtArtDBServerName.Text = myString
             My.Settings("ArtDBServerName") = txtArtDBServerName.Text
@@ -179,7 +178,7 @@ Public Class SyteRoOptionsForm
         If txtIhkDBServerName.Text <> "" Then
             ' Same host extraction as the Creativity handler.
             myString = Replace(txtIhkDBServerName.Text, "\\", "")
-            myString = Strings.Left(myString, InStr(myString, "\") - 1)
+            myString = Strings.Left(myString, InStr(myString & "\", "\") - 1)
             myString = "\\" + myString
             txtIhkDBServerName.Text = myString
             My.Settings("IhkDBServerName") = txtIhkDBServerName.Text
@@ -198,7 +197,7 @@ Public Class SyteRoOptionsForm
         If txtAgtDBServerName.Text <> "" Then
             ' Same host extraction as the Creativity handler.
             myString = Replace(txtAgtDBServerName.Text, "\\", "")
-            myString = Strings.Left(myString, InStr(myString, "\") - 1)
+            myString = Strings.Left(myString, InStr(myString & "\", "\") - 1)
             myString = "\\" + myString
             txtAgtDBServerName.Text = myString
             My.Settings("AgtDBServerName") = txtAgtDBServerName.Text
@@ -219,7 +218,7 @@ Public Class SyteRoOptionsForm
         ' A path is only accepted once a server name exists, because the two are stored as
         ' separate parts of one location.
         If txtCreativityDBServerName.Text <> "" Then
-            If txtCreativityDBServerPath.Text <> "" Then
+            If txtCreativityDBServerPath.Text <> "" AndAlso InStr(Replace(txtCreativityDBServerPath.Text, "\\", ""), "\") > 0 Then
                 ' Strips the UNC prefix, so "\\srv\Firebird\Firebird_1_5" becomes
                 ' "srv\Firebird\Firebird_1_5".
                 myString = Replace(txtCreativityDBServerPath.Text, "\\", "")
@@ -248,7 +247,7 @@ Public Class SyteRoOptionsForm
         txtDmfDBServerPath.Text = GetNetworkFolders(myFolderBrowser)
 
         If txtDmfDBServerName.Text <> "" Then
-            If txtDmfDBServerPath.Text <> "" Then
+            If txtDmfDBServerPath.Text <> "" AndAlso InStr(Replace(txtDmfDBServerPath.Text, "\\", ""), "\") > 0 Then
                 ' Same path extraction as the Creativity handler: "\\srv\a\b" becomes "\a\b".
                 myString = Replace(txtDmfDBServerPath.Text, "\\", "")
                 myString = Mid(myString, InStr(myString, "\"))
@@ -273,7 +272,7 @@ Public Class SyteRoOptionsForm
         txtArtDBServerPath.Text = GetNetworkFolders(myFolderBrowser)
 
         If txtArtDBServerName.Text <> "" Then
-            If txtArtDBServerPath.Text <> "" Then
+            If txtArtDBServerPath.Text <> "" AndAlso InStr(Replace(txtArtDBServerPath.Text, "\\", ""), "\") > 0 Then
                 ' Same path extraction as the Creativity handler.
                 myString = Replace(txtArtDBServerPath.Text, "\\", "")
                 myString = Mid(myString, InStr(myString, "\"))
@@ -298,7 +297,7 @@ Public Class SyteRoOptionsForm
         txtIhkDBServerPath.Text = GetNetworkFolders(myFolderBrowser)
 
         If txtIhkDBServerName.Text <> "" Then
-            If txtIhkDBServerPath.Text <> "" Then
+            If txtIhkDBServerPath.Text <> "" AndAlso InStr(Replace(txtIhkDBServerPath.Text, "\\", ""), "\") > 0 Then
                 ' Same path extraction as the Creativity handler.
                 myString = Replace(txtIhkDBServerPath.Text, "\\", "")
                 myString = Mid(myString, InStr(myString, "\"))
@@ -323,7 +322,7 @@ Public Class SyteRoOptionsForm
         txtAgtDBServerPath.Text = GetNetworkFolders(myFolderBrowser)
 
         If txtAgtDBServerName.Text <> "" Then
-            If txtAgtDBServerPath.Text <> "" Then
+            If txtAgtDBServerPath.Text <> "" AndAlso InStr(Replace(txtAgtDBServerPath.Text, "\\", ""), "\") > 0 Then
                 ' Same path extraction as the Creativity handler.
                 myString = Replace(txtAgtDBServerPath.Text, "\\", "")
                 myString = Mid(myString, InStr(myString, "\"))
@@ -353,6 +352,8 @@ Public Class SyteRoOptionsForm
                Or txtCreativityDBServerPath.Text = "" Or My.Settings.CreativityDBServerPath = "NotSet" Or _
                txtDmfDBServerName.Text = "" Or My.Settings.DmfDBServerName = "NotSet" _
                Or txtDmfDBServerPath.Text = "" Or My.Settings.DmfDBServerPath = "NotSet" Or _
+               txtArtDBServerName.Text = "" Or My.Settings.ArtDBServerName = "NotSet" _
+               Or txtArtDBServerPath.Text = "" Or My.Settings.ArtDBServerPath = "NotSet" Or _
                txtIhkDBServerName.Text = "" Or My.Settings.IhkDBServerName = "NotSet" _
                Or txtIhkDBServerPath.Text = "" Or My.Settings.IhkDBServerPath = "NotSet" Or _
                txtAgtDBServerName.Text = "" Or My.Settings.AgtDBServerName = "NotSet" Or _
