@@ -51,7 +51,8 @@ Public Class SyteRoSalesByItemReportForm
         ' parameters.
         Dim TraStoreID As String = SyteRoSelectionForm.TraStoreID
         ' The selection form's dates are turned into text with the current culture. The same text
-        ' is used for the report parameters and inside the SQL date literals below.
+        ' is used for the report parameters and, rewritten as year-month-day, inside the SQL date
+        ' literals below.
         Dim TraDateFrom As String = SyteRoSelectionForm.DateFrom
         Dim TraDateTo As String = SyteRoSelectionForm.DateTo
         Dim TraTimeFrom As String = SyteRoSelectionForm.TimeFrom
@@ -285,7 +286,7 @@ Public Class SyteRoSalesByItemReportForm
                 "LEFT OUTER JOIN PRODUCT_USER_FIELDS U1 ON (U1.UF_ID=PM_USERFIELD1 And U1.UF_TYPE=0) " &
                 "LEFT OUTER JOIN PRODUCT_USER_FIELDS U2 ON (U2.UF_ID=PM_USERFIELD2 And U2.UF_TYPE=1) " &
                 "LEFT OUTER JOIN PRODUCT_STATUS ON (PS_ID=PM_STATUS_ID) " &
-                "WHERE TH_TRANSACTION_DATE > '1900-01-01' AND TH_STORE_ID IN (" & StoreIdList(DBTraCmd, TraStoreID) & ")  AND TH_TYPE IN (0, 1, 2, 3, 34, 35)  AND (TH_TRANSACTION_DATE > '" & SqlText(TraDateFrom) & "' OR (TH_TRANSACTION_DATE = '" & SqlText(TraDateFrom) & "' AND TH_TRANSACTION_TIME >= '" & SqlText(TraTimeFrom) & "')) AND (TH_TRANSACTION_DATE < '" & SqlText(TraDateTo) & "' OR (TH_TRANSACTION_DATE = '" & SqlText(TraDateTo) & "' AND TH_TRANSACTION_TIME <= '" & SqlText(TraTimeTo) & "')) ORDER BY (TD_PRODUCTCODE), ((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR WHERE PXC_PRODUCTCODE= D.TD_PRODUCTCODE And PXC_COLOURCODE = D.TD_SUB_TYPE1)), ((SELECT (PXS_SORT) FROM PRODUCT_SIZE WHERE PXS_PRODUCTCODE= D.TD_PRODUCTCODE And PXS_SIZECODE = D.TD_SUB_TYPE2))"
+                "WHERE TH_TRANSACTION_DATE > '1900-01-01' AND TH_STORE_ID IN (" & StoreIdList(DBTraCmd, TraStoreID) & ")  AND TH_TYPE IN (0, 1, 2, 3, 34, 35)  AND (TH_TRANSACTION_DATE > '" & Format(CDate(TraDateFrom), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(TraDateFrom), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & SqlText(TraTimeFrom) & "')) AND (TH_TRANSACTION_DATE < '" & Format(CDate(TraDateTo), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(TraDateTo), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & SqlText(TraTimeTo) & "')) ORDER BY (TD_PRODUCTCODE), ((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR WHERE PXC_PRODUCTCODE= D.TD_PRODUCTCODE And PXC_COLOURCODE = D.TD_SUB_TYPE1)), ((SELECT (PXS_SORT) FROM PRODUCT_SIZE WHERE PXS_PRODUCTCODE= D.TD_PRODUCTCODE And PXS_SIZECODE = D.TD_SUB_TYPE2))"
 
             DBRepCmd.CommandText = "Select Max(TT_NAME),Max(TH_TYPE),Max(TH_TRANSACTION_DATE),Max(TH_TRANSACTION_MONTH),Max(RG_NAME),Max(ST_NAME_ST_ID),Max(ST_ID),Max(ST_NAME),Max(DC_NAME_DC_ID),Max(DC_ID),Max(DC_NAME),Max(WK_NAME_WK_STORE_ID_WK_ID),Max(WK_NAME),Max(US_NAME_US_STORE_ID_US_ID),Max(US_NAME),Max(SR_NAME_SR_STORE_ID_SR_ID),Max(SR_NAME),Max(LC_NAME_LC_ID),Max(LC_NAME),Max(PM_ITEMTYPE),Max(PK_QTY),Max(C1_CT_NAME_C1_CT_CODE),Max(C2_CT_NAME_C2_CT_CODE),Max(C3_CT_NAME_C3_CT_CODE),Max(C4_CT_NAME_C4_CT_CODE),Max(C1_CAT_CODE),Max(C2_CAT_CODE),Max(C3_CAT_CODE),Max(C4_CAT_CODE),(TD_PRODUCTCODE),Max(TD_DESCRIPTION),Max(TD_PRODUCTCODE_TD_DESCRIPTION),Max(TD_LINE_QTY),Max(TD_LINE_VALUE),Max(TD_DISCOUNT_AMOUNT),Max(TD_LINE_TAX),Max(TD_LINE_VALUE_EXCLUSIVE),Max(TD_COST_VALUE),Max(TR_COST),Max(TD_LOCATION_ID),Max(TD_SUB_TYPE1),Max(TD_SUB_TYPE2),Max(TD_GROSS_PROFIT),Max(PB_NAME),Max(PB_NAME_PB_ID),Max(U1_UF_ID),Max(U1_UF_NAME),Max(U2_UF_ID),Max(U2_UF_NAME),Max(PS_ID),Max(PS_NAME)" &
                 "FROM RPT_SALESBYITEM " &
@@ -610,6 +611,7 @@ Public Class SyteRoSalesByItemReportForm
                 End If
 
                 Dim TD_LINE_QTY_ndx As Integer = bsrDB.GetOrdinal("TD_LINE_QTY")
+                TD_LINE_QTY_FORMAT = "0.00"
                 If bsrDB.IsDBNull(TD_LINE_QTY_ndx) Then
                     ' The integer literal is widened to Double.
                     TD_LINE_QTY = 0I
@@ -627,6 +629,7 @@ Public Class SyteRoSalesByItemReportForm
                 End If
 
                 Dim TD_LINE_VALUE_ndx As Integer = bsrDB.GetOrdinal("TD_LINE_VALUE")
+                TD_LINE_VALUE_FORMAT = "0.00"
                 If bsrDB.IsDBNull(TD_LINE_VALUE_ndx) Then
                     TD_LINE_VALUE = 0I
                 ElseIf CStr(bsrDB.Item(TD_LINE_VALUE_ndx)) = "" Then
@@ -643,6 +646,7 @@ Public Class SyteRoSalesByItemReportForm
                 End If
 
                 Dim TD_DISCOUNT_AMOUNT_ndx As Integer = bsrDB.GetOrdinal("TD_DISCOUNT_AMOUNT")
+                TD_DISCOUNT_AMOUNT_FORMAT = "0.00"
                 If bsrDB.IsDBNull(TD_DISCOUNT_AMOUNT_ndx) Then
                     TD_DISCOUNT_AMOUNT = 0I
                 ElseIf CStr(bsrDB.Item(TD_DISCOUNT_AMOUNT_ndx)) = "" Then
@@ -659,6 +663,7 @@ Public Class SyteRoSalesByItemReportForm
                 End If
 
                 Dim TD_LINE_TAX_ndx As Integer = bsrDB.GetOrdinal("TD_LINE_TAX")
+                TD_LINE_TAX_FORMAT = "0.00"
                 If bsrDB.IsDBNull(TD_LINE_TAX_ndx) Then
                     TD_LINE_TAX = 0I
                 ElseIf CStr(bsrDB.Item(TD_LINE_TAX_ndx)) = "" Then
@@ -675,6 +680,7 @@ Public Class SyteRoSalesByItemReportForm
                 End If
 
                 Dim TD_LINE_VALUE_EXCLUSIVE_ndx As Integer = bsrDB.GetOrdinal("TD_LINE_VALUE_EXCLUSIVE")
+                TD_LINE_VALUE_EXCLUSIVE_FORMAT = "0.00"
                 If bsrDB.IsDBNull(TD_LINE_VALUE_EXCLUSIVE_ndx) Then
                     TD_LINE_VALUE_EXCLUSIVE = 0I
                 ElseIf CStr(bsrDB.Item(TD_LINE_VALUE_EXCLUSIVE_ndx)) = "" Then
@@ -691,6 +697,7 @@ Public Class SyteRoSalesByItemReportForm
                 End If
 
                 Dim TD_COST_VALUE_ndx As Integer = bsrDB.GetOrdinal("TD_COST_VALUE")
+                TD_COST_VALUE_FORMAT = "0.00"
                 If bsrDB.IsDBNull(TD_COST_VALUE_ndx) Then
                     TD_COST_VALUE = 0I
                 ElseIf CStr(bsrDB.Item(TD_COST_VALUE_ndx)) = "" Then
@@ -707,9 +714,10 @@ Public Class SyteRoSalesByItemReportForm
                 End If
 
                 ' TR_COST comes from the product's PM_USERFIELD2 text. Null, empty or non-numeric
-                ' text becomes "0". The point is turned into a comma before the IsNumeric check,
-                ' and that check uses the current culture.
+                ' text becomes "0". The point is turned into the current culture's decimal mark
+                ' before the IsNumeric check, and that check uses the current culture.
                 Dim TR_COST_ndx As Integer = bsrDB.GetOrdinal("TR_COST")
+                TR_COST_FORMAT = "0"
                 If bsrDB.IsDBNull(TR_COST_ndx) Then
                     TR_COST = "0"
                 ElseIf CStr(bsrDB.Item(TR_COST_ndx)) = "" Then
@@ -718,7 +726,7 @@ Public Class SyteRoSalesByItemReportForm
                     TR_COST = bsrDB.Item(TR_COST_ndx)
                     ' Format the numeric value into monetary value.
                     If TR_COST.Contains(".") Then
-                        TR_COST = Replace(TR_COST, ".", ",")
+                        TR_COST = Replace(TR_COST, ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     End If
                     If TR_COST.Contains(" ") Then
                         TR_COST = Replace(TR_COST, " ", "")
@@ -726,7 +734,7 @@ Public Class SyteRoSalesByItemReportForm
                     ' Check if the string is numeric.
                     If IsNumeric(TR_COST) Then
                         ' Use Format function to format the amount.
-                        TR_COST_FORMAT = Format("###0.00", TR_COST)
+                        TR_COST_FORMAT = Format(CDbl(TR_COST), "###0.00")
                     Else
                         TR_COST = "0"
                         TR_COST_FORMAT = TR_COST
@@ -755,7 +763,7 @@ Public Class SyteRoSalesByItemReportForm
                 ' Check if the string is numeric.
                 If IsNumeric(TR_COST_VALUE_FORMAT) Then
                     ' Use Format function to format the amount.
-                    TR_COST_VALUE_FORMAT = Format("###0.00", TR_COST_VALUE_FORMAT)
+                    TR_COST_VALUE_FORMAT = Format(TR_COST_VALUE, "###0.00")
                 Else
                     ' A product cost that is still not numeric at this point is stored as "0".
                     TR_COST_VALUE_FORMAT = "0"
@@ -793,6 +801,7 @@ Public Class SyteRoSalesByItemReportForm
                 End If
 
                 Dim TD_GROSS_PROFIT_ndx As Integer = bsrDB.GetOrdinal("TD_GROSS_PROFIT")
+                TD_GROSS_PROFIT_FORMAT = "0.00"
                 If bsrDB.IsDBNull(TD_GROSS_PROFIT_ndx) Then
                     TD_GROSS_PROFIT = 0I
                 ElseIf CStr(bsrDB.Item(TD_GROSS_PROFIT_ndx)) = "" Then
