@@ -120,19 +120,16 @@ Public Class SyteRoSalesBySupplierReportForm
         Dim RecLastSold As Date
         Dim RecLastSell As String = "none"
         Dim RecToday As Date
-        Dim RecYearStr As String
         Dim RecYear As Integer
         Dim RecDays As Long
 
         If Month(Date.Now) = 1 Or Month(Date.Now) = 2 Then
             RecYear = Year(Date.Now.Date) - 1
-            RecYearStr = ("3/1/" & RecYear) & ""
-            RecToday = [RecYearStr]
+            RecToday = New Date(RecYear, 3, 1)
             RecDays = DateDiff(DateInterval.Day, RecToday, Date.Now)
         Else
             RecYear = Year(Date.Now.Date)
-            RecYearStr = ("3/1/" & RecYear) & ""
-            RecToday = [RecYearStr]
+            RecToday = New Date(RecYear, 3, 1)
             RecDays = DateDiff(DateInterval.Day, RecToday, Date.Now)
         End If
 
@@ -491,7 +488,7 @@ Public Class SyteRoSalesBySupplierReportForm
                 Else
                     If Regex.IsMatch(MyReader99.GetString(8), "^[0-9.,]+$") Then
                         If MyReader99.GetString(8).Contains(".") Then
-                            RecTruv = CDec(Replace(MyReader99.GetString(8), ".", ","))
+                            RecTruv = Double.Parse(MyReader99.GetString(8), System.Globalization.CultureInfo.InvariantCulture)
                         Else
                             RecTruv = CDec(MyReader99.GetString(8))
                         End If
@@ -605,7 +602,7 @@ Public Class SyteRoSalesBySupplierReportForm
                     TempST = 0
                 End If
 
-                If Double.IsNaN(TempST) Then
+                If Double.IsNaN(TempST) Or Double.IsInfinity(TempST) Then
                     TempST = 0
                 End If
                 RecSellThru = CStr(TempST)
@@ -964,6 +961,8 @@ Public Class SyteRoSalesBySupplierReportForm
             MyCon2301.Dispose()
             MyCon2002.Close()
             MyCon2002.Dispose()
+            MyCon2003.Close()
+            MyCon2003.Dispose()
             SyteRoMainForm.PrgMain.Maximum = 100
             SyteRoMainForm.PrgMain.Value = 0
             SyteRoMainForm.lblStatus.Text = "Ready."
