@@ -247,6 +247,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     reader.Close()
@@ -282,7 +283,7 @@ Public Class SyteRoSalesComparisonReportForm
                                         " AND TD_CATEGORY_ID1 IN (" & TYDepartment & ")" & _
                                         " AND TD_CATEGORY_ID4 IN (" & TYSeason & ")" & _
                                         " GROUP BY ST_NAME, ST_ID ORDER BY 8"
-                    PrgMainX = SyteRoMainForm.PrgMain.Value
+                    PrgMainX = SyteRoMainForm.PrgMain.Maximum
                     SyteRoMainForm.PrgMain.Value = 0
                     reader = command.ExecuteReader()
                     SyteRoMainForm.lblStatus.Text = "Loading sales comparison data"
@@ -316,7 +317,7 @@ Public Class SyteRoSalesComparisonReportForm
 
                         Dim ColTD_LINE_VALUE_EXCLUSIVEN = reader.GetOrdinal("TD_LINE_VALUE_EXCLUSIVE")
                         If reader.IsDBNull(ColTD_LINE_VALUE_EXCLUSIVEN) Then
-                            ColTD_LINE_VALUE_EXCLUSIVEX = FormatCurrency(0, 0, TriState.True, TriState.False, TriState.True)
+                            ColTD_LINE_VALUE_EXCLUSIVEX = "0"
                         Else
                             ColTD_LINE_VALUE_EXCLUSIVEX = reader.Item(ColTD_LINE_VALUE_EXCLUSIVEN)
                         End If
@@ -334,7 +335,7 @@ Public Class SyteRoSalesComparisonReportForm
                         End If
                         ColTD_GROSS_PROFITX = FormatCurrency(ColTD_GROSS_PROFITX, 0, TriState.True, TriState.False, TriState.True)
                         ' Gross profit / line value
-                        If ColTD_LINE_VALUE_EXCLUSIVEX = "0" Then
+                        If CDec(ColTD_LINE_VALUE_EXCLUSIVEX) = 0 Then
                             TEMPCONVER3 = CDec(0)
                         Else
                             TEMPCONVER3 = CDec(ColTD_GROSS_PROFITX) / CDec(ColTD_LINE_VALUE_EXCLUSIVEX)
@@ -381,6 +382,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     FbConnection.ClearPool(conn2)
@@ -417,7 +419,7 @@ Public Class SyteRoSalesComparisonReportForm
 
                     SyteRoMainForm.lblStatus.Text = "Counting sales comparison last year rows."
                     Application.DoEvents()
-                    PrgMainX = SyteRoMainForm.PrgMain.Value
+                    PrgMainX = SyteRoMainForm.PrgMain.Maximum
                     SyteRoMainForm.PrgMain.Value = 0
                     reader = command.ExecuteReader()
                     SyteRoMainForm.lblStatus.Text = "Loading sales comparison last year data"
@@ -519,6 +521,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     FbConnection.ClearPool(conn2)
@@ -547,7 +550,7 @@ Public Class SyteRoSalesComparisonReportForm
                         " GROUP BY ST_NAME, ST_ID ORDER BY 6"
                     SyteRoMainForm.lblStatus.Text = "Counting sales comparison SOH."
                     Application.DoEvents()
-                    PrgMainX = SyteRoMainForm.PrgMain.Value
+                    PrgMainX = SyteRoMainForm.PrgMain.Maximum
                     SyteRoMainForm.PrgMain.Value = 0
                     reader = command.ExecuteReader()
                     SyteRoMainForm.lblStatus.Text = "Loading sales comparison SOH."
@@ -639,6 +642,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     FbConnection.ClearPool(conn2)
@@ -706,6 +710,8 @@ Public Class SyteRoSalesComparisonReportForm
                         ColTD_LINE_QTY_TOTP = ColTD_LINE_QTY_TOTP + CDec(reader.GetString(9)) 'retrieve column from select statement
                         ColTD_LINE_VALUE_EXCLUSIVE_TOTP = ColTD_LINE_VALUE_EXCLUSIVE_TOTP + CDec(reader.GetString(11)) 'retrieve column from select statement
                         ColTD_GROSS_PROFIT_TOTP = ColTD_GROSS_PROFIT_TOTP + CDec(reader.GetString(13)) 'retrieve column from select statement
+                        ColTD_GROSS_PROFIT_PERCENT_TOTP = ColTD_GROSS_PROFIT_PERCENT_TOTP + CDec(Replace(reader.GetString(15), "%", ""))
+                        ColTD_GROSS_PROFIT_PERCENT_TOT = ColTD_GROSS_PROFIT_PERCENT_TOT + CDec(Replace(reader.GetString(7), "%", ""))
                     Loop
                     If ColTD_LINE_VALUE_EXCLUSIVE_TOT = 0 Then
                         ColLINETOTAL_PER_TEMP = "0"
@@ -785,13 +791,11 @@ Public Class SyteRoSalesComparisonReportForm
                         If ColTD_GROSS_PROFIT_PERCENTPX.Contains("%") Then
                             ColTD_GROSS_PROFIT_PERCENTPX = Replace(ColTD_GROSS_PROFIT_PERCENTPX, "%", "")
                         End If
-                        ColTD_GROSS_PROFIT_PERCENT_TOTP = ColTD_GROSS_PROFIT_PERCENT_TOTP + CDec(ColTD_GROSS_PROFIT_PERCENTPX)
 
                         ColTD_GROSS_PROFIT_PERCENTX = reader.GetString(7)
                         If ColTD_GROSS_PROFIT_PERCENTX.Contains("%") Then
                             ColTD_GROSS_PROFIT_PERCENTX = Replace(ColTD_GROSS_PROFIT_PERCENTX, "%", "")
                         End If
-                        ColTD_GROSS_PROFIT_PERCENT_TOT = ColTD_GROSS_PROFIT_PERCENT_TOT + CDec(ColTD_GROSS_PROFIT_PERCENTX)
 
                         If ColTD_GROSS_PROFIT_PERCENTPX = "0" Or ColTD_GROSS_PROFIT_PERCENTX = "0" Then
                             ColTD_GROSS_PROFIT_PERCENTT = "0,00"
@@ -814,7 +818,7 @@ Public Class SyteRoSalesComparisonReportForm
                         Else
                             ColTD_GROSS_PROFIT_TOTT = ColTD_GROSS_PROFIT_TOT / ColTD_GROSS_PROFIT_TOTP * 1 - 1
                         End If
-                        ColTD_GROSS_PROFIT_PERCENT_TOTT = ColTD_GROSS_PROFIT_PERCENT_TOTP - ColTD_GROSS_PROFIT_PERCENT_TOT
+                        ColTD_GROSS_PROFIT_PERCENT_TOTT = ColTD_GROSS_PROFIT_PERCENT_TOT - ColTD_GROSS_PROFIT_PERCENT_TOTP
 
                         Dim ColTD_LINE_QTY_TOTT_PER As String = FormatPercent(ColTD_LINE_QTY_TOTT, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                         Dim ColTD_LINE_VALUE_EXCLUSIVE_TOTT_PER As String = FormatPercent(ColTD_LINE_VALUE_EXCLUSIVE_TOTT, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
@@ -891,6 +895,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     FbConnection.ClearPool(conn2)
@@ -925,6 +930,7 @@ Public Class SyteRoSalesComparisonReportForm
             ds = DSSyteRo.RPT_SALESCOMPARISON.GetErrors()
 
             Debug.WriteLine("YourDataTable Errors:" & ds.Length)
+            If ds.Length = 0 Then MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
 
             For i As Integer = 0 To ds.Length - 1
                 Dim ddc As DataColumn() = ds(i).GetColumnsInError()
