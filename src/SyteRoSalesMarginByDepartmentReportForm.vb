@@ -278,6 +278,7 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
+                    Exit Sub
 
                 End Try
 
@@ -346,7 +347,7 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                 If IsDBNull(GP) Then
                     GP = "0"
                 End If
-                If GP >= "1" Then
+                If IsNumeric(GP) Then
                     GP = FormatNumber(GP, 0, False, False, False)
                 Else
                     GP = "0"
@@ -399,6 +400,7 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                     tr1.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
 
                 End Try
 
@@ -460,6 +462,7 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                     tr2.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
 
                 End Try
 
@@ -532,6 +535,7 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                     tr3.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
 
                 End Try
 
@@ -576,7 +580,7 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                 Else
                     SalesVal = dr4.Item(iSalesMTDVal1)
                 End If
-                If SalesVal >= "1" Then
+                If IsNumeric(SalesVal) Then
                     SalesVal = FormatNumber(SalesVal, 0, False, False, False)
                 Else
                     SalesVal = "0"
@@ -606,6 +610,7 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                     tr4.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
 
                 End Try
 
@@ -634,10 +639,10 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                 RPT_TOT_DISC += CDec(IIf(Decimal.TryParse(dr5.GetString(15), Nothing), dr5.GetString(15), "0"))
                 RPT_TOT_LIN += CDec(IIf(Decimal.TryParse(dr5.GetString(17), Nothing), dr5.GetString(17), "0"))
                 RPT_TOT_GP += CDec(IIf(Decimal.TryParse(dr5.GetString(20), Nothing), dr5.GetString(20), "0"))
-                RPT_TOT_LIN_4WK += CDec(dr5.GetString(24))
-                RPT_TOT_LIN_18WK += CDec(dr5.GetString(28))
-                RPT_TOT_UNT_MTD += CDec(dr5.GetString(34))
-                RPT_TOT_LIN_MTD += CDec(dr5.GetString(36))
+                RPT_TOT_LIN_4WK += CDec(If(dr5.IsDBNull(24), "0", dr5.GetString(24)))
+                RPT_TOT_LIN_18WK += CDec(If(dr5.IsDBNull(28), "0", dr5.GetString(28)))
+                RPT_TOT_UNT_MTD += CDec(If(dr5.IsDBNull(34), "0", dr5.GetString(34)))
+                RPT_TOT_LIN_MTD += CDec(If(dr5.IsDBNull(36), "0", dr5.GetString(36)))
 
                 ' CALCULATE PERCENT TOTALS FOR SELL-OFF AND FORWARD COVER
                 If RPT_TOT_SLS + RPT_TOT_LIN_4WK = 0 Then
@@ -930,15 +935,16 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
                     dr5.Close()
                     cm.Dispose()
                     cn.Close()
+                    cn.Dispose()
                     cn = Nothing
                     cm = Nothing
-                    cn.Dispose()
                     tr5.Close()
                     tr5.Dispose()
                     tr5 = Nothing
                     tc5 = Nothing
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
 
                 End Try
 
@@ -956,8 +962,16 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
 
         Finally
 
-            cn.Close()
-            cn.Dispose()
+            If cn IsNot Nothing Then
+                cn.Close()
+                cn.Dispose()
+            End If
+            If tr IsNot Nothing Then tr.Dispose()
+            If tr1 IsNot Nothing Then tr1.Dispose()
+            If tr2 IsNot Nothing Then tr2.Dispose()
+            If tr3 IsNot Nothing Then tr3.Dispose()
+            If tr4 IsNot Nothing Then tr4.Dispose()
+            If tr5 IsNot Nothing Then tr5.Dispose()
 
             cn = Nothing
             cm = Nothing
