@@ -161,6 +161,7 @@ Partial Public Class SyteRoSalesMarginBySeasonByStoreReportForm
             MyCommand.ExecuteNonQuery()
 
         Finally
+            MyCommand.Dispose()
             MyConnection.Close()
             MyConnection.Dispose()
         End Try
