@@ -262,15 +262,15 @@ Partial Public Class SyteRoSalesMarginBySeasonReportForm
         Using CN As New FbConnection(My.Settings.CSReports)
             Dim CMD As New FbCommand
 
-            CN.Open()
-
             'clear temporary report tables
             Try
+                CN.Open()
+
                 CMD.Connection = CN
                 CMD.CommandText = "delete from RPT_SALESMARGINBYSEASON"
 
                 ' A failed delete skips the deletes after it, so the tables can be left partly
-                ' cleared.
+                ' cleared; the next load empties them first.
                 CMD.ExecuteNonQuery()
 
                 CMD.Connection = CN
@@ -282,6 +282,8 @@ Partial Public Class SyteRoSalesMarginBySeasonReportForm
                 CMD.CommandText = "delete from RPT_SALESMARGINBYSEASONPT"
 
                 CMD.ExecuteNonQuery()
+            Catch ex As Exception
+                MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             Finally
                 ' Runs even when a delete throws, so the connection is still released.
                 CN.Close()
