@@ -117,14 +117,14 @@ Public Class SyteRoSalesMarginByStoreReportForm
             Days = DateDiff(DateInterval.Day, Day1, Date.Now())
         End If
 
-        ConReports2.Open()
-        ConTraderStock.Open()
-        ConTrader.Open()
-        ConTrader4WK.Open()
-        ConTrader18WK.Open()
-        ConTrader1YR.Open()
-        ConTraderPurch.Open()
         Try
+            ConReports2.Open()
+            ConTraderStock.Open()
+            ConTrader.Open()
+            ConTrader4WK.Open()
+            ConTrader18WK.Open()
+            ConTrader1YR.Open()
+            ConTraderPurch.Open()
             CmdReports.Connection = ConReports2
             CmdTraderStock.Connection = ConTraderStock
             CmdTrader.Connection = ConTrader
@@ -589,6 +589,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
+                    Exit Sub
                 End Try
 
             End While
@@ -696,6 +697,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTrader.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
 
             End While
@@ -757,6 +759,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTrader4WK.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             Dr4Week.Close()
@@ -825,6 +828,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTrader18WK.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             Dr18Week.Close()
@@ -879,6 +883,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTrader1YR.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             Dr1Year.Close()
@@ -890,16 +895,16 @@ Public Class SyteRoSalesMarginByStoreReportForm
             DrTraderPurch = CmdTraderPurch.ExecuteReader()
             While DrTraderPurch.Read()
                 CountTot = CountTot + 1
-                dPL_QTYONHAND_CONT_TOT = dPL_QTYONHAND_CONT_TOT + CDec(DrTraderPurch.GetString(1))
-                dPM_RETAILVALUE_CONT_TOT = dPM_RETAILVALUE_CONT_TOT + CDec(DrTraderPurch.GetString(4))
-                dPM_COSTVALUE_CONT_TOT = dPM_COSTVALUE_CONT_TOT + CDec(DrTraderPurch.GetString(7))
-                dTD_LINE_QTY_CONT_TOT = dTD_LINE_QTY_CONT_TOT + CDec(DrTraderPurch.GetString(10))
-                dTD_DISCOUNT_AMOUNT_TOT = dTD_DISCOUNT_AMOUNT_TOT + CDec(DrTraderPurch.GetString(15))
-                dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT = dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT + CDec(DrTraderPurch.GetString(17))
-                dTD_GROSS_PROFIT_CONT_TOT = dTD_GROSS_PROFIT_CONT_TOT + CDec(IIf(Decimal.TryParse(DrTraderPurch.GetString(23), 0), DrTraderPurch.GetString(23), "0"))
-                dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT = dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT + CDec(DrTraderPurch.GetString(27))
-                dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT = dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT + CDec(DrTraderPurch.GetString(31))
-                dTD_LINE_QTY_1Y_TOT = dTD_LINE_QTY_1Y_TOT + CDec(DrTraderPurch.GetString(37))
+                dPL_QTYONHAND_CONT_TOT = dPL_QTYONHAND_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 1))
+                dPM_RETAILVALUE_CONT_TOT = dPM_RETAILVALUE_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 4))
+                dPM_COSTVALUE_CONT_TOT = dPM_COSTVALUE_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 7))
+                dTD_LINE_QTY_CONT_TOT = dTD_LINE_QTY_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 10))
+                dTD_DISCOUNT_AMOUNT_TOT = dTD_DISCOUNT_AMOUNT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 15))
+                dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT = dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 17))
+                dTD_GROSS_PROFIT_CONT_TOT = dTD_GROSS_PROFIT_CONT_TOT + CDec(IIf(Decimal.TryParse(ReadStringOrZero(DrTraderPurch, 23), 0), ReadStringOrZero(DrTraderPurch, 23), "0"))
+                dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT = dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT + CDec(ReadStringOrZero(DrTraderPurch, 27))
+                dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT = dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT + CDec(ReadStringOrZero(DrTraderPurch, 31))
+                dTD_LINE_QTY_1Y_TOT = dTD_LINE_QTY_1Y_TOT + CDec(ReadStringOrZero(DrTraderPurch, 37))
                 If dPM_RETAILVALUE_CONT_TOT + dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT = 0 Then
                     dSELL_OFF_4WK_TOT = 0
                 Else
@@ -1047,7 +1052,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     StTD_LINE_VALUE_EXCLUSIVE_18WK = DrTraderPurch.Item(ordTD_LINE_VALUE_EXCLUSIVE_18WK)
                 End If
                 Dim dWEEK_FWD_CVR As Decimal
-                If StTD_LINE_VALUE_EXCLUSIVE_18WK = "0" Then
+                If CDec(StTD_LINE_VALUE_EXCLUSIVE_18WK) = 0 Then
                     dWEEK_FWD_CVR = 0
                 Else
                     dWEEK_FWD_CVR = CDec(StPM_RETAILVALUE) / CDec(StTD_LINE_VALUE_EXCLUSIVE_18WK)
@@ -1142,6 +1147,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTraderPurch.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             DrTraderPurch.Close()
@@ -1173,5 +1179,10 @@ Public Class SyteRoSalesMarginByStoreReportForm
         Me.RPT_SALESMARGINBYSTORETableAdapter.Fill(Me.DSSyteRo.RPT_SALESMARGINBYSTORE)
         Me.SyteRoSalesMarginByStoreReportViewer.RefreshReport()
     End Sub
+
+    Private Function ReadStringOrZero(dr As FbDataReader, i As Integer) As String
+        If dr.IsDBNull(i) Then Return "0"
+        Return dr.GetString(i)
+    End Function
 
 End Class
