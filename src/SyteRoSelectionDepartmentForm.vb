@@ -24,8 +24,8 @@ Public Class SyteRoSelectionDepartmentForm
 
         Dim DATA As String = "none"
 
-        cn.Open()
         Try
+            cn.Open()
             cmd.Connection = cn
             cmdText = "SELECT * FROM DEPARTMENT ORDER BY CT_NAMEDEP"
             cmd.CommandText = cmdText
@@ -67,6 +67,12 @@ Public Class SyteRoSelectionDepartmentForm
         BtnCancel.Focus()
 
     End Sub
+
+    Private Sub SyteRoSelectionDepartmentForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        ' The grid selects its first row again when shown, so the selection is cleared here too.
+        GrdDepartment.ClearSelection()
+    End Sub
+
     Private Sub BtnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
 
         For Each row As DataGridViewRow In GrdDepartment.Rows
