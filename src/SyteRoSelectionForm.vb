@@ -114,7 +114,16 @@ Public Class SyteRoSelectionForm
         ' runs when the form is shown sees this click's values.
         Dim frm As Form = CType(Activator.CreateInstance(t), Form)
 
+        ' "None" or an empty box counts as no supplier chosen. The report is not opened without a
+        ' supplier.
+        If reportName = "Sales By Supplier Report" AndAlso (CbxSupplier.Text = "" Or CbxSupplier.Text = "None") Then
+            MessageBox.Show("Please select a supplier to continue.", "Error",
+            MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+
         Hide()
+        Dim loadFailed As Boolean = False
 
         ' The date pickers use the Short format, so their text carries no time of day. The time
         ' range travels separately in TimeFrom and TimeTo.
@@ -134,6 +143,7 @@ Public Class SyteRoSelectionForm
             Dim mycomstore As FbCommand = New FbCommand()
             Dim myreadstore As FbDataReader
             Dim storename As String = "none"
+            Dim prestore As String = Nothing
             myconstore.Open()
             Try
                 mycomstore.Connection = myconstore
@@ -146,13 +156,13 @@ Public Class SyteRoSelectionForm
                         ' Only a name equal to the one just before it is skipped. Duplicates are
                         ' therefore dropped only when the ORDER BY returns them next to each
                         ' other.
-                        If storename <> PreSeason Then
+                        If storename <> prestore Then
                             ' Stores are joined without quotes as ", A, B". The leading ", " is
                             ' cut off later, so rows North and South give "North, South".
                             storesID += ", " + storename
-                            PreSeason = storename
+                            prestore = storename
                         Else
-                            PreSeason = storename
+                            prestore = storename
                         End If
 
                     Catch ex As Exception
@@ -160,6 +170,7 @@ Public Class SyteRoSelectionForm
                         storename + vbCrLf + ex.ToString(), "Error",
                         MessageBoxButtons.OK, MessageBoxIcon.Error,
                         MessageBoxDefaultButton.Button1)
+                        loadFailed = True
                         myreadstore.Close()
                         myconstore.Close()
                         myconstore.Dispose()
@@ -178,6 +189,7 @@ Public Class SyteRoSelectionForm
                 myconstore.Dispose()
             End Try
             storesID = storesID
+            If storesID Is Nothing Then storesID = ", "
             storesID = storesID.Remove(0, 2)
             TraStoreID = storesID
 
@@ -205,7 +217,7 @@ Public Class SyteRoSelectionForm
                             ' Seasons are joined as quoted items. Rows A and B give ",'A','B'";
                             ' after the ",''" suffix and the cut of the first comma this becomes
                             ' "'A','B',''".
-                            seasonID += ",'" + seasonname + "'"
+                            seasonID += ",'" + seasonname.Replace("'", "''") + "'"
                             PreSeason = seasonname
                         Else
                             PreSeason = seasonname
@@ -215,6 +227,7 @@ Public Class SyteRoSelectionForm
                         seasonname + vbCrLf + ex.ToString(), "Error",
                         MessageBoxButtons.OK, MessageBoxIcon.Error,
                         MessageBoxDefaultButton.Button1)
+                        loadFailed = True
                         myreadseason.Close()
                         myconseason.Close()
                         myconseason.Dispose()
@@ -259,7 +272,7 @@ Public Class SyteRoSelectionForm
 
                         depname = myreadDep.GetString(0)
                         If depname <> PreDepartment Then
-                            departmentID += ",'" + depname + "'"
+                            departmentID += ",'" + depname.Replace("'", "''") + "'"
                             PreDepartment = depname
                         Else
                             PreDepartment = depname
@@ -269,6 +282,7 @@ Public Class SyteRoSelectionForm
                         depname + vbCrLf + ex.ToString(), "Error",
                         MessageBoxButtons.OK, MessageBoxIcon.Error,
                         MessageBoxDefaultButton.Button1)
+                        loadFailed = True
                         myreadDep.Close()
                         myconDep.Close()
                         myconDep.Dispose()
@@ -326,17 +340,12 @@ Public Class SyteRoSelectionForm
         End If
 
         If reportName = "Sales By Supplier Report" Then
-            If CbxSupplier.Text = "" Then
-                CbxSupplier.Text = "None"
-            End If
-            ' "None" counts as no supplier chosen, and an empty box is turned into "None" first.
-            ' The report is not opened without a supplier.
-            If CbxSupplier.Text = "None" Then
-                MessageBox.Show("Please select a supplier to continue.", "Error",
-                MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Exit Sub
-            End If
             TraSupplier = CbxSupplier.Text
+        End If
+
+        If loadFailed Then
+            BtnCancel_Click(sender, e)
+            Exit Sub
         End If
 
         SyteRoMainForm.lblStatus.Text = "Ready."
@@ -415,7 +424,7 @@ Public Class SyteRoSelectionForm
                         ' reader, so the rest of the list is not loaded.
                         storename = myreadstore.GetString(1)
                         storecode = myreadstore.GetInt16(0)
-                        CbxSupplier.Items.Add(storename)
+                        If Not CbxSupplier.Items.Contains(storename) Then CbxSupplier.Items.Add(storename)
                     Catch ex As Exception
                         MessageBox.Show("Errors where detected in this line:" + vbCrLf +
                         storename + vbCrLf + ex.ToString(), "Error",
