@@ -22,9 +22,8 @@ Public Class SyteRoSelectionSeasonForm
         Dim dr As FbDataReader
         Dim Temp As String = "none"
 
-        dbc.Open()
-
         Try
+            dbc.Open()
             With dcm
                 .Connection = dbc
                 .CommandText = "SELECT * FROM SEASON ORDER BY CT_NAME"
@@ -65,6 +64,11 @@ Public Class SyteRoSelectionSeasonForm
         Next
 
         BtnCancel.Focus()
+    End Sub
+
+    Private Sub SyteRoSelectionSeasonForm_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
+        ' The grid selects its first row again when shown, so the selection is cleared here too.
+        GrdSeason.ClearSelection()
     End Sub
     Private Sub BtnSelect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOk.Click
 
