@@ -23,9 +23,8 @@ Public Class SyteRoSelectionStoreForm
         Dim cmd As New FbCommand
         Dim reader As FbDataReader
 
-        conn.Open()
-
         Try
+            conn.Open()
             cmd.Connection = conn
 
             cmd.CommandText = "SELECT * FROM STORES ORDER BY ST_NAME"
@@ -138,6 +137,11 @@ Public Class SyteRoSelectionStoreForm
             End If
         Next
         BtnCancel.Focus()
+    End Sub
+
+    Private Sub SyteRoSelectionStoreForm_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        ' The grid selects its first row again when shown, so the selection is cleared here too.
+        GrdStores.ClearSelection()
     End Sub
 
     Private Sub BtnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
