@@ -9,48 +9,51 @@ Public Class SyteRoUEPriceAndDiscountOverrideReportForm
 
         Dim SQLQuery As String
         ' Open the connection. 
-        Dim connString As String = "character set=WIN1251;data source=localhost;initial catalog=" & My.Settings.CSTrader & ";user id=SYSDBA;password=masterkey;Server Type=1"
+        Dim connString As String = My.Settings.CSTrader
         conn.ConnectionString = connString
         conn.Open()
+        Try
 
-        ' Write the file.
-        SQLQuery = "SELECT PI_PRODUCTCODE, PI_IMAGE FROM PRODUCT_IMAGES"
-        cmd.Connection = conn
-        cmd.CommandText = SQLQuery
-        dr = cmd.ExecuteReader
-        Do While dr.Read
-            Try
-                Dim strImageFile As String = Path.Combine(SyteRoMainForm.strImageDir, dr("PI_PRODUCTCODE").ToString + ".jpg")
-                SyteRoMainForm.lblStatus.Text = strImageFile
-                Application.DoEvents()
-                If File.Exists(strImageFile) Then
-                    SyteRoMainForm.lblStatus.Text = SyteRoMainForm.lblStatus.Text & " File exists"
+            ' Write the file.
+            SQLQuery = "SELECT PI_PRODUCTCODE, PI_IMAGE FROM PRODUCT_IMAGES"
+            cmd.Connection = conn
+            cmd.CommandText = SQLQuery
+            dr = cmd.ExecuteReader
+            Do While dr.Read
+                Try
+                    Dim strImageFile As String = Path.Combine(SyteRoMainForm.strImageDir, dr("PI_PRODUCTCODE").ToString + ".jpg")
+                    SyteRoMainForm.lblStatus.Text = strImageFile
                     Application.DoEvents()
-                Else
-                    Using FS As New FileStream(strImageFile, FileMode.Create)
-                        If IsDBNull(dr("PI_IMAGE")) = False Then
-                            Dim Buffer() As Byte = CType(dr("PI_IMAGE"), Byte())
-                            FS.Write(Buffer, 0, Buffer.Length)
-                        End If
-                    End Using
+                    If File.Exists(strImageFile) Then
+                        SyteRoMainForm.lblStatus.Text = SyteRoMainForm.lblStatus.Text & " File exists"
+                        Application.DoEvents()
+                    Else
+                        Using FS As New FileStream(strImageFile, FileMode.Create)
+                            If IsDBNull(dr("PI_IMAGE")) = False Then
+                                Dim Buffer() As Byte = CType(dr("PI_IMAGE"), Byte())
+                                FS.Write(Buffer, 0, Buffer.Length)
+                            End If
+                        End Using
+                    End If
+                Catch ex As Exception
+                    MessageBox.Show("Errors where detected writing the image file." & ex.ToString, "Error",
+                    MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                End Try
+            Loop
+            Dim di As New IO.DirectoryInfo(SyteRoMainForm.strImageDir)
+            Dim aryFi As IO.FileInfo() = di.GetFiles()
+            Dim fi As IO.FileInfo
+
+            For Each fi In aryFi
+                If fi.Length = 0 Then
+                    fi.Delete()
                 End If
-            Catch ex As Exception
-                MessageBox.Show("Errors where detected writing the image file." & ex.ToString, "Error",
-                MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-            End Try
-        Loop
-        Dim di As New IO.DirectoryInfo(SyteRoMainForm.strImageDir)
-        Dim aryFi As IO.FileInfo() = di.GetFiles()
-        Dim fi As IO.FileInfo
+            Next
 
-        For Each fi In aryFi
-            If fi.Length = 0 Then
-                fi.Delete()
-            End If
-        Next
-
-        dr.Close()
-        conn.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            conn.Close()
+        End Try
     End Sub
 
     Private Sub SyteRoUEPriceAndDiscountOverride_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
