@@ -4,9 +4,8 @@ Public Class SyteRoUEProductListingReportForm
 
 
     ''' <summary>
-    ''' Writes each PRODUCT_IMAGES row to the image folder as the product code plus ".jpg". Only the
-    ''' database name comes from the CSTrader setting; the rest of the connection string is fixed
-    ''' here.
+    ''' Writes each PRODUCT_IMAGES row to the image folder as the product code plus ".jpg". The
+    ''' connection string comes from the CSTrader setting.
     ''' </summary>
     Sub TraderImageUpdate()
         Dim conImage As New FirebirdSql.Data.FirebirdClient.FbConnection
@@ -14,7 +13,7 @@ Public Class SyteRoUEProductListingReportForm
 
         Dim ImageConnection As String
 
-        ImageConnection = "character set=WIN1251;data source=localhost;initial catalog=" & My.Settings.CSTrader & ";user id=SYSDBA;password=YOUR_PASSWORD;Server Type=1"
+        ImageConnection = My.Settings.CSTrader
         conImage.ConnectionString = ImageConnection
         conImage.Open()
         Dim strQueryImage As String
@@ -492,6 +491,9 @@ Public Class SyteRoUEProductListingReportForm
             cmdTrader.Dispose()
             conTrader.Close()
             conTrader.Dispose()
+            cmdTraderImage.Dispose()
+            conTraderImage.Close()
+            conTraderImage.Dispose()
             cmdReport.Dispose()
             conReport.Close()
             conReport.Dispose()
