@@ -251,6 +251,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
+                    Exit Sub
                 End Try
             End While
             FBDR.Close()
@@ -311,6 +312,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     FBCON2.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             FBDR2.Close()
@@ -370,6 +372,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     FBCON3.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             FBDR3.Close()
