@@ -8,13 +8,15 @@ Public Class SyteRoAirtimeReorderReportForm
     Private Sub SyteRoAirtimeReorderReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim FBCONREP As New FbConnection(My.Settings.CSReports)
         Dim FBCMNDREP As New FbCommand
-        FBCONREP.Open()
         Try
+            FBCONREP.Open()
             With FBCMNDREP
                 .Connection = FBCONREP
                 .CommandText = "delete from RPT_AIRTIMEREORDER"
                 .ExecuteNonQuery()
             End With
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             FBCONREP.Close()
             FBCONREP.Dispose()

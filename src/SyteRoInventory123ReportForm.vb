@@ -525,12 +525,14 @@ Public Class SyteRoInventory123ReportForm
         cnReport = New FbConnection(My.Settings.CSReports)
         cmReport = New FbCommand
 
-        cnReport.Open()
         Try
+            cnReport.Open()
             cmReport.Connection = cnReport
             cmReport.CommandText = "delete from RPT_INVENTORY123"
             cmReport.ExecuteNonQuery()
 
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             cnReport.Close()
             cnReport.Dispose()

@@ -8,15 +8,16 @@ Public Class SyteRoInventoryByValueByQtyReportForm
         Dim FBConnection As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         Dim FBCommand As New FirebirdSql.Data.FirebirdClient.FbCommand
 
-        FBConnection.Open()
-
         Try
+            FBConnection.Open()
             FBCommand.Connection = FBConnection
 
             'Clear the Database table.
             FBCommand.CommandText = "delete from RPT_INVENTORYBYVALUEBYQTY"
             FBCommand.ExecuteNonQuery()
 
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             FBConnection.Close()
             FBConnection.Dispose()

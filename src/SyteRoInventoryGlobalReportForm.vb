@@ -6,11 +6,13 @@ Public Class SyteRoInventoryGlobalReportForm
     Private Sub SyteRoInventoryGlobalReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim FBConnectionLevel1 As New FbConnection(My.Settings.CSReports)
         Dim FBCommandLevel1 As New FbCommand
-        FBConnectionLevel1.Open()
         Try
+            FBConnectionLevel1.Open()
             FBCommandLevel1.Connection = FBConnectionLevel1
             FBCommandLevel1.CommandText = "delete from RPT_INVENTORYGLOBAL"
             FBCommandLevel1.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             FBConnectionLevel1.Close()
             FBConnectionLevel1.Dispose()

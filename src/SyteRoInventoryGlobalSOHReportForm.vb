@@ -5,11 +5,13 @@ Public Class SyteRoInventoryGlobalSOHReportForm
 
         Dim conn As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         Dim cmd As New FirebirdSql.Data.FirebirdClient.FbCommand
-        conn.Open()
         Try
+            conn.Open()
             cmd.Connection = conn
             cmd.CommandText = "delete from RPT_INVENTORYGLOBAL"
             cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             conn.Close()
             conn.Dispose()

@@ -57,11 +57,13 @@ Public Class SyteRoInventoryReplenishmentReportForm
         Dim FBCon As New FbConnection(My.Settings.CSReports)
         Dim FBCmd As New FbCommand
 
-        FBCon.Open()
         Try
+            FBCon.Open()
             FBCmd.Connection = FBCon
             FBCmd.CommandText = "delete from RPT_INVENTORYREPLENISHMENT"
             FBCmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             FBCon.Close()
             FBCon.Dispose()

@@ -11,14 +11,15 @@ Public Class SyteRoInventoryTopSellersReportForm
         Dim SQLReportsConnection As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         Dim SQLReportsCommand As New FirebirdSql.Data.FirebirdClient.FbCommand
 
-        SQLReportsConnection.Open()
-
         Try
+            SQLReportsConnection.Open()
 
             SQLReportsCommand.Connection = SQLReportsConnection
             SQLReportsCommand.CommandText = "delete from RPT_INVENTORYTOPSELLERS"
             SQLReportsCommand.ExecuteNonQuery()
 
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             SQLReportsConnection.Close()
             SQLReportsConnection.Dispose()

@@ -7,14 +7,16 @@ Public Class SyteRoMarkdownReportForm
     Private Sub SyteRoMarkdownReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Using sqlc = New FbConnection(My.Settings.CSReports)
             Dim Cmd = New FbCommand
-            sqlc.Open()
             Try
+                sqlc.Open()
 
                 Cmd.Connection = sqlc
                 Cmd.CommandText = "delete from RPT_MARKDOWN"
 
                 ' This function executes the Firebird statement (this delete process      
                 Cmd.ExecuteNonQuery()
+            Catch ex As Exception
+                MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             Finally
 
                 sqlc.Close()

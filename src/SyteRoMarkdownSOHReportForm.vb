@@ -36,8 +36,8 @@ Public Class SyteRoMarkdownSOHReportForm
         '''''''''''''''''''''''''''''''''
         Dim clearreports = New FbConnection(My.Settings.CSReports)
         Dim cmdclearreports = New FbCommand
-        clearreports.Open()
         Try
+            clearreports.Open()
             cmdclearreports.Connection = clearreports
 
             cmdclearreports.CommandText = "delete from RPT_MARKDOWN"
@@ -45,6 +45,8 @@ Public Class SyteRoMarkdownSOHReportForm
 
             cmdclearreports.CommandText = "delete from RPT_MARKDOWNSOH"
             cmdclearreports.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             clearreports.Close()
             clearreports.Dispose()

@@ -8,13 +8,14 @@ Public Class SyteRoMarkdownSupReportForm
         Dim linkReports As New FbConnection(My.Settings.CSReports)
         Dim commandReports As New FbCommand
 
-        linkReports.Open()
-
         Try
+            linkReports.Open()
             commandReports.Connection = linkReports
             commandReports.CommandText = "delete from RPT_MARKDOWN"
             commandReports.ExecuteNonQuery()
 
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             linkReports.Close()
             linkReports.Dispose()

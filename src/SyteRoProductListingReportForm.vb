@@ -8,10 +8,14 @@ Public Class SyteRoProductListingReportForm
     ''' </summary>
     Private Sub SyteRoProductListing_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Using conReports As New FbConnection(My.Settings.CSReports)
-            conReports.Open()
-            Using cmdReports As New FbCommand("delete from RPT_PRODUCTLISTING", conReports)
-                cmdReports.ExecuteNonQuery()
-            End Using
+            Try
+                conReports.Open()
+                Using cmdReports As New FbCommand("delete from RPT_PRODUCTLISTING", conReports)
+                    cmdReports.ExecuteNonQuery()
+                End Using
+            Catch ex As Exception
+                MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            End Try
         End Using
 
         Me.RPT_PRODUCTLISTINGTableAdapter.Dispose()

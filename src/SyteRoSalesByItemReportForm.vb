@@ -18,12 +18,13 @@ Public Class SyteRoSalesByItemReportForm
 
         Dim DBRepConnection = New FbConnection(My.Settings.CSReports)
         Dim DBRepCommand = New FbCommand
-        ' Open sits outside the Try, so the Finally only closes a connection that actually opened.
-        DBRepConnection.Open()
         Try
+            DBRepConnection.Open()
             DBRepCommand.Connection = DBRepConnection
             DBRepCommand.CommandText = "delete from RPT_SALESBYITEM"
             DBRepCommand.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             DBRepConnection.Close()
             DBRepConnection.Dispose()

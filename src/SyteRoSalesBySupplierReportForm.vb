@@ -8,11 +8,13 @@ Public Class SyteRoSalesBySupplierReportForm
     Private Sub SyteRoSalesBySupplierReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim MyCon As New FbConnection(My.Settings.CSReports)
         Dim MyRecord As New FbCommand
-        MyCon.Open()
         Try
+            MyCon.Open()
             MyRecord.Connection = MyCon
             MyRecord.CommandText = "delete from RPT_SALESBYSUPPLIER"
             MyRecord.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             MyCon.Close()
             MyCon.Dispose()

@@ -5,10 +5,14 @@ Public Class SyteRoSalesComparisonByDepReportForm
 
     Private Sub SyteRoSalesComparisonByDepReportForm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Using conReports As New FbConnection(My.Settings.CSReports)
-            conReports.Open()
-            Using cmdReports As New FbCommand("delete from RPT_SALESCOMPARISONBYDEP", conReports)
-                cmdReports.ExecuteNonQuery()
-            End Using
+            Try
+                conReports.Open()
+                Using cmdReports As New FbCommand("delete from RPT_SALESCOMPARISONBYDEP", conReports)
+                    cmdReports.ExecuteNonQuery()
+                End Using
+            Catch ex As Exception
+                MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            End Try
         End Using
         RPT_SALESCOMPARISONBYDEPTableAdapter.Dispose()
         RPT_SALESCOMPARISONBYDEPBindingSource.Dispose()

@@ -8,11 +8,13 @@ Public Class SyteRoSalesComparisonReportForm
     Private Sub SyteRoSalesComparisonReportForm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim conn As New FbConnection(My.Settings.CSReports)
         Dim command As New FbCommand
-        conn.Open()
         Try
+            conn.Open()
             command.Connection = conn
             command.CommandText = "delete from RPT_SALESCOMPARISON"
             command.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             conn.Close()
             conn.Dispose()

@@ -9,14 +9,15 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
         Dim SQLConnection As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         Dim SQLCommand As New FirebirdSql.Data.FirebirdClient.FbCommand
 
-        SQLConnection.Open()
-
         Try
+            SQLConnection.Open()
 
             SQLCommand.Connection = SQLConnection
             SQLCommand.CommandText = "delete from RPT_SALESMARGINBYDEPARTMENT"
             SQLCommand.ExecuteNonQuery()
 
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             SQLConnection.Close()
             SQLConnection.Dispose()

@@ -137,7 +137,7 @@ Partial Public Class SyteRoSalesMarginBySeasonByStoreReportForm
 
     ''' <summary>
     ''' Runs on every close, however the window is shut. If the open or either delete throws, the
-    ''' exception leaves this handler and the disposal and main-window reset below do not run.
+    ''' error is shown and the disposal and main-window reset below still run.
     ''' </summary>
     Private Sub SyteRoSalesMarginBySeasonByStoreReportForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -147,8 +147,8 @@ Partial Public Class SyteRoSalesMarginBySeasonByStoreReportForm
         MyConnection = New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         MyCommand = New FirebirdSql.Data.FirebirdClient.FbCommand()
 
-        MyConnection.Open()
         Try
+            MyConnection.Open()
 
             MyCommand.Connection = MyConnection
             ' Both deletes have no filter, so they remove every row in these tables, not just the
@@ -160,6 +160,8 @@ Partial Public Class SyteRoSalesMarginBySeasonByStoreReportForm
             MyCommand.CommandText = "delete from RPT_SALESMARGINBYSEASONBYSTOREP"
             MyCommand.ExecuteNonQuery()
 
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             MyCommand.Dispose()
             MyConnection.Close()

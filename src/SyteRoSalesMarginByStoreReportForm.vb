@@ -10,11 +10,13 @@ Public Class SyteRoSalesMarginByStoreReportForm
     Private Sub SyteRoSalesMarginByStoreReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim ConReports As New FbConnection(My.Settings.CSReports)
         Dim cmdDeleteReport As New FbCommand
-        ConReports.Open()
         Try
+            ConReports.Open()
             cmdDeleteReport.Connection = ConReports
             cmdDeleteReport.CommandText = "delete from RPT_SALESMARGINBYSTORE"
             cmdDeleteReport.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             ConReports.Close()
             ConReports.Dispose()

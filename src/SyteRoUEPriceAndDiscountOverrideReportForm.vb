@@ -59,11 +59,13 @@ Public Class SyteRoUEPriceAndDiscountOverrideReportForm
     Private Sub SyteRoUEPriceAndDiscountOverride_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Connection As New FbConnection(My.Settings.CSReports)
         Dim Command As New FbCommand
-        Connection.Open()
         Try
+            Connection.Open()
             Command.Connection = Connection
             Command.CommandText = ("delete from RPT_UEPRICEANDDISCOUNTOVERRIDE")
             Command.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             Connection.Close()
             Connection.Dispose()

@@ -83,13 +83,15 @@ Public Class SyteRoUEProductListingReportForm
     Private Sub SyteRoUEProductListing_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim conReports As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         Dim cmdReports As New FirebirdSql.Data.FirebirdClient.FbCommand
-        conReports.Open()
         Try
+            conReports.Open()
             cmdReports.Connection = conReports
             ' Clearing on close keeps rows from this run out of the next one. It runs before the
             ' table adapter and binding source are disposed.
             cmdReports.CommandText = "delete from RPT_UEPRODUCTLISTING"
             cmdReports.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             conReports.Close()
             conReports.Dispose()
