@@ -106,11 +106,11 @@ Public Class SyteRoAirtimeReorderReportForm
         Dim FBCMND5 As New FbCommand
         Dim FBCMND2 As New FbCommand
         Dim FBCMND3 As New FbCommand
-        FBCON4.Open()
-        FBCON5.Open()
-        FBCON2.Open()
-        FBCON3.Open()
         Try
+            FBCON4.Open()
+            FBCON5.Open()
+            FBCON2.Open()
+            FBCON3.Open()
             With FBCMND4
                 .Connection = FBCON4
             End With

@@ -74,10 +74,9 @@ Public Class SyteRoInventory123ReportForm
         cmTrader = New FbCommand
         cmTrader1 = New FbCommand
 
-        cnReportTransaction.Open()
-        cnTrader.Open()
-
         Try
+            cnReportTransaction.Open()
+            cnTrader.Open()
             cmReport.Connection = cnReportTransaction
             cmTrader.Connection = cnTrader
 

@@ -150,15 +150,15 @@ Public Class SyteRoInventoryReplenishmentReportForm
         Dim FBCMDTraderReplenishmentGlobal As New FbCommand
         '*****End create the db objects
 
-        '*****Open the connections
-        FBCNSyteRo.Open()
-        FBCNTrader.Open()
-        FBCNTraderStores.Open()
-        FBCNTraderReplenishmentRetail.Open()
-        FBCNTraderReplenishmentGlobal.Open()
-        '*****End open the connections
-
         Try
+            '*****Open the connections
+            FBCNSyteRo.Open()
+            FBCNTrader.Open()
+            FBCNTraderStores.Open()
+            FBCNTraderReplenishmentRetail.Open()
+            FBCNTraderReplenishmentGlobal.Open()
+            '*****End open the connections
+
             '*****Point the command the the connections
             FBCMDSyteRo.Connection = FBCNSyteRo
             FBCMDTrader.Connection = FBCNTrader

@@ -238,20 +238,18 @@ Public Class SyteRoMarkdownSOHReportForm
             monthdiff = DateDiff(DateInterval.Day, selldate, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         End If
 
-        linkreports.Open()
-        linktrader1.Open()
-        linktrader2.Open()
-        linktrader3.Open()
-        linktrader4.Open()
-        linktrader5.Open()
-        linktrader6.Open()
-        linktrader7.Open()
-
-        linktrader10.Open()
-        linktrader11.Open()
-        linktrader12.Open()
-
         Try
+            linkreports.Open()
+            linktrader1.Open()
+            linktrader2.Open()
+            linktrader3.Open()
+            linktrader4.Open()
+            linktrader5.Open()
+            linktrader6.Open()
+            linktrader7.Open()
+            linktrader10.Open()
+            linktrader11.Open()
+            linktrader12.Open()
             cmd1.Connection = linkreports
             cmd2.Connection = linktrader1
             cmd3.Connection = linktrader2
@@ -1342,6 +1340,8 @@ Public Class SyteRoMarkdownSOHReportForm
 
             linktrader3.Close()
             linktrader3.Dispose()
+            linktrader4.Close()
+            linktrader4.Dispose()
             linktrader5.Close()
             linktrader5.Dispose()
             linktrader6.Close()
@@ -1350,6 +1350,8 @@ Public Class SyteRoMarkdownSOHReportForm
             linktrader7.Dispose()
             linktrader10.Close()
             linktrader10.Dispose()
+            linktrader11.Close()
+            linktrader11.Dispose()
             linktrader12.Close()
             linktrader12.Dispose()
 

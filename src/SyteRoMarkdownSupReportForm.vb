@@ -157,17 +157,15 @@ Public Class SyteRoMarkdownSupReportForm
         End If
 
 
-        linkEnterprise08.Open()
-        linkEnterprise08a.Open()
-        linkEnterprise08b.Open()
-        linkEnterprise08c.Open()
-        linkEnterprise08d.Open()
-        linkEnterprise08e.Open()
-        linkEnterprise08f.Open()
-        linkReports4.Open()
-
-
         Try
+            linkEnterprise08.Open()
+            linkEnterprise08a.Open()
+            linkEnterprise08b.Open()
+            linkEnterprise08c.Open()
+            linkEnterprise08d.Open()
+            linkEnterprise08e.Open()
+            linkEnterprise08f.Open()
+            linkReports4.Open()
             commandEnterprise08.Connection = linkEnterprise08
             commandEnterprise08ht.Connection = linkEnterprise08a
             commandEnterprise08lt.Connection = linkEnterprise08b

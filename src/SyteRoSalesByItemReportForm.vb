@@ -192,12 +192,12 @@ Public Class SyteRoSalesByItemReportForm
             NoOfDays = DateDiff(DateInterval.Day, ConvertDate, Date.Now)
         End If
 
-        ' Both connections open before the Try, and the Finally below closes them on every exit
+        ' Both connections open inside the Try, and the Finally below closes them on every exit
         ' path.
-        DBRepCon.Open()
-        DBTraCon.Open()
 
         Try
+            DBRepCon.Open()
+            DBTraCon.Open()
 
             DBRepCmd.Connection = DBRepCon
             ' The trader query below returns one row per sale line. Values are negated with

@@ -136,16 +136,16 @@ Public Class SyteRoSalesBySupplierReportForm
         End If
 
 
-        MyCon.Open()
-        MyCon2101.Open()
-        MyCon2102.Open()
-        MyCon2201.Open()
-        MyCon2202.Open()
-        MyCon2203.Open()
-        MyCon2301.Open()
-        MyCon2003.Open()
-        MyCon2002.Open()
         Try
+            MyCon.Open()
+            MyCon2101.Open()
+            MyCon2102.Open()
+            MyCon2201.Open()
+            MyCon2202.Open()
+            MyCon2203.Open()
+            MyCon2301.Open()
+            MyCon2003.Open()
+            MyCon2002.Open()
             MyFBComm1.Connection = MyCon
             MyFBComm2.Connection = MyCon2101
             MyFBComm702.Connection = MyCon2102

@@ -180,15 +180,14 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
             DaysInYr = DateDiff(DateInterval.Day, YrDate, DateTime.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         End If
 
-        cn.Open()
-        tr.Open()
-        tr1.Open()
-        tr2.Open()
-        tr3.Open()
-        tr4.Open()
-        tr5.Open()
-
         Try
+            cn.Open()
+            tr.Open()
+            tr1.Open()
+            tr2.Open()
+            tr3.Open()
+            tr4.Open()
+            tr5.Open()
 
             cm.Connection = cn
             tc.Connection = tr

@@ -179,13 +179,12 @@ Public Class SyteRoUEProductListingReportForm
         Dim conReportC As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         Dim cmdReportC As New FirebirdSql.Data.FirebirdClient.FbCommand
 
-        conTrader.Open()
-        conReportSrc.Open()
-        conTraderImage.Open()
-        conReport.Open()
-        conReportC.Open()
-
         Try
+            conTrader.Open()
+            conReportSrc.Open()
+            conTraderImage.Open()
+            conReport.Open()
+            conReportC.Open()
             cmdTrader.Connection = conTrader
             cmdReportSrc.Connection = conReportSrc
 
