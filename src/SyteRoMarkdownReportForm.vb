@@ -140,20 +140,17 @@ Public Class SyteRoMarkdownReportForm
         Dim PMSalesCODE As String
 
         Dim STDATE As Integer
-        Dim STDATESTR As String
         Dim STDATE1 As Date
         Dim sellDays As Long
 
         If Month(Date.Now) = 1 Or Month(Date.Now) = 2 Then
             STDATE = Year(Date.Now.Date) - 1
-            STDATESTR = "3/1/" & STDATE & ""
-            STDATE1 = CDate(STDATESTR)
+            STDATE1 = New Date(STDATE, 3, 1)
 
             sellDays = DateDiff(DateInterval.Day, STDATE1, Date.Now)
         Else
             STDATE = Year(Date.Now.Date)
-            STDATESTR = "3/1/" & STDATE & ""
-            STDATE1 = CDate(STDATESTR)
+            STDATE1 = New Date(STDATE, 3, 1)
 
             sellDays = DateDiff(DateInterval.Day, STDATE1, Date.Now)
         End If

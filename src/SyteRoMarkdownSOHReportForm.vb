@@ -223,18 +223,16 @@ Public Class SyteRoMarkdownSOHReportForm
         Dim monthdiff As Long
 
         ' Days since 1 March of the current season year. In January and February that is the
-        ' previous year's 1 March, so the count never runs back to a future date. The "3/1/" text
-        ' is converted under the current culture, and the result only feeds the status text.
+        ' previous year's 1 March, so the count never runs back to a future date. The result only
+        ' feeds the status text.
         If (Month(Date.Now) = 1 Or Month(Date.Now) = 2) Then
             Dim selyear As Int32 = (DateAndTime.Year(Date.Now.Date)) - 1
-            Dim sel1date As String = "3/1/" & selyear & ""
-            Dim selldate As Date = sel1date
+            Dim selldate As Date = New Date(selyear, 3, 1)
             monthdiff = DateDiff(DateInterval.Day, selldate, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
         Else
             Dim selyear As Int32 = DateAndTime.Year(Date.Now.Date)
-            Dim sel1date As String = "3/1/" & selyear & ""
-            Dim selldate As Date = sel1date
+            Dim selldate As Date = New Date(selyear, 3, 1)
             monthdiff = DateDiff(DateInterval.Day, selldate, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         End If
 

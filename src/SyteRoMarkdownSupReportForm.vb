@@ -140,19 +140,16 @@ Public Class SyteRoMarkdownSupReportForm
 
         'Set the LOD date relitive to the current month.
         Dim strYear As Integer
-        Dim strRefDate As String
         Dim dateRefDate1 As Date
         Dim intWeeksSince As Long
         'Check the current month return a LOD date against the current year or the previous year.
         If Month(DateTime.Now) = 1 Or Month(DateTime.Now) = 2 Then
             strYear = Year(DateTime.Now.Date) - 1
-            strRefDate = "3/1/" & strYear & ""
-            dateRefDate1 = strRefDate
+            dateRefDate1 = New Date(strYear, 3, 1)
             intWeeksSince = DateDiff(DateInterval.Day, dateRefDate1, Date.Now)
         Else
             strYear = Year(DateTime.Now.Date)
-            strRefDate = "3/1/" & strYear & ""
-            dateRefDate1 = strRefDate
+            dateRefDate1 = New Date(strYear, 3, 1)
             intWeeksSince = DateDiff(DateInterval.Day, dateRefDate1, Date.Now)
         End If
 

@@ -173,22 +173,19 @@ Public Class SyteRoSalesByItemReportForm
         Dim PS_ID As Short
         Dim PS_NAME As String
 
-        ' Financial year start (month/day/).
+        ' Financial year start (1 March).
 
-        Const DateParameter As String = "3/1/"
         Dim NoOfDays As Long
 
         ' Check to see what year the fiscal part is for.
 
         If Month(Date.Now) = 1 Or Month(Date.Now) = 2 Then
             Dim PastYear As Integer = Year(Date.Now.Date) - 1
-            Dim PYF As String = DateParameter & PastYear & ""
-            Dim ConvertDate As Date = PYF
+            Dim ConvertDate As Date = New Date(PastYear, 3, 1)
             NoOfDays = DateDiff(DateInterval.Day, ConvertDate, Date.Now)
         Else
             Dim CurrentYear As Integer = Year(Date.Now.Date)
-            Dim CYF As String = DateParameter & CurrentYear & ""
-            Dim ConvertDate As Date = CYF
+            Dim ConvertDate As Date = New Date(CurrentYear, 3, 1)
             NoOfDays = DateDiff(DateInterval.Day, ConvertDate, Date.Now)
         End If
 

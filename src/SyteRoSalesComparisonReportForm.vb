@@ -145,7 +145,6 @@ Public Class SyteRoSalesComparisonReportForm
         Dim ColQTYONHAND As String
         Dim ColQTYONHAND_TOT As Decimal = 0
         Dim MONTH_DATE As Date
-        Dim MONTH_YEAR As String
         Dim STARTYEAR As Integer
         Dim CURRMONTH As Long
         Dim TEMPCONVER3 As Decimal
@@ -153,13 +152,11 @@ Public Class SyteRoSalesComparisonReportForm
 
         If Month(Now) = 1 Or Month(Now) = 2 Then
             STARTYEAR = Year(Now.Date) - 1
-            MONTH_YEAR = "3/1/" & STARTYEAR & ""
-            MONTH_DATE = CDate(MONTH_YEAR)
+            MONTH_DATE = New Date(STARTYEAR, 3, 1)
             CURRMONTH = DateDiff(DateInterval.Day, MONTH_DATE, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         Else
             STARTYEAR = Year(Now.Date)
-            MONTH_YEAR = "3/1/" & STARTYEAR & ""
-            MONTH_DATE = CDate(MONTH_YEAR)
+            MONTH_DATE = New Date(STARTYEAR, 3, 1)
             CURRMONTH = DateDiff(DateInterval.Day, MONTH_DATE, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         End If
 

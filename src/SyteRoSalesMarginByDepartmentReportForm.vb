@@ -148,7 +148,6 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
         Dim SalesQtyMTD As String
 
         Dim CurrentYr As Integer
-        Dim thisTime As String
         Dim YrDate As Date
         Dim DaysInYr As Long
 
@@ -170,13 +169,11 @@ Public Class SyteRoSalesMarginByDepartmentReportForm
 
         If Month(Date.Now) = 1 Or Month(Date.Now) = 2 Then
             CurrentYr = Year(Now.Date) - 1
-            thisTime = "3/1/" & CStr(CurrentYr) & ""
-            YrDate = CDate(thisTime)
+            YrDate = New Date(CurrentYr, 3, 1)
             DaysInYr = DateDiff(DateInterval.Day, YrDate, DateTime.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         Else
             CurrentYr = Year(Now.Date)
-            thisTime = "3/1/" & CStr(CurrentYr) & ""
-            YrDate = CDate(thisTime)
+            YrDate = New Date(CurrentYr, 3, 1)
             DaysInYr = DateDiff(DateInterval.Day, YrDate, DateTime.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         End If
 

@@ -109,13 +109,11 @@ Public Class SyteRoSalesMarginByStoreReportForm
         Dim Days As Long
         If Month(Date.Now) = 1 Or Month(Date.Now) = 2 Then
             DaYr = Year(Date.Now.Date) - 1
-            Dim Date1 As String = "3/1/" & DaYr
-            Dim Day1 As Date = CDate(Date1)
+            Dim Day1 As Date = New Date(DaYr, 3, 1)
             Days = DateDiff(DateInterval.Day, Day1, Date.Now())
         Else
             DaYr = Year(Date.Now.Date)
-            Dim Date1 As String = "3/1/" & DaYr
-            Dim Day1 As Date = CDate(Date1)
+            Dim Day1 As Date = New Date(DaYr, 3, 1)
             Days = DateDiff(DateInterval.Day, Day1, Date.Now())
         End If
 

@@ -151,18 +151,15 @@ Public Class SyteRoUEPriceAndDiscountOverrideReportForm
         Dim FieldSR_NAME As String
 
         Dim FYFD As Integer
-        Dim FYSD As String
         Dim FYSDT As Date
         Dim daysofar As Long
         If DateAndTime.Month(Date.Now) = 1 Or DateAndTime.Month(Date.Now) = 2 Then
             FYFD = Year(Date.Now.Date) - 1
-            FYSD = "3/1/" & CStr(FYFD) & ""
-            FYSDT = FYSD
+            FYSDT = New Date(FYFD, 3, 1)
             daysofar = DateAndTime.DateDiff(DateInterval.Day, FYSDT, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         Else
             FYFD = Year(Date.Now.Date)
-            FYSD = "3/1/" & CStr(FYFD) & ""
-            FYSDT = FYSD
+            FYSDT = New Date(FYFD, 3, 1)
             daysofar = DateAndTime.DateDiff(DateInterval.Day, FYSDT, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         End If
 

@@ -158,8 +158,7 @@ Public Class SyteRoUEProductListingReportForm
             Fday = Year(Date.Now.Date)
         End If
 
-        Dim Fd0101 As String = "3/1/" & Fday & ""
-        Dim dFd0101 As Date = Fd0101
+        Dim dFd0101 As Date = New Date(Fday, 3, 1)
         Dim n1 As Long = DateDiff(DateInterval.Day, dFd0101, DateTime.Now)
 
 
