@@ -19,6 +19,11 @@ Public Class InventoryReportsTests
         ' KT001 (1 in three stores) costs 402.50, SH002 at Riverside has 3.
         Assert.Equal({"AT050 SHOPCO @ RIVERSIDE 2", "SH001 PELTEVO @ BAYVIEW 2", "SH002 PELTEVO @ BAYVIEW 1"},
                      rows.AsEnumerable().Select(Function(r) r("PM_PRODUCTCODE") & " " & r("ST_NAME") & " " & r("PL_QTYONHAND")).OrderBy(Function(s) s))
+
+        ' A limit typed with the decimal comma takes KT001 in, and the prices keep their cents.
+        Dim cents As DataTable = Report("SyteRoInventoryByValueByQtyReportForm", "DtpDateFrom=2026-11-01", "DtpDateTo=2026-12-10", "TxtSOH=2", "TxtValue=402,50").Tables("DSSyteRo")
+        Assert.Equal({402.5, 402.5, 402.5}, cents.Select("PM_PRODUCTCODE = 'KT001'").Select(Function(r) CDbl(r("PM_STDSELLINGPRICE"))))
+        Assert.Equal(57.5, CDbl(cents.Select("PM_PRODUCTCODE = 'AT050'")(0)("PM_STDSELLINGPRICE")))
     End Sub
 
     <Fact>

@@ -36,6 +36,9 @@ Public Class SalesReportsTests
         Assert.Equal("0", CStr(rows.Select("ST_NAME = 'HEAD OFFICE'")(0)("TD_LINE_QTY")))
         Assert.Equal("39", CStr(bayview("TD_LINE_QTY_TOT")))
         Assert.Equal("5", CStr(bayview("TD_LINE_QTY_TOTP")))
+        ' Each row's margin totals add up every store: 34,29 + 34,27 + 40,43 + 17,76 this year, 10 + 28,57 + 50 last year, up 38,18.
+        Assert.All(rows.AsEnumerable(), Sub(r) Assert.Equal({"126,75", "88,57", "38,18%"},
+            {"TD_GROSS_PROFIT_PERCENT_TOT", "TD_GROSS_PROFIT_PERCENT_TOTP", "TD_GROSS_PROFIT_PERCENT_TOTT"}.Select(Function(c) CStr(r(c)))))
     End Sub
 
     <Fact>
