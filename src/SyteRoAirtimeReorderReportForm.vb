@@ -188,16 +188,13 @@ Public Class SyteRoAirtimeReorderReportForm
                 If stronh.Contains(" ") = True Then
                     stronh = Replace(stronh, " ", "")
                 End If
-                ' Despite the names, strytd holds ordinal 15 (MTD sales) and is inserted into
-                ' PL_SALES_QTY_MTD. Likewise strmtd holds ordinal 16 (YTD sales) and goes into
-                ' PL_SALES_QTY_YTD.
-                Dim strytd As String = FBDR.GetString(15)
-                If IsDBNull(strytd) Or IsNothing(strytd) Or strytd = "" Then
-                    strytd = "0"
-                End If
-                Dim strmtd As String = FBDR.GetString(16)
+                Dim strmtd As String = FBDR.GetString(15)
                 If IsDBNull(strmtd) Or IsNothing(strmtd) Or strmtd = "" Then
                     strmtd = "0"
+                End If
+                Dim strytd As String = FBDR.GetString(16)
+                If IsDBNull(strytd) Or IsNothing(strytd) Or strytd = "" Then
+                    strytd = "0"
                 End If
                 Dim strminre As String = FBDR.GetString(17)
                 If IsDBNull(strminre) Or IsNothing(strminre) Or strminre = "" Then
@@ -234,7 +231,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     With FBCMND4
                         ' Every value is stored as quoted text. TD_LINE_QTY and FWD_COVER start at
                         ' '0' and are set by the two later passes, while REP_UNITS stays '0'.
-                        .CommandText = "INSERT INTO RPT_AIRTIMEREORDER (ST_NAME, C1_CT_NAME_C1_CT_CODE, C2_CT_NAME_C2_CT_CODE, PM_PRODUCTCODE, PM_DESCRIPTION, PL_QTYONHAND, TD_LINE_QTY, PL_SALES_QTY_MTD, PL_SALES_QTY_YTD, PL_MIN_REORDER_LEVEL, REP_UNITS, PM_COSTVALUE, PM_RETAILVALUE, FWD_COVER) values('" & SqlText(StrResSearch) & "','" & SqlText(StrDept) & "','" & SqlText(strcategory) & "','" & SqlText(strcode) & "','" & SqlText(strdesc) & "','" & SqlText(stronh) & "','0','" & SqlText(strytd) & "','" & SqlText(strmtd) & "','" & SqlText(strminre) & "','0','" & SqlText(CostValue) & "','" & SqlText(SellValue) & "','0')"
+                        .CommandText = "INSERT INTO RPT_AIRTIMEREORDER (ST_NAME, C1_CT_NAME_C1_CT_CODE, C2_CT_NAME_C2_CT_CODE, PM_PRODUCTCODE, PM_DESCRIPTION, PL_QTYONHAND, TD_LINE_QTY, PL_SALES_QTY_MTD, PL_SALES_QTY_YTD, PL_MIN_REORDER_LEVEL, REP_UNITS, PM_COSTVALUE, PM_RETAILVALUE, FWD_COVER) values('" & SqlText(StrResSearch) & "','" & SqlText(StrDept) & "','" & SqlText(strcategory) & "','" & SqlText(strcode) & "','" & SqlText(strdesc) & "','" & SqlText(stronh) & "','0','" & SqlText(strmtd) & "','" & SqlText(strytd) & "','" & SqlText(strminre) & "','0','" & SqlText(CostValue) & "','" & SqlText(SellValue) & "','0')"
 
                         .ExecuteNonQuery()
                         SyteRoMainForm.lblStatus.Text = "Loading airtime data. " & j
@@ -346,19 +343,17 @@ Public Class SyteRoAirtimeReorderReportForm
                 End If
                 Dim strstronh As String = FBDR3.GetString(5)
                 Dim strsmtdsale As String = FBDR3.GetString(6)
-                ' Despite its name, this is sales in the range divided by stock on hand, and it is
-                ' written to FWD_COVER, not REP_UNITS. For example, 30 sold against 120 on hand
-                ' gives 0.25.
-                Dim strrepunits As String = strsmtdsale / strstronh
-                If IsDBNull(strrepunits) Or IsNothing(strrepunits) Or strrepunits = "" Or strrepunits = "0" Then
-                    strrepunits = "0"
+                ' Sales in the range divided by stock on hand: 30 sold against 120 on hand gives 0.25.
+                Dim strfwdcover As String = strsmtdsale / strstronh
+                If IsDBNull(strfwdcover) Or IsNothing(strfwdcover) Or strfwdcover = "" Or strfwdcover = "0" Then
+                    strfwdcover = "0"
                 End If
-                strrepunits = FormatNumber(strrepunits, 2)
+                strfwdcover = FormatNumber(strfwdcover, 2)
                 Dim strcode3 As String = FBDR3.GetString(3)
                 Dim strdesc3 As String = FBDR3.GetString(4)
                 Try
                     With FBCMND4
-                        .CommandText = "update RPT_AIRTIMEREORDER set FWD_COVER='" & SqlText(strrepunits) & "' WHERE ST_NAME='" & SqlText(StrResSearch3) & "'AND C1_CT_NAME_C1_CT_CODE ='" & SqlText(StrDept3) & "'AND C2_CT_NAME_C2_CT_CODE='" & SqlText(strcategory3) & "'AND PM_PRODUCTCODE='" & SqlText(strcode3) & "'AND PM_DESCRIPTION='" & SqlText(strdesc3) & "'"
+                        .CommandText = "update RPT_AIRTIMEREORDER set FWD_COVER='" & SqlText(strfwdcover) & "' WHERE ST_NAME='" & SqlText(StrResSearch3) & "'AND C1_CT_NAME_C1_CT_CODE ='" & SqlText(StrDept3) & "'AND C2_CT_NAME_C2_CT_CODE='" & SqlText(strcategory3) & "'AND PM_PRODUCTCODE='" & SqlText(strcode3) & "'AND PM_DESCRIPTION='" & SqlText(strdesc3) & "'"
 
                         .ExecuteNonQuery()
                         SyteRoMainForm.lblStatus.Text = "Loading report totals. " & l
