@@ -121,18 +121,18 @@ Public Class SyteRoSalesBySupplierReportForm
         Dim RecFirstSold As Date
         Dim RecLastSold As Date
         Dim RecLastSell As String = "none"
-        Dim RecToday As Date
+        Dim RecYearStart As Date
         Dim RecYear As Integer
         Dim RecDays As Long
 
         If Month(Date.Now) = 1 Or Month(Date.Now) = 2 Then
             RecYear = Year(Date.Now.Date) - 1
-            RecToday = New Date(RecYear, 3, 1)
-            RecDays = DateDiff(DateInterval.Day, RecToday, Date.Now)
+            RecYearStart = New Date(RecYear, 3, 1)
+            RecDays = DateDiff(DateInterval.Day, RecYearStart, Date.Now)
         Else
             RecYear = Year(Date.Now.Date)
-            RecToday = New Date(RecYear, 3, 1)
-            RecDays = DateDiff(DateInterval.Day, RecToday, Date.Now)
+            RecYearStart = New Date(RecYear, 3, 1)
+            RecDays = DateDiff(DateInterval.Day, RecYearStart, Date.Now)
         End If
 
 
