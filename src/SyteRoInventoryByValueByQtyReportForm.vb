@@ -329,9 +329,6 @@ Public Class SyteRoInventoryByValueByQtyReportForm
                         Else
                             PL_QTYONHAND = FBTraderDataReader.Item(PL_QTYONHAND_Ord)
                         End If
-                        If PL_QTYONHAND <> 0 Then
-                            PL_QTYONHAND = PL_QTYONHAND
-                        End If
 
 
                         'Insert all the data in the database table

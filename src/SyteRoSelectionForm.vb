@@ -188,7 +188,6 @@ Public Class SyteRoSelectionForm
                 myconstore.Close()
                 myconstore.Dispose()
             End Try
-            storesID = storesID
             If storesID Is Nothing Then storesID = ", "
             storesID = storesID.Remove(0, 2)
             TraStoreID = storesID

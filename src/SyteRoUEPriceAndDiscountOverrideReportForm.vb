@@ -9,8 +9,7 @@ Public Class SyteRoUEPriceAndDiscountOverrideReportForm
 
         Dim SQLQuery As String
         ' Open the connection. 
-        Dim connString As String = My.Settings.CSTrader
-        conn.ConnectionString = connString
+        conn.ConnectionString = My.Settings.CSTrader
         conn.Open()
         Try
 

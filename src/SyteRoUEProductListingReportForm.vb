@@ -11,10 +11,7 @@ Public Class SyteRoUEProductListingReportForm
         Dim conImage As New FirebirdSql.Data.FirebirdClient.FbConnection
         Dim cmdImage As New FirebirdSql.Data.FirebirdClient.FbCommand
 
-        Dim ImageConnection As String
-
-        ImageConnection = My.Settings.CSTrader
-        conImage.ConnectionString = ImageConnection
+        conImage.ConnectionString = My.Settings.CSTrader
         conImage.Open()
         Dim strQueryImage As String
         strQueryImage = "SELECT PI_PRODUCTCODE, PI_IMAGE FROM PRODUCT_IMAGES"
