@@ -225,9 +225,9 @@ Public Class SyteRoInventoryReplenishmentReportForm
             ' plus tax. GPPERCENT returns 100 when net exclusive sales sum to 0, which avoids a
             ' division by zero. Otherwise it is 100 * profit / sales; for example, sales of 200
             ' with a cost of 150 give 100 * 50 / 200 = 25.
-            FBCMDTrader.Parameters.AddWithValue("@DateFrom", TraDateFrom)
+            FBCMDTrader.Parameters.AddWithValue("@DateFrom", Format(CDate(TraDateFrom), "yyyy-MM-dd"))
             FBCMDTrader.Parameters.AddWithValue("@TimeFrom", TraTimeFrom)
-            FBCMDTrader.Parameters.AddWithValue("@DateTo", TraDateTo)
+            FBCMDTrader.Parameters.AddWithValue("@DateTo", Format(CDate(TraDateTo), "yyyy-MM-dd"))
             FBCMDTrader.Parameters.AddWithValue("@TimeTo", TraTimeTo)
 
             ' Stock on hand for the chosen stores, one row per product. PRODUCT_COLOUR and

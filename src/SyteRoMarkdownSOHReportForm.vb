@@ -355,8 +355,8 @@ Public Class SyteRoMarkdownSOHReportForm
             '       SALES PER PRODUCT CODE 
             '''''''''''''''''''''''''''''''''''
 
-            cmd6.Parameters.AddWithValue("@DATEFROM", tra_datefrom)
-            cmd6.Parameters.AddWithValue("@DATETO", tra_dateto)
+            cmd6.Parameters.AddWithValue("@DATEFROM", Format(CDate(tra_datefrom), "yyyy-MM-dd"))
+            cmd6.Parameters.AddWithValue("@DATETO", Format(CDate(tra_dateto), "yyyy-MM-dd"))
             cmd6.Parameters.AddWithValue("@TIMEFROM", tra_timefrom)
             cmd6.Parameters.AddWithValue("@TIMETO", tra_timeto)
 
@@ -430,7 +430,7 @@ Public Class SyteRoMarkdownSOHReportForm
             ' DateFrom, still with the user's times. Stores are not filtered by the user's
             ' selection: the listed store IDs are excluded instead.
             cmd8.Parameters.AddWithValue("@DATEFROM", tra_datefromp)
-            cmd8.Parameters.AddWithValue("@DATETO", tra_datetop)
+            cmd8.Parameters.AddWithValue("@DATETO", Format(CDate(tra_datetop), "yyyy-MM-dd"))
             cmd8.Parameters.AddWithValue("@TIMEFROM", tra_timefrom)
             cmd8.Parameters.AddWithValue("@TIMETO", tra_timeto)
 

@@ -323,8 +323,8 @@ Public Class SyteRoSalesBySupplierReportForm
                    "WHERE TH_STORE_ID IN (" & TraStore & ") " &
                    "AND PB_NAME = @Supplier " &
                    "AND TH_TYPE IN (0,1,2,3,34,35) " &
-                   "AND (TH_TRANSACTION_DATE > '" & TraDateFrom & "' OR (TH_TRANSACTION_DATE = '" & TraDateFrom & "' AND TH_TRANSACTION_TIME >= '" & TraTimeFrom & "')) " &
-                   "AND (TH_TRANSACTION_DATE < '" & TraDateTo & "' OR (TH_TRANSACTION_DATE = '" & TraDateTo & "' AND TH_TRANSACTION_TIME <= '" & TraTimeTo & "')) " &
+                   "AND (TH_TRANSACTION_DATE > '" & Format(CDate(TraDateFrom), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(TraDateFrom), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & TraTimeFrom & "')) " &
+                   "AND (TH_TRANSACTION_DATE < '" & Format(CDate(TraDateTo), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(TraDateTo), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & TraTimeTo & "')) " &
                    "GROUP BY TD_PRODUCTCODE " &
                    "ORDER BY MAX(TD_PRODUCTCODE), " &
                    "MAX((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR " &
@@ -420,7 +420,7 @@ Public Class SyteRoSalesBySupplierReportForm
                    "AND TH_TYPE IN (0,1,2,3,34,35) " &
                    "AND PB_NAME = @Supplier " &
                    "AND (TH_TRANSACTION_DATE > '" & DateFromP & "' OR (TH_TRANSACTION_DATE = '" & DateFromP & "' AND TH_TRANSACTION_TIME >= '" & TraTimeFrom & "')) " &
-                   "AND (TH_TRANSACTION_DATE < '" & DateToP & "' OR (TH_TRANSACTION_DATE = '" & DateToP & "' AND TH_TRANSACTION_TIME <= '" & TraTimeTo & "')) " &
+                   "AND (TH_TRANSACTION_DATE < '" & Format(CDate(DateToP), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(DateToP), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & TraTimeTo & "')) " &
                    "GROUP BY TD_PRODUCTCODE " &
                    "ORDER BY MAX(TD_PRODUCTCODE), " &
                    "MAX((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR " &

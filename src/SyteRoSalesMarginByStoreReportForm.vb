@@ -264,8 +264,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & PV_DFROM & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROM & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & PV_DTO & "' OR (TH_TRANSACTION_DATE = '" & PV_DTO & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROM), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROM), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTO), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTO), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
@@ -330,8 +330,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & PV_DFROML4WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROML4WK & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & PV_DTOL4WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DTOL4WK & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROML4WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROML4WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTOL4WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTOL4WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
@@ -396,8 +396,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & PV_DFROML18WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROML18WK & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & PV_DTOL18WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DTOL18WK & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROML18WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROML18WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTOL18WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTOL18WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
@@ -462,8 +462,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & PV_DFROML1Y & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROML1Y & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & PV_DTOL1Y & "' OR (TH_TRANSACTION_DATE = '" & PV_DTOL1Y & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROML1Y), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROML1Y), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTOL1Y), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTOL1Y), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
