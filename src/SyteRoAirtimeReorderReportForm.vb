@@ -200,14 +200,14 @@ Public Class SyteRoAirtimeReorderReportForm
                 If IsDBNull(strminre) Or IsNothing(strminre) Or strminre = "" Then
                     strminre = "0"
                 End If
-                ' The conversion to Decimal follows the current culture. Swapping the dot for a
-                ' comma suits a culture whose decimal separator is a comma.
+                ' The conversion to Decimal follows the current culture, so the dot is swapped for
+                ' that culture's decimal separator first.
                 Dim decCV As Decimal
                 If FBDR.GetString(13) = "" Then
                     decCV = 0.0
                 Else
                     If FBDR.GetString(13).Contains(".") Then
-                        decCV = Replace(FBDR.GetString(13), ".", ",")
+                        decCV = Replace(FBDR.GetString(13), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     Else
                         decCV = FBDR.GetString(13)
                     End If
@@ -220,7 +220,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     decRV = 0.0
                 Else
                     If FBDR.GetString(14).Contains(".") Then
-                        decRV = Replace(FBDR.GetString(14), ".", ",")
+                        decRV = Replace(FBDR.GetString(14), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     Else
                         decRV = FBDR.GetString(14)
                     End If

@@ -595,11 +595,10 @@ Public Class SyteRoMarkdownSOHReportForm
                     If System.Text.RegularExpressions.Regex.IsMatch(dr3.GetString(8), "^[0-9.,]+$") Then
 
                         If dr3.GetString(8).Contains(".") Then
-                            ' A dot is swapped for a comma before the implicit conversion to
-                            ' Decimal. The parse therefore relies on the current culture using a
-                            ' comma as decimal separator. Text without a dot goes through CDec
-                            ' unchanged.
-                            pm_userfield2 = (Replace(dr3.GetString(8), ".", ","))
+                            ' A dot is swapped for the current culture's decimal separator before
+                            ' the implicit conversion to Decimal. Text without a dot goes through
+                            ' CDec unchanged.
+                            pm_userfield2 = (Replace(dr3.GetString(8), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                         Else
                             pm_userfield2 = CDec(dr3.GetString(8))
                         End If
@@ -647,7 +646,7 @@ Public Class SyteRoMarkdownSOHReportForm
                     pm_currentcostprice = 0
                 Else
                     If dr3.GetString(9).Contains(".") Then
-                        pm_currentcostprice = (Replace(dr3.GetString(9), ".", ","))
+                        pm_currentcostprice = (Replace(dr3.GetString(9), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                     Else
                         pm_currentcostprice = CDec(dr3.GetString(9))
                     End If
@@ -660,7 +659,7 @@ Public Class SyteRoMarkdownSOHReportForm
                     pm_stdsellingprice = 0
                 Else
                     If dr3.GetString(10).Contains(".") Then
-                        pm_stdsellingprice = (Replace(dr3.GetString(10), ".", ","))
+                        pm_stdsellingprice = (Replace(dr3.GetString(10), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                     Else
                         pm_stdsellingprice = CDec(dr3.GetString(10))
                     End If
@@ -699,7 +698,7 @@ Public Class SyteRoMarkdownSOHReportForm
                     pl_sales_value_ytd = 0
                 Else
                     If dr3.GetString(14).Contains(".") Then
-                        pl_sales_value_ytd = (Replace(dr3.GetString(14), ".", ","))
+                        pl_sales_value_ytd = (Replace(dr3.GetString(14), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                     Else
                         pl_sales_value_ytd = CDec(dr3.GetString(14))
                     End If
@@ -733,7 +732,7 @@ Public Class SyteRoMarkdownSOHReportForm
                     pl_cost_value_ytd = 0
                 Else
                     If dr3.GetString(15).Contains(".") Then
-                        pl_cost_value_ytd = (Replace(dr3.GetString(15), ".", ","))
+                        pl_cost_value_ytd = (Replace(dr3.GetString(15), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                     Else
                         pl_cost_value_ytd = CDec(dr3.GetString(15))
                     End If

@@ -214,7 +214,7 @@ Public Class SyteRoMarkdownSupReportForm
                 Else
                     If System.Text.RegularExpressions.Regex.IsMatch(readerEnterprise08lt.GetString(8), "^[0-9.,]+$") Then
                         If readerEnterprise08lt.GetString(8).Contains(".") Then
-                            decCostPrice = Replace(readerEnterprise08lt.GetString(8), ".", ",")
+                            decCostPrice = Replace(readerEnterprise08lt.GetString(8), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                         Else
                             decCostPrice = CType(readerEnterprise08lt.GetString(8), Decimal)
                         End If
@@ -251,7 +251,7 @@ Public Class SyteRoMarkdownSupReportForm
                     decSellPrice = 0
                 Else
                     If readerEnterprise08lt.GetString(9).Contains(".") Then
-                        decSellPrice = Replace(readerEnterprise08lt.GetString(9), ".", ",")
+                        decSellPrice = Replace(readerEnterprise08lt.GetString(9), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     Else
                         decSellPrice = CType(readerEnterprise08lt.GetString(9), Decimal)
                     End If
@@ -261,7 +261,7 @@ Public Class SyteRoMarkdownSupReportForm
                     decSellPrice = 0
                 Else
                     If readerEnterprise08lt.GetString(10).Contains(".") Then
-                        decSellPrice = Replace(readerEnterprise08lt.GetString(10), ".", ",")
+                        decSellPrice = Replace(readerEnterprise08lt.GetString(10), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     Else
                         decSellPrice = CType(readerEnterprise08lt.GetString(10), Decimal)
                     End If
@@ -318,7 +318,7 @@ Public Class SyteRoMarkdownSupReportForm
                     decYTD = 0
                 Else
                     If readerEnterprise08lt.GetString(14).Contains(".") Then
-                        decYTD = Replace(readerEnterprise08lt.GetString(14), ".", ",")
+                        decYTD = Replace(readerEnterprise08lt.GetString(14), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     Else
                         decYTD = CType(readerEnterprise08lt.GetString(14), Decimal)
                     End If
@@ -337,7 +337,7 @@ Public Class SyteRoMarkdownSupReportForm
                     decMarkDisc = 0
                 Else
                     If readerEnterprise08lt.GetString(15).Contains(".") Then
-                        decMarkDisc = Replace(readerEnterprise08lt.GetString(15), ".", ",")
+                        decMarkDisc = Replace(readerEnterprise08lt.GetString(15), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     Else
                         decMarkDisc = CType(readerEnterprise08lt.GetString(15), Decimal)
                     End If
