@@ -8,13 +8,15 @@ Public Class SyteRoAirtimeReorderReportForm
     Private Sub SyteRoAirtimeReorderReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim FBCONREP As New FbConnection(My.Settings.CSReports)
         Dim FBCMNDREP As New FbCommand
-        FBCONREP.Open()
         Try
+            FBCONREP.Open()
             With FBCMNDREP
                 .Connection = FBCONREP
                 .CommandText = "delete from RPT_AIRTIMEREORDER"
                 .ExecuteNonQuery()
             End With
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             FBCONREP.Close()
             FBCONREP.Dispose()
@@ -104,11 +106,11 @@ Public Class SyteRoAirtimeReorderReportForm
         Dim FBCMND5 As New FbCommand
         Dim FBCMND2 As New FbCommand
         Dim FBCMND3 As New FbCommand
-        FBCON4.Open()
-        FBCON5.Open()
-        FBCON2.Open()
-        FBCON3.Open()
         Try
+            FBCON4.Open()
+            FBCON5.Open()
+            FBCON2.Open()
+            FBCON3.Open()
             With FBCMND4
                 .Connection = FBCON4
             End With
@@ -146,8 +148,8 @@ Public Class SyteRoAirtimeReorderReportForm
                                 " SUM(-TD_SIGN * ((TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) - (TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) * 00.00)) AS TD_LINE_VALUE, SUM(-TD_SIGN * (CASE TH_TRANSACTION_TAX_TYPE WHEN 0 THEN TD_DISCOUNT_AMOUNT + (TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) * 00.00 ELSE TD_DISCOUNT_AMOUNT + TD_LINE_VALUE_EXCLUSIVE * 00.00 End)) AS TD_DISCOUNT_AMOUNT, SUM(CAST(-TD_SIGN * (TD_LINE_TAX - TD_LINE_TAX * 00.00) AS NUMERIC(18,2))) AS TD_LINE_TAX, SUM(CAST(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE - TD_LINE_VALUE_EXCLUSIVE * 00.00) AS NUMERIC(18,2))) AS TD_LINE_VALUE_EXCLUSIVE, SUM(-TD_SIGN * TD_COST_VALUE) AS TD_COST_VALUE, MAX(TD_LOCATION_ID) AS TD_LOCATION_ID, (TD_SUB_TYPE1) AS TD_SUB_TYPE1, (TD_SUB_TYPE2) AS TD_SUB_TYPE2, SUM(CAST(-TD_SIGN * ((TD_LINE_VALUE_EXCLUSIVE - TD_LINE_VALUE_EXCLUSIVE * 00.00) - TD_COST_VALUE) AS NUMERIC(18,2))) AS TD_GROSS_PROFIT, /* " & _
                                 "MAX((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR WHERE PXC_PRODUCTCODE=D.TD_PRODUCTCODE AND PXC_COLOURCODE=D.TD_SUB_TYPE1) || ' - ' || TD_SUB_TYPE1) AS COLOURNAME, MAX((SELECT (PXS_SIZE_DESCRIPTION) FROM PRODUCT_SIZE WHERE PXS_PRODUCTCODE=D.TD_PRODUCTCODE AND PXS_SIZECODE=D.TD_SUB_TYPE2) || ' - ' || TD_SUB_TYPE2) AS SIZENAME, " & _
                                 "//MAX((SELECT MAX (CL_DESCRIPTION) FROM COLOUR_TYPES WHERE CL_CODE=D.TD_SUB_TYPE1 GROUP BY CL_CODE) || ' - ' || TD_SUB_TYPE1) AS COLOURNAME, //MAX((SELECT MAX (SZ_DESCRIPTION) FROM SIZE_TYPES WHERE SZ_CODE=D.TD_SUB_TYPE2 GROUP BY SZ_CODE) || ' - ' || TD_SUB_TYPE2) AS SIZENAME */ MAX(PB_NAME) AS PB_NAME, MAX(PB_NAME || PB_ID) AS PB_NAME_PB_ID, MAX(U1.UF_ID) AS U1_UF_ID, MAX(U1.UF_NAME) AS U1_UF_NAME FROM SALES_TRANSACTION_HEADER JOIN TRANSACTION_TYPES ON (TT_ID=TH_TYPE) LEFT OUTER JOIN STORES ON (ST_ID=TH_STORE_ID) LEFT OUTER JOIN DECORATORS ON (DC_ID=TH_DECORATOR_ID) LEFT OUTER JOIN REGIONS ON (RG_ID=ST_REGION_ID) LEFT OUTER JOIN WORKSTATION_SETUP ON (WK_ID=TH_WORKSTATION_ID AND WK_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN USERS ON (US_ID=TH_USER_ID AND US_STORE_ID=TH_STORE_ID) Join SALES_TRANSACTION_DETAIL D ON (TD_TYPE=TH_TYPE AND TD_STORE_ID=TH_STORE_ID AND TD_DOCUMENT_ID=TH_ID) " & _
-                                "LEFT OUTER JOIN LOCATIONS ON (LC_ID=TD_LOCATION_ID) LEFT OUTER JOIN SALES_REPS ON (SR_ID=TD_SALESREP_ID AND SR_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN PRODUCT_PACKS ON (PK_PRODUCTCODE=TD_PRODUCTCODE AND PK_COSTINGPACK <> 0) LEFT OUTER JOIN CATEGORY C1 ON (C1.CT_CODE=TD_CATEGORY_ID1 AND C1.CT_TYPE='0') LEFT OUTER JOIN CATEGORY C2 ON (C2.CT_CODE=TD_CATEGORY_ID2 AND C2.CT_TYPE='1') LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') LEFT OUTER JOIN PRODUCTS ON (PM_PRODUCTCODE=TD_PRODUCTCODE) LEFT OUTER JOIN PRODUCT_BRANDS ON (PB_ID=PM_BRAND_ID) LEFT OUTER JOIN PRODUCT_USER_FIELDS U1 ON (U1.UF_ID=PM_USERFIELD1 AND U1.UF_TYPE=0) WHERE TH_STORE_ID IN (" & STRStores & ") AND TD_CATEGORY_ID2 IN ('050','060','1000') AND TH_TYPE IN (0,1,2,3,34,35) AND (TH_TRANSACTION_DATE > '" & SqlText(STRFirstTranDate) & "'" & _
-                                " OR (TH_TRANSACTION_DATE = '" & SqlText(STRFirstTranDate) & "' AND TH_TRANSACTION_TIME >= '" & SqlText(STRFirstTranTime) & "')) AND (TH_TRANSACTION_DATE < '" & SqlText(STRToday) & "' OR (TH_TRANSACTION_DATE = '" & SqlText(STRToday) & "' AND TH_TRANSACTION_TIME <= '" & SqlText(STRTranTime) & "')) GROUP BY ST_NAME_ST_ID, C1_CT_NAME_C1_CT_CODE, C2_CT_NAME_C2_CT_CODE, TD_PRODUCTCODE, TD_SUB_TYPE1, TD_SUB_TYPE2 ORDER BY 8, C1_CT_NAME_C1_CT_CODE, C2_CT_NAME_C2_CT_CODE, MAX(TD_PRODUCTCODE), MAX((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR WHERE PXC_PRODUCTCODE=D.TD_PRODUCTCODE AND PXC_COLOURCODE=D.TD_SUB_TYPE1)), MAX((SELECT (PXS_SORT) FROM PRODUCT_SIZE WHERE PXS_PRODUCTCODE=D.TD_PRODUCTCODE AND PXS_SIZECODE=D.TD_SUB_TYPE2))"
+                                "LEFT OUTER JOIN LOCATIONS ON (LC_ID=TD_LOCATION_ID) LEFT OUTER JOIN SALES_REPS ON (SR_ID=TD_SALESREP_ID AND SR_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN PRODUCT_PACKS ON (PK_PRODUCTCODE=TD_PRODUCTCODE AND PK_COSTINGPACK <> 0) LEFT OUTER JOIN CATEGORY C1 ON (C1.CT_CODE=TD_CATEGORY_ID1 AND C1.CT_TYPE='0') LEFT OUTER JOIN CATEGORY C2 ON (C2.CT_CODE=TD_CATEGORY_ID2 AND C2.CT_TYPE='1') LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') LEFT OUTER JOIN PRODUCTS ON (PM_PRODUCTCODE=TD_PRODUCTCODE) LEFT OUTER JOIN PRODUCT_BRANDS ON (PB_ID=PM_BRAND_ID) LEFT OUTER JOIN PRODUCT_USER_FIELDS U1 ON (U1.UF_ID=PM_USERFIELD1 AND U1.UF_TYPE=0) WHERE TH_STORE_ID IN (" & STRStores & ") AND TD_CATEGORY_ID2 IN ('050','060','1000') AND TH_TYPE IN (0,1,2,3,34,35) AND (TH_TRANSACTION_DATE > '" & Format(CDate(STRFirstTranDate), "yyyy-MM-dd") & "'" & _
+                                " OR (TH_TRANSACTION_DATE = '" & Format(CDate(STRFirstTranDate), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & SqlText(STRFirstTranTime) & "')) AND (TH_TRANSACTION_DATE < '" & Format(CDate(STRToday), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(STRToday), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & SqlText(STRTranTime) & "')) GROUP BY ST_NAME_ST_ID, C1_CT_NAME_C1_CT_CODE, C2_CT_NAME_C2_CT_CODE, TD_PRODUCTCODE, TD_SUB_TYPE1, TD_SUB_TYPE2 ORDER BY 8, C1_CT_NAME_C1_CT_CODE, C2_CT_NAME_C2_CT_CODE, MAX(TD_PRODUCTCODE), MAX((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR WHERE PXC_PRODUCTCODE=D.TD_PRODUCTCODE AND PXC_COLOURCODE=D.TD_SUB_TYPE1)), MAX((SELECT (PXS_SORT) FROM PRODUCT_SIZE WHERE PXS_PRODUCTCODE=D.TD_PRODUCTCODE AND PXS_SIZECODE=D.TD_SUB_TYPE2))"
 
             ' Ordinals in the third loop follow this list: 0 store, 1 and 2 categories, 3 code, 4
             ' description, 5 on hand, 6 sales in the range.
@@ -186,29 +188,26 @@ Public Class SyteRoAirtimeReorderReportForm
                 If stronh.Contains(" ") = True Then
                     stronh = Replace(stronh, " ", "")
                 End If
-                ' Despite the names, strytd holds ordinal 15 (MTD sales) and is inserted into
-                ' PL_SALES_QTY_MTD. Likewise strmtd holds ordinal 16 (YTD sales) and goes into
-                ' PL_SALES_QTY_YTD.
-                Dim strytd As String = FBDR.GetString(15)
-                If IsDBNull(strytd) Or IsNothing(strytd) Or strytd = "" Then
-                    strytd = "0"
-                End If
-                Dim strmtd As String = FBDR.GetString(16)
+                Dim strmtd As String = FBDR.GetString(15)
                 If IsDBNull(strmtd) Or IsNothing(strmtd) Or strmtd = "" Then
                     strmtd = "0"
+                End If
+                Dim strytd As String = FBDR.GetString(16)
+                If IsDBNull(strytd) Or IsNothing(strytd) Or strytd = "" Then
+                    strytd = "0"
                 End If
                 Dim strminre As String = FBDR.GetString(17)
                 If IsDBNull(strminre) Or IsNothing(strminre) Or strminre = "" Then
                     strminre = "0"
                 End If
-                ' The conversion to Decimal follows the current culture. Swapping the dot for a
-                ' comma suits a culture whose decimal separator is a comma.
+                ' The conversion to Decimal follows the current culture, so the dot is swapped for
+                ' that culture's decimal separator first.
                 Dim decCV As Decimal
                 If FBDR.GetString(13) = "" Then
                     decCV = 0.0
                 Else
                     If FBDR.GetString(13).Contains(".") Then
-                        decCV = Replace(FBDR.GetString(13), ".", ",")
+                        decCV = Replace(FBDR.GetString(13), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     Else
                         decCV = FBDR.GetString(13)
                     End If
@@ -221,7 +220,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     decRV = 0.0
                 Else
                     If FBDR.GetString(14).Contains(".") Then
-                        decRV = Replace(FBDR.GetString(14), ".", ",")
+                        decRV = Replace(FBDR.GetString(14), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
                     Else
                         decRV = FBDR.GetString(14)
                     End If
@@ -232,7 +231,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     With FBCMND4
                         ' Every value is stored as quoted text. TD_LINE_QTY and FWD_COVER start at
                         ' '0' and are set by the two later passes, while REP_UNITS stays '0'.
-                        .CommandText = "INSERT INTO RPT_AIRTIMEREORDER (ST_NAME, C1_CT_NAME_C1_CT_CODE, C2_CT_NAME_C2_CT_CODE, PM_PRODUCTCODE, PM_DESCRIPTION, PL_QTYONHAND, TD_LINE_QTY, PL_SALES_QTY_MTD, PL_SALES_QTY_YTD, PL_MIN_REORDER_LEVEL, REP_UNITS, PM_COSTVALUE, PM_RETAILVALUE, FWD_COVER) values('" & SqlText(StrResSearch) & "','" & SqlText(StrDept) & "','" & SqlText(strcategory) & "','" & SqlText(strcode) & "','" & SqlText(strdesc) & "','" & SqlText(stronh) & "','0','" & SqlText(strytd) & "','" & SqlText(strmtd) & "','" & SqlText(strminre) & "','0','" & SqlText(CostValue) & "','" & SqlText(SellValue) & "','0')"
+                        .CommandText = "INSERT INTO RPT_AIRTIMEREORDER (ST_NAME, C1_CT_NAME_C1_CT_CODE, C2_CT_NAME_C2_CT_CODE, PM_PRODUCTCODE, PM_DESCRIPTION, PL_QTYONHAND, TD_LINE_QTY, PL_SALES_QTY_MTD, PL_SALES_QTY_YTD, PL_MIN_REORDER_LEVEL, REP_UNITS, PM_COSTVALUE, PM_RETAILVALUE, FWD_COVER) values('" & SqlText(StrResSearch) & "','" & SqlText(StrDept) & "','" & SqlText(strcategory) & "','" & SqlText(strcode) & "','" & SqlText(strdesc) & "','" & SqlText(stronh) & "','0','" & SqlText(strmtd) & "','" & SqlText(strytd) & "','" & SqlText(strminre) & "','0','" & SqlText(CostValue) & "','" & SqlText(SellValue) & "','0')"
 
                         .ExecuteNonQuery()
                         SyteRoMainForm.lblStatus.Text = "Loading airtime data. " & j
@@ -251,6 +250,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
+                    Exit Sub
                 End Try
             End While
             FBDR.Close()
@@ -311,6 +311,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     FBCON2.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             FBDR2.Close()
@@ -342,19 +343,17 @@ Public Class SyteRoAirtimeReorderReportForm
                 End If
                 Dim strstronh As String = FBDR3.GetString(5)
                 Dim strsmtdsale As String = FBDR3.GetString(6)
-                ' Despite its name, this is sales in the range divided by stock on hand, and it is
-                ' written to FWD_COVER, not REP_UNITS. For example, 30 sold against 120 on hand
-                ' gives 0.25.
-                Dim strrepunits As String = strsmtdsale / strstronh
-                If IsDBNull(strrepunits) Or IsNothing(strrepunits) Or strrepunits = "" Or strrepunits = "0" Then
-                    strrepunits = "0"
+                ' Sales in the range divided by stock on hand: 30 sold against 120 on hand gives 0.25.
+                Dim strfwdcover As String = strsmtdsale / strstronh
+                If IsDBNull(strfwdcover) Or IsNothing(strfwdcover) Or strfwdcover = "" Or strfwdcover = "0" Then
+                    strfwdcover = "0"
                 End If
-                strrepunits = FormatNumber(strrepunits, 2)
+                strfwdcover = FormatNumber(strfwdcover, 2)
                 Dim strcode3 As String = FBDR3.GetString(3)
                 Dim strdesc3 As String = FBDR3.GetString(4)
                 Try
                     With FBCMND4
-                        .CommandText = "update RPT_AIRTIMEREORDER set FWD_COVER='" & SqlText(strrepunits) & "' WHERE ST_NAME='" & SqlText(StrResSearch3) & "'AND C1_CT_NAME_C1_CT_CODE ='" & SqlText(StrDept3) & "'AND C2_CT_NAME_C2_CT_CODE='" & SqlText(strcategory3) & "'AND PM_PRODUCTCODE='" & SqlText(strcode3) & "'AND PM_DESCRIPTION='" & SqlText(strdesc3) & "'"
+                        .CommandText = "update RPT_AIRTIMEREORDER set FWD_COVER='" & SqlText(strfwdcover) & "' WHERE ST_NAME='" & SqlText(StrResSearch3) & "'AND C1_CT_NAME_C1_CT_CODE ='" & SqlText(StrDept3) & "'AND C2_CT_NAME_C2_CT_CODE='" & SqlText(strcategory3) & "'AND PM_PRODUCTCODE='" & SqlText(strcode3) & "'AND PM_DESCRIPTION='" & SqlText(strdesc3) & "'"
 
                         .ExecuteNonQuery()
                         SyteRoMainForm.lblStatus.Text = "Loading report totals. " & l
@@ -370,6 +369,7 @@ Public Class SyteRoAirtimeReorderReportForm
                     FBCON3.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             FBDR3.Close()

@@ -74,10 +74,9 @@ Public Class SyteRoInventory123ReportForm
         cmTrader = New FbCommand
         cmTrader1 = New FbCommand
 
-        cnReportTransaction.Open()
-        cnTrader.Open()
-
         Try
+            cnReportTransaction.Open()
+            cnTrader.Open()
             cmReport.Connection = cnReportTransaction
             cmTrader.Connection = cnTrader
 
@@ -211,6 +210,7 @@ Public Class SyteRoInventory123ReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     System.Windows.Forms.Application.DoEvents()
+                    Exit Sub
                 End Try
 
             End While
@@ -294,6 +294,7 @@ Public Class SyteRoInventory123ReportForm
                 SyteRoMainForm.PrgMain.Value = 0
                 SyteRoMainForm.lblStatus.Text = "Ready."
                 System.Windows.Forms.Application.DoEvents()
+                Exit Sub
             End Try
 
             sdrReport.Close()
@@ -442,6 +443,7 @@ Public Class SyteRoInventory123ReportForm
                 SyteRoMainForm.PrgMain.Value = 0
                 SyteRoMainForm.lblStatus.Text = "Ready."
                 System.Windows.Forms.Application.DoEvents()
+                Exit Sub
             End Try
 
             sdrReport.Close()
@@ -522,12 +524,14 @@ Public Class SyteRoInventory123ReportForm
         cnReport = New FbConnection(My.Settings.CSReports)
         cmReport = New FbCommand
 
-        cnReport.Open()
         Try
+            cnReport.Open()
             cmReport.Connection = cnReport
             cmReport.CommandText = "delete from RPT_INVENTORY123"
             cmReport.ExecuteNonQuery()
 
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             cnReport.Close()
             cnReport.Dispose()

@@ -6,11 +6,13 @@ Public Class SyteRoInventoryGlobalReportForm
     Private Sub SyteRoInventoryGlobalReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim FBConnectionLevel1 As New FbConnection(My.Settings.CSReports)
         Dim FBCommandLevel1 As New FbCommand
-        FBConnectionLevel1.Open()
         Try
+            FBConnectionLevel1.Open()
             FBCommandLevel1.Connection = FBConnectionLevel1
             FBCommandLevel1.CommandText = "delete from RPT_INVENTORYGLOBAL"
             FBCommandLevel1.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             FBConnectionLevel1.Close()
             FBConnectionLevel1.Dispose()
@@ -63,12 +65,12 @@ Public Class SyteRoInventoryGlobalReportForm
         Dim FBCommandLevel2_ST As New FbCommand
         Dim FBCommandLevel2_FR As New FbCommand
         Dim FBCommandLevel2_GR As New FbCommand
-        FBConnectionLevel1.Open()
-        FBConnectionLevel2_ST.Open()
-        FBConnectionLevel2_FR.Open()
-        FBConnectionLevel2_GR.Open()
 
         Try
+            FBConnectionLevel1.Open()
+            FBConnectionLevel2_ST.Open()
+            FBConnectionLevel2_FR.Open()
+            FBConnectionLevel2_GR.Open()
             FBCommandLevel1.Connection = FBConnectionLevel1
             FBCommandLevel2_ST.Connection = FBConnectionLevel2_ST
             FBCommandLevel2_FR.Connection = FBConnectionLevel2_FR
@@ -306,7 +308,7 @@ Public Class SyteRoInventoryGlobalReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
-                    Exit While
+                    Exit Sub
                 End Try
             End While
             FBDataReaderLevel2_ST.Close()
@@ -368,7 +370,7 @@ Public Class SyteRoInventoryGlobalReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
-                    Exit While
+                    Exit Sub
                 End Try
             End While
             FBDataReaderLevel2_FR.Close()
@@ -429,7 +431,7 @@ Public Class SyteRoInventoryGlobalReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
-                    Exit While
+                    Exit Sub
                 End Try
             End While
             FBDataReaderLevel2_GR.Close()

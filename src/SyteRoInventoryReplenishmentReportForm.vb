@@ -57,11 +57,13 @@ Public Class SyteRoInventoryReplenishmentReportForm
         Dim FBCon As New FbConnection(My.Settings.CSReports)
         Dim FBCmd As New FbCommand
 
-        FBCon.Open()
         Try
+            FBCon.Open()
             FBCmd.Connection = FBCon
             FBCmd.CommandText = "delete from RPT_INVENTORYREPLENISHMENT"
             FBCmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             FBCon.Close()
             FBCon.Dispose()
@@ -148,15 +150,15 @@ Public Class SyteRoInventoryReplenishmentReportForm
         Dim FBCMDTraderReplenishmentGlobal As New FbCommand
         '*****End create the db objects
 
-        '*****Open the connections
-        FBCNSyteRo.Open()
-        FBCNTrader.Open()
-        FBCNTraderStores.Open()
-        FBCNTraderReplenishmentRetail.Open()
-        FBCNTraderReplenishmentGlobal.Open()
-        '*****End open the connections
-
         Try
+            '*****Open the connections
+            FBCNSyteRo.Open()
+            FBCNTrader.Open()
+            FBCNTraderStores.Open()
+            FBCNTraderReplenishmentRetail.Open()
+            FBCNTraderReplenishmentGlobal.Open()
+            '*****End open the connections
+
             '*****Point the command the the connections
             FBCMDSyteRo.Connection = FBCNSyteRo
             FBCMDTrader.Connection = FBCNTrader
@@ -223,9 +225,9 @@ Public Class SyteRoInventoryReplenishmentReportForm
             ' plus tax. GPPERCENT returns 100 when net exclusive sales sum to 0, which avoids a
             ' division by zero. Otherwise it is 100 * profit / sales; for example, sales of 200
             ' with a cost of 150 give 100 * 50 / 200 = 25.
-            FBCMDTrader.Parameters.AddWithValue("@DateFrom", TraDateFrom)
+            FBCMDTrader.Parameters.AddWithValue("@DateFrom", Format(CDate(TraDateFrom), "yyyy-MM-dd"))
             FBCMDTrader.Parameters.AddWithValue("@TimeFrom", TraTimeFrom)
-            FBCMDTrader.Parameters.AddWithValue("@DateTo", TraDateTo)
+            FBCMDTrader.Parameters.AddWithValue("@DateTo", Format(CDate(TraDateTo), "yyyy-MM-dd"))
             FBCMDTrader.Parameters.AddWithValue("@TimeTo", TraTimeTo)
 
             ' Stock on hand for the chosen stores, one row per product. PRODUCT_COLOUR and

@@ -11,14 +11,15 @@ Public Class SyteRoInventoryTopSellersReportForm
         Dim SQLReportsConnection As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         Dim SQLReportsCommand As New FirebirdSql.Data.FirebirdClient.FbCommand
 
-        SQLReportsConnection.Open()
-
         Try
+            SQLReportsConnection.Open()
 
             SQLReportsCommand.Connection = SQLReportsConnection
             SQLReportsCommand.CommandText = "delete from RPT_INVENTORYTOPSELLERS"
             SQLReportsCommand.ExecuteNonQuery()
 
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             SQLReportsConnection.Close()
             SQLReportsConnection.Dispose()
@@ -134,7 +135,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                     SQLTraderConnection.Open()
                     SQLTraderCommand.Connection = SQLTraderConnection
 
-                    SQLTraderCommand.CommandText = "SELECT Case SUM(CAST(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE) As NUMERIC(18, 2))) When 0 Then MAX(100) Else 100 * SUM(CAST(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE - TD_COST_VALUE) AS NUMERIC(18,2))) / SUM(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE)) END AS GPPERCENT, SUM(-TD_SIGN * TD_QTY * TD_PACK_QTY) As TD_LINE_QTY, MAX(TH_TYPE) As TH_TYPE, MAX(TH_TRANSACTION_DATE) As TH_TRANSACTION_DATE,  MAX(RG_NAME) As RG_NAME, MAX(ST_NAME || ST_ID) As ST_NAME_ST_ID, MAX(ST_ID) As ST_ID, MAX(ST_NAME) As ST_NAME, MAX(LC_NAME || LC_ID) As LC_NAME_LC_ID, MAX(LC_NAME) As LC_NAME, MAX((C1.CT_NAME || ' (' || TD_CATEGORY_ID1 || ')')) AS C1_CT_NAME_C1_CT_CODE, MAX((C2.CT_NAME || ' (' || TD_CATEGORY_ID2 || ')')) AS C2_CT_NAME_C2_CT_CODE, MAX((C3.CT_NAME || ' (' || TD_CATEGORY_ID3 || ')')) AS C3_CT_NAME_C3_CT_CODE, MAX((C4.CT_NAME || ' (' || TD_CATEGORY_ID4 || ')')) AS C4_CT_NAME_C4_CT_CODE, MAX((TD_CATEGORY_ID1)) AS C1_CAT_CODE, MAX((TD_CATEGORY_ID2)) AS C2_CAT_CODE, MAX((TD_CATEGORY_ID3)) AS C3_CAT_CODE, MAX((TD_CATEGORY_ID4)) AS C4_CAT_CODE, MAX(TD_ITEMTYPE) As PM_ITEMTYPE, MAX(PK_QTY) As PK_QTY, (TD_PRODUCTCODE) AS TD_PRODUCTCODE, MAX(TD_DESCRIPTION) As TD_DESCRIPTION, MAX(TD_SUB_TYPE1) As TD_SUBTYPE1, MAX(TD_SUB_TYPE2) As TD_SUBTYPE2, SUM(-TD_SIGN * ((TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) - (TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) * 00.00)) As TD_LINE_VALUE, SUM(CAST(-TD_SIGN * (TD_LINE_TAX - TD_LINE_TAX * 00.00) As NUMERIC(18, 2))) As TD_LINE_TAX, SUM(CAST(-TD_SIGN * TD_LINE_VALUE_EXCLUSIVE As NUMERIC(18, 2))) As TD_LINE_VALUE_EXCLUSIVE, SUM(-TD_SIGN * TD_COST_VALUE) As TD_COST_VALUE, SUM(CAST(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE - TD_COST_VALUE) As NUMERIC(18, 2))) As TD_GROSS_PROFIT FROM SALES_TRANSACTION_HEADER JOIN TRANSACTION_TYPES ON (TT_ID=TH_TYPE) LEFT OUTER JOIN STORES ON (ST_ID=TH_STORE_ID) LEFT OUTER JOIN REGIONS ON (RG_ID=ST_REGION_ID) JOIN SALES_TRANSACTION_DETAIL ON (TD_TYPE=TH_TYPE And TD_STORE_ID=TH_STORE_ID And TD_DOCUMENT_ID=TH_ID) LEFT OUTER JOIN LOCATIONS ON (LC_ID=TD_LOCATION_ID) LEFT OUTER JOIN PRODUCT_PACKS ON (PK_PRODUCTCODE=TD_PRODUCTCODE And PK_COSTINGPACK <> 0) LEFT OUTER JOIN CATEGORY C1 ON (C1.CT_CODE=TD_CATEGORY_ID1 And C1.CT_TYPE='0') LEFT OUTER JOIN CATEGORY C2 ON (C2.CT_CODE=TD_CATEGORY_ID2 And C2.CT_TYPE='1') LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 And C3.CT_TYPE='2') LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 And C4.CT_TYPE='3') WHERE TH_TRANSACTION_DATE > '1900-01-01' AND TH_STORE_ID In (" + TraStoreID + ") AND TD_CATEGORY_ID1 IN (" + TraDepartmentID + ") AND TD_CATEGORY_ID4 IN (" + TraSeasonID + ") AND TH_TYPE IN (0, 1, 2, 3, 34, 35) AND (TH_TRANSACTION_DATE > '" + TraTransactionDateFrom + "' OR (TH_TRANSACTION_DATE = '" + TraTransactionDateFrom + "' AND TH_TRANSACTION_TIME >= '" + TraTimeFrom + "')) AND (TH_TRANSACTION_DATE < '" + TraTransactionDateTo + "' OR (TH_TRANSACTION_DATE = '" + TraTransactionDateTo + "' AND TH_TRANSACTION_TIME <= '" + TraTimeTo + "')) GROUP BY TD_PRODUCTCODE ORDER BY TD_GROSS_PROFIT DESC "
+                    SQLTraderCommand.CommandText = "SELECT Case SUM(CAST(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE) As NUMERIC(18, 2))) When 0 Then MAX(100) Else 100 * SUM(CAST(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE - TD_COST_VALUE) AS NUMERIC(18,2))) / SUM(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE)) END AS GPPERCENT, SUM(-TD_SIGN * TD_QTY * TD_PACK_QTY) As TD_LINE_QTY, MAX(TH_TYPE) As TH_TYPE, MAX(TH_TRANSACTION_DATE) As TH_TRANSACTION_DATE,  MAX(RG_NAME) As RG_NAME, MAX(ST_NAME || ST_ID) As ST_NAME_ST_ID, MAX(ST_ID) As ST_ID, MAX(ST_NAME) As ST_NAME, MAX(LC_NAME || LC_ID) As LC_NAME_LC_ID, MAX(LC_NAME) As LC_NAME, MAX((C1.CT_NAME || ' (' || TD_CATEGORY_ID1 || ')')) AS C1_CT_NAME_C1_CT_CODE, MAX((C2.CT_NAME || ' (' || TD_CATEGORY_ID2 || ')')) AS C2_CT_NAME_C2_CT_CODE, MAX((C3.CT_NAME || ' (' || TD_CATEGORY_ID3 || ')')) AS C3_CT_NAME_C3_CT_CODE, MAX((C4.CT_NAME || ' (' || TD_CATEGORY_ID4 || ')')) AS C4_CT_NAME_C4_CT_CODE, MAX((TD_CATEGORY_ID1)) AS C1_CAT_CODE, MAX((TD_CATEGORY_ID2)) AS C2_CAT_CODE, MAX((TD_CATEGORY_ID3)) AS C3_CAT_CODE, MAX((TD_CATEGORY_ID4)) AS C4_CAT_CODE, MAX(TD_ITEMTYPE) As PM_ITEMTYPE, MAX(PK_QTY) As PK_QTY, (TD_PRODUCTCODE) AS TD_PRODUCTCODE, MAX(TD_DESCRIPTION) As TD_DESCRIPTION, MAX(TD_SUB_TYPE1) As TD_SUBTYPE1, MAX(TD_SUB_TYPE2) As TD_SUBTYPE2, SUM(-TD_SIGN * ((TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) - (TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) * 00.00)) As TD_LINE_VALUE, SUM(CAST(-TD_SIGN * (TD_LINE_TAX - TD_LINE_TAX * 00.00) As NUMERIC(18, 2))) As TD_LINE_TAX, SUM(CAST(-TD_SIGN * TD_LINE_VALUE_EXCLUSIVE As NUMERIC(18, 2))) As TD_LINE_VALUE_EXCLUSIVE, SUM(-TD_SIGN * TD_COST_VALUE) As TD_COST_VALUE, SUM(CAST(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE - TD_COST_VALUE) As NUMERIC(18, 2))) As TD_GROSS_PROFIT FROM SALES_TRANSACTION_HEADER JOIN TRANSACTION_TYPES ON (TT_ID=TH_TYPE) LEFT OUTER JOIN STORES ON (ST_ID=TH_STORE_ID) LEFT OUTER JOIN REGIONS ON (RG_ID=ST_REGION_ID) JOIN SALES_TRANSACTION_DETAIL ON (TD_TYPE=TH_TYPE And TD_STORE_ID=TH_STORE_ID And TD_DOCUMENT_ID=TH_ID) LEFT OUTER JOIN LOCATIONS ON (LC_ID=TD_LOCATION_ID) LEFT OUTER JOIN PRODUCT_PACKS ON (PK_PRODUCTCODE=TD_PRODUCTCODE And PK_COSTINGPACK <> 0) LEFT OUTER JOIN CATEGORY C1 ON (C1.CT_CODE=TD_CATEGORY_ID1 And C1.CT_TYPE='0') LEFT OUTER JOIN CATEGORY C2 ON (C2.CT_CODE=TD_CATEGORY_ID2 And C2.CT_TYPE='1') LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 And C3.CT_TYPE='2') LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 And C4.CT_TYPE='3') WHERE TH_TRANSACTION_DATE > '1900-01-01' AND TH_STORE_ID In (" + TraStoreID + ") AND TD_CATEGORY_ID1 IN (" + TraDepartmentID + ") AND TD_CATEGORY_ID4 IN (" + TraSeasonID + ") AND TH_TYPE IN (0, 1, 2, 3, 34, 35) AND (TH_TRANSACTION_DATE > '" + Format(CDate(TraTransactionDateFrom), "yyyy-MM-dd") + "' OR (TH_TRANSACTION_DATE = '" + Format(CDate(TraTransactionDateFrom), "yyyy-MM-dd") + "' AND TH_TRANSACTION_TIME >= '" + TraTimeFrom + "')) AND (TH_TRANSACTION_DATE < '" + Format(CDate(TraTransactionDateTo), "yyyy-MM-dd") + "' OR (TH_TRANSACTION_DATE = '" + Format(CDate(TraTransactionDateTo), "yyyy-MM-dd") + "' AND TH_TRANSACTION_TIME <= '" + TraTimeTo + "')) GROUP BY TD_PRODUCTCODE ORDER BY TD_GROSS_PROFIT DESC "
 
                     SyteRoMainForm.lblStatus.Text = "Loading top inventory data"
                     Application.DoEvents()
@@ -234,8 +235,9 @@ Public Class SyteRoInventoryTopSellersReportForm
 
                         Try
 
-                            SQLReportsCommand1.CommandText = "INSERT INTO RPT_INVENTORYTOPSELLERS (TD_PRODUCTCODE, TD_DESCRIPTION, TD_LINE_QTY, TD_LINE_VALUE_EXCLUSIVE, TD_LINE_VALUE, TD_COST_VALUE, TD_GROSS_PROFIT, GPPERCENT, TD_SUBTYPE1, TD_SUBTYPE2) values(@TD_PRODUCTCODE, @TD_DESCRIPTION, @TD_LINE_QTY, @TD_LINE_VALUE_EXCLUSIVE, @TD_LINE_VALUE, @TD_COST_VALUE, @TD_GROSS_PROFIT, @GPPERCENT, @TD_SUBTYPE1, @TD_SUBTYPE2)"
+                            SQLReportsCommand1.CommandText = "INSERT INTO RPT_INVENTORYTOPSELLERS (TD_LINENO, TD_PRODUCTCODE, TD_DESCRIPTION, TD_LINE_QTY, TD_LINE_VALUE_EXCLUSIVE, TD_LINE_VALUE, TD_COST_VALUE, TD_GROSS_PROFIT, GPPERCENT, TD_SUBTYPE1, TD_SUBTYPE2) values(@TD_LINENO, @TD_PRODUCTCODE, @TD_DESCRIPTION, @TD_LINE_QTY, @TD_LINE_VALUE_EXCLUSIVE, @TD_LINE_VALUE, @TD_COST_VALUE, @TD_GROSS_PROFIT, @GPPERCENT, @TD_SUBTYPE1, @TD_SUBTYPE2)"
                             SQLReportsCommand1.Parameters.Clear()
+                            SQLReportsCommand1.Parameters.AddWithValue("@TD_LINENO", CStr(Content))
                             SQLReportsCommand1.Parameters.AddWithValue("@TD_PRODUCTCODE", TraPRODUCTCODE)
                             SQLReportsCommand1.Parameters.AddWithValue("@TD_DESCRIPTION", TraTD_DESCRIPTION)
                             SQLReportsCommand1.Parameters.AddWithValue("@TD_LINE_QTY", TraTD_LINE_QTY)
@@ -275,7 +277,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
                     Loop
 
@@ -383,7 +385,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
 
                     Loop
@@ -501,7 +503,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
 
                     Loop
@@ -610,7 +612,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
 
                     Loop
@@ -647,7 +649,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                     SQLReportsConnectionLineNumber.Open()
                     SQLReportsCommandLineNumber.Connection = SQLReportsConnectionLineNumber
 
-                    SQLReportsCommandLineNumber.CommandText = "SELECT TD_LINENO, TD_PRODUCTCODE, TD_SUBTYPE1, TD_SUBTYPE2, TD_DESCRIPTION, PL_QTYONHAND_GLO, PL_QTYONHAND_RET, PL_QTYONHAND_STO, PL_QTYONHAND_TOT, TD_LINE_QTY, TD_LINE_VALUE_EXCLUSIVE, TD_LINE_VALUE, TD_COST_VALUE, TD_GROSS_PROFIT, GPPERCENT, TD_QTY_CQ, TH_TRANSACTION_DATE_CQ, US_NAME_CQ FROM RPT_INVENTORYTOPSELLERS"
+                    SQLReportsCommandLineNumber.CommandText = "SELECT TD_LINENO, TD_PRODUCTCODE, TD_SUBTYPE1, TD_SUBTYPE2, TD_DESCRIPTION, PL_QTYONHAND_GLO, PL_QTYONHAND_RET, PL_QTYONHAND_STO, PL_QTYONHAND_TOT, TD_LINE_QTY, TD_LINE_VALUE_EXCLUSIVE, TD_LINE_VALUE, TD_COST_VALUE, TD_GROSS_PROFIT, GPPERCENT, TD_QTY_CQ, TH_TRANSACTION_DATE_CQ, US_NAME_CQ FROM RPT_INVENTORYTOPSELLERS ORDER BY CAST(TD_LINENO AS INTEGER)"
 
                     SyteRoMainForm.lblStatus.Text = "Loading inventory line number"
                     Application.DoEvents()
@@ -702,7 +704,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
                     Loop
 
@@ -739,7 +741,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                     SQLTraderConnectionGlobal.Open()
                     SQLTraderCommandGlobal.Connection = SQLTraderConnectionGlobal
 
-                    SQLTraderCommandGlobal.CommandText = "SELECT TH_STORE_ID || TH_ID As TH_STORE_ID_TH_ID, MAX(TD_PRODUCTCODE) As TD_PRODUCTCODE, MAX(CASE CHAR_LENGTH(TD_SUB_TYPE1) When 0 Then TD_DESCRIPTION || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 Else SUBSTRING(TD_DESCRIPTION FROM 1 For 30) || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 End) As TD_DESCRIPTION, MAX(TD_QTY) As TD_QTY, MAX(TD_RETAIL_PRICE) As TD_RETAIL_PRICE, MAX(TD_LINE_VALUE) As TD_LINE_VALUE, MAX(TD_DISCOUNT_AMOUNT) As TD_DISCOUNT_AMOUNT, MAX(TH_ACCOUNTCODE) As TH_ACCOUNTCODE, MAX(TH_CUSTOMER_NAME) As TH_CUSTOMER_NAME, MAX(TH_ADDRESS_1 || CASE TH_ADDRESS_2 WHEN '' THEN '' ELSE ', ' || TH_ADDRESS_2 END || CASE TH_ADDRESS_3 WHEN '' THEN '' ELSE ', ' || TH_ADDRESS_3 END || CASE TH_ADDRESS_4 WHEN '' THEN '' ELSE ', ' || TH_ADDRESS_4 END || CASE TH_ADDRESS_5 WHEN '' THEN '' ELSE ', ' || TH_ADDRESS_5 END) AS TH_ADDRESS, MAX(COALESCE(DB_TELEPHONE1, DB_TELEPHONE2, DB_MOBILE, TH_TELEPHONE)) As TH_TELEPHONE, (TH_ID) as TH_ID, MAX(TH_TYPE) As TH_TYPE, MAX(TH_TRANSACTION_DATE) As TH_TRANSACTION_DATE, MAX(TH_TRANSACTION_TIME) As TH_TRANSACTION_TIME, MAX(TH_TRANSACTION_TOTAL - TH_DEPOSIT_AMOUNT) As TH_TRANSACTION_TOTAL, MAX(TH_TRANSACTION_TOTAL) As TH_BEFORE_TOTAL, MAX(TH_DEPOSIT_AMOUNT) As TH_DEPOSIT_AMOUNT, MAX(CASE TH_TYPE WHEN 4 THEN 'CURRENT' ELSE 'CANCELLED' END) AS STATUS, MAX(ST_NAME || ST_ID) As ST_NAME_ST_ID, MAX(ST_ID) As ST_ID, MAX(ST_NAME) As ST_NAME, MAX(WK_NAME || (WK_STORE_ID * 10000 + WK_ID)) As WK_NAME_WK_STORE_ID_WK_ID, MAX(WK_NAME) As WK_NAME, MAX(US_NAME || (US_STORE_ID * 10000 + US_ID)) As US_NAME_US_STORE_ID_US_ID, MAX(US_NAME) As US_NAME, MAX(SR_NAME || (SR_STORE_ID * 10000 + SR_ID)) As SR_NAME_SR_STORE_ID_SR_ID, MAX(SR_NAME) As SR_NAME FROM SALES_TRANSACTION_HEADER Left OUTER JOIN CUSTOMERS ON (DB_ACCOUNTCODE=TH_ACCOUNTCODE) Left OUTER JOIN STORES ON (ST_ID=TH_STORE_ID) Left OUTER JOIN WORKSTATION_SETUP ON (WK_ID=TH_WORKSTATION_ID And WK_STORE_ID=TH_STORE_ID) Left OUTER JOIN USERS ON (US_ID=TH_USER_ID And US_STORE_ID=TH_STORE_ID) Left OUTER JOIN SALES_REPS ON (SR_ID=TH_DEFAULT_REP And SR_STORE_ID=TH_STORE_ID) Left OUTER JOIN SALES_TRANSACTION_DETAIL ON (TD_STORE_ID=TH_STORE_ID And TD_TYPE=TH_TYPE And TD_DOCUMENT_ID=TH_ID) WHERE TH_TRANSACTION_DATE > '1900-01-01' AND TH_TYPE = 4 And (TH_TRANSACTION_DATE > '" + TraTransactionDateFrom + "' OR (TH_TRANSACTION_DATE = '" + TraTransactionDateFrom + "' AND TH_TRANSACTION_TIME >= '" + TraTimeFrom + "')) AND (TH_TRANSACTION_DATE < '" + TraTransactionDateTo + "' OR (TH_TRANSACTION_DATE = '" + TraTransactionDateTo + "' AND TH_TRANSACTION_TIME <= '" + TraTimeTo + "')) AND TH_STORE_ID In (" + TraTraStoreIDPO + ") GROUP BY TH_STORE_ID, TH_ID, TD_LINE_ID ORDER BY 9"
+                    SQLTraderCommandGlobal.CommandText = "SELECT TH_STORE_ID || TH_ID As TH_STORE_ID_TH_ID, MAX(TD_PRODUCTCODE) As TD_PRODUCTCODE, MAX(CASE CHAR_LENGTH(TD_SUB_TYPE1) When 0 Then TD_DESCRIPTION || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 Else SUBSTRING(TD_DESCRIPTION FROM 1 For 30) || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 End) As TD_DESCRIPTION, MAX(TD_QTY) As TD_QTY, MAX(TD_RETAIL_PRICE) As TD_RETAIL_PRICE, MAX(TD_LINE_VALUE) As TD_LINE_VALUE, MAX(TD_DISCOUNT_AMOUNT) As TD_DISCOUNT_AMOUNT, MAX(TH_ACCOUNTCODE) As TH_ACCOUNTCODE, MAX(TH_CUSTOMER_NAME) As TH_CUSTOMER_NAME, MAX(TH_ADDRESS_1 || CASE TH_ADDRESS_2 WHEN '' THEN '' ELSE ', ' || TH_ADDRESS_2 END || CASE TH_ADDRESS_3 WHEN '' THEN '' ELSE ', ' || TH_ADDRESS_3 END || CASE TH_ADDRESS_4 WHEN '' THEN '' ELSE ', ' || TH_ADDRESS_4 END || CASE TH_ADDRESS_5 WHEN '' THEN '' ELSE ', ' || TH_ADDRESS_5 END) AS TH_ADDRESS, MAX(COALESCE(DB_TELEPHONE1, DB_TELEPHONE2, DB_MOBILE, TH_TELEPHONE)) As TH_TELEPHONE, (TH_ID) as TH_ID, MAX(TH_TYPE) As TH_TYPE, MAX(TH_TRANSACTION_DATE) As TH_TRANSACTION_DATE, MAX(TH_TRANSACTION_TIME) As TH_TRANSACTION_TIME, MAX(TH_TRANSACTION_TOTAL - TH_DEPOSIT_AMOUNT) As TH_TRANSACTION_TOTAL, MAX(TH_TRANSACTION_TOTAL) As TH_BEFORE_TOTAL, MAX(TH_DEPOSIT_AMOUNT) As TH_DEPOSIT_AMOUNT, MAX(CASE TH_TYPE WHEN 4 THEN 'CURRENT' ELSE 'CANCELLED' END) AS STATUS, MAX(ST_NAME || ST_ID) As ST_NAME_ST_ID, MAX(ST_ID) As ST_ID, MAX(ST_NAME) As ST_NAME, MAX(WK_NAME || (WK_STORE_ID * 10000 + WK_ID)) As WK_NAME_WK_STORE_ID_WK_ID, MAX(WK_NAME) As WK_NAME, MAX(US_NAME || (US_STORE_ID * 10000 + US_ID)) As US_NAME_US_STORE_ID_US_ID, MAX(US_NAME) As US_NAME, MAX(SR_NAME || (SR_STORE_ID * 10000 + SR_ID)) As SR_NAME_SR_STORE_ID_SR_ID, MAX(SR_NAME) As SR_NAME FROM SALES_TRANSACTION_HEADER Left OUTER JOIN CUSTOMERS ON (DB_ACCOUNTCODE=TH_ACCOUNTCODE) Left OUTER JOIN STORES ON (ST_ID=TH_STORE_ID) Left OUTER JOIN WORKSTATION_SETUP ON (WK_ID=TH_WORKSTATION_ID And WK_STORE_ID=TH_STORE_ID) Left OUTER JOIN USERS ON (US_ID=TH_USER_ID And US_STORE_ID=TH_STORE_ID) Left OUTER JOIN SALES_REPS ON (SR_ID=TH_DEFAULT_REP And SR_STORE_ID=TH_STORE_ID) Left OUTER JOIN SALES_TRANSACTION_DETAIL ON (TD_STORE_ID=TH_STORE_ID And TD_TYPE=TH_TYPE And TD_DOCUMENT_ID=TH_ID) WHERE TH_TRANSACTION_DATE > '1900-01-01' AND TH_TYPE = 4 And (TH_TRANSACTION_DATE > '" + Format(CDate(TraTransactionDateFrom), "yyyy-MM-dd") + "' OR (TH_TRANSACTION_DATE = '" + Format(CDate(TraTransactionDateFrom), "yyyy-MM-dd") + "' AND TH_TRANSACTION_TIME >= '" + TraTimeFrom + "')) AND (TH_TRANSACTION_DATE < '" + Format(CDate(TraTransactionDateTo), "yyyy-MM-dd") + "' OR (TH_TRANSACTION_DATE = '" + Format(CDate(TraTransactionDateTo), "yyyy-MM-dd") + "' AND TH_TRANSACTION_TIME <= '" + TraTimeTo + "')) AND TH_STORE_ID In (" + TraTraStoreIDPO + ") GROUP BY TH_STORE_ID, TH_ID, TD_LINE_ID ORDER BY 9"
 
                     SyteRoMainForm.lblStatus.Text = "Loading Global requested stock"
                     Application.DoEvents()
@@ -817,7 +819,7 @@ Public Class SyteRoInventoryTopSellersReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
-                            Exit Try
+                            Exit Sub
                         End Try
                     Loop
 
@@ -884,6 +886,7 @@ Public Class SyteRoInventoryTopSellersReportForm
             Dim TraErrors() As DataRow = Me.DSSyteRo.RPT_INVENTORYTOPSELLERS.GetErrors()
 
             Debug.WriteLine("YourDataTable Errors:" & TraErrors.Length())
+            If TraErrors.Length = 0 Then MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             For i As Integer = 0 To TraErrors.Length() - 1
                 Dim tabColumnsWithErrors() As DataColumn = TraErrors(i).GetColumnsInError()
                 For Each col As DataColumn In tabColumnsWithErrors

@@ -36,8 +36,8 @@ Public Class SyteRoMarkdownSOHReportForm
         '''''''''''''''''''''''''''''''''
         Dim clearreports = New FbConnection(My.Settings.CSReports)
         Dim cmdclearreports = New FbCommand
-        clearreports.Open()
         Try
+            clearreports.Open()
             cmdclearreports.Connection = clearreports
 
             cmdclearreports.CommandText = "delete from RPT_MARKDOWN"
@@ -45,6 +45,8 @@ Public Class SyteRoMarkdownSOHReportForm
 
             cmdclearreports.CommandText = "delete from RPT_MARKDOWNSOH"
             cmdclearreports.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             clearreports.Close()
             clearreports.Dispose()
@@ -221,35 +223,31 @@ Public Class SyteRoMarkdownSOHReportForm
         Dim monthdiff As Long
 
         ' Days since 1 March of the current season year. In January and February that is the
-        ' previous year's 1 March, so the count never runs back to a future date. The "3/1/" text
-        ' is converted under the current culture, and the result only feeds the status text.
+        ' previous year's 1 March, so the count never runs back to a future date. The result only
+        ' feeds the status text.
         If (Month(Date.Now) = 1 Or Month(Date.Now) = 2) Then
             Dim selyear As Int32 = (DateAndTime.Year(Date.Now.Date)) - 1
-            Dim sel1date As String = "3/1/" & selyear & ""
-            Dim selldate As Date = sel1date
+            Dim selldate As Date = New Date(selyear, 3, 1)
             monthdiff = DateDiff(DateInterval.Day, selldate, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
         Else
             Dim selyear As Int32 = DateAndTime.Year(Date.Now.Date)
-            Dim sel1date As String = "3/1/" & selyear & ""
-            Dim selldate As Date = sel1date
+            Dim selldate As Date = New Date(selyear, 3, 1)
             monthdiff = DateDiff(DateInterval.Day, selldate, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         End If
 
-        linkreports.Open()
-        linktrader1.Open()
-        linktrader2.Open()
-        linktrader3.Open()
-        linktrader4.Open()
-        linktrader5.Open()
-        linktrader6.Open()
-        linktrader7.Open()
-
-        linktrader10.Open()
-        linktrader11.Open()
-        linktrader12.Open()
-
         Try
+            linkreports.Open()
+            linktrader1.Open()
+            linktrader2.Open()
+            linktrader3.Open()
+            linktrader4.Open()
+            linktrader5.Open()
+            linktrader6.Open()
+            linktrader7.Open()
+            linktrader10.Open()
+            linktrader11.Open()
+            linktrader12.Open()
             cmd1.Connection = linkreports
             cmd2.Connection = linktrader1
             cmd3.Connection = linktrader2
@@ -357,8 +355,8 @@ Public Class SyteRoMarkdownSOHReportForm
             '       SALES PER PRODUCT CODE 
             '''''''''''''''''''''''''''''''''''
 
-            cmd6.Parameters.AddWithValue("@DATEFROM", tra_datefrom)
-            cmd6.Parameters.AddWithValue("@DATETO", tra_dateto)
+            cmd6.Parameters.AddWithValue("@DATEFROM", Format(CDate(tra_datefrom), "yyyy-MM-dd"))
+            cmd6.Parameters.AddWithValue("@DATETO", Format(CDate(tra_dateto), "yyyy-MM-dd"))
             cmd6.Parameters.AddWithValue("@TIMEFROM", tra_timefrom)
             cmd6.Parameters.AddWithValue("@TIMETO", tra_timeto)
 
@@ -432,7 +430,7 @@ Public Class SyteRoMarkdownSOHReportForm
             ' DateFrom, still with the user's times. Stores are not filtered by the user's
             ' selection: the listed store IDs are excluded instead.
             cmd8.Parameters.AddWithValue("@DATEFROM", tra_datefromp)
-            cmd8.Parameters.AddWithValue("@DATETO", tra_datetop)
+            cmd8.Parameters.AddWithValue("@DATETO", Format(CDate(tra_datetop), "yyyy-MM-dd"))
             cmd8.Parameters.AddWithValue("@TIMEFROM", tra_timefrom)
             cmd8.Parameters.AddWithValue("@TIMETO", tra_timeto)
 
@@ -597,11 +595,10 @@ Public Class SyteRoMarkdownSOHReportForm
                     If System.Text.RegularExpressions.Regex.IsMatch(dr3.GetString(8), "^[0-9.,]+$") Then
 
                         If dr3.GetString(8).Contains(".") Then
-                            ' A dot is swapped for a comma before the implicit conversion to
-                            ' Decimal. The parse therefore relies on the current culture using a
-                            ' comma as decimal separator. Text without a dot goes through CDec
-                            ' unchanged.
-                            pm_userfield2 = (Replace(dr3.GetString(8), ".", ","))
+                            ' A dot is swapped for the current culture's decimal separator before
+                            ' the implicit conversion to Decimal. Text without a dot goes through
+                            ' CDec unchanged.
+                            pm_userfield2 = (Replace(dr3.GetString(8), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                         Else
                             pm_userfield2 = CDec(dr3.GetString(8))
                         End If
@@ -649,7 +646,7 @@ Public Class SyteRoMarkdownSOHReportForm
                     pm_currentcostprice = 0
                 Else
                     If dr3.GetString(9).Contains(".") Then
-                        pm_currentcostprice = (Replace(dr3.GetString(9), ".", ","))
+                        pm_currentcostprice = (Replace(dr3.GetString(9), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                     Else
                         pm_currentcostprice = CDec(dr3.GetString(9))
                     End If
@@ -662,7 +659,7 @@ Public Class SyteRoMarkdownSOHReportForm
                     pm_stdsellingprice = 0
                 Else
                     If dr3.GetString(10).Contains(".") Then
-                        pm_stdsellingprice = (Replace(dr3.GetString(10), ".", ","))
+                        pm_stdsellingprice = (Replace(dr3.GetString(10), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                     Else
                         pm_stdsellingprice = CDec(dr3.GetString(10))
                     End If
@@ -701,7 +698,7 @@ Public Class SyteRoMarkdownSOHReportForm
                     pl_sales_value_ytd = 0
                 Else
                     If dr3.GetString(14).Contains(".") Then
-                        pl_sales_value_ytd = (Replace(dr3.GetString(14), ".", ","))
+                        pl_sales_value_ytd = (Replace(dr3.GetString(14), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                     Else
                         pl_sales_value_ytd = CDec(dr3.GetString(14))
                     End If
@@ -735,7 +732,7 @@ Public Class SyteRoMarkdownSOHReportForm
                     pl_cost_value_ytd = 0
                 Else
                     If dr3.GetString(15).Contains(".") Then
-                        pl_cost_value_ytd = (Replace(dr3.GetString(15), ".", ","))
+                        pl_cost_value_ytd = (Replace(dr3.GetString(15), ".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                     Else
                         pl_cost_value_ytd = CDec(dr3.GetString(15))
                     End If
@@ -1340,6 +1337,8 @@ Public Class SyteRoMarkdownSOHReportForm
 
             linktrader3.Close()
             linktrader3.Dispose()
+            linktrader4.Close()
+            linktrader4.Dispose()
             linktrader5.Close()
             linktrader5.Dispose()
             linktrader6.Close()
@@ -1348,6 +1347,8 @@ Public Class SyteRoMarkdownSOHReportForm
             linktrader7.Dispose()
             linktrader10.Close()
             linktrader10.Dispose()
+            linktrader11.Close()
+            linktrader11.Dispose()
             linktrader12.Close()
             linktrader12.Dispose()
 

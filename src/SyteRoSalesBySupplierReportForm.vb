@@ -8,11 +8,13 @@ Public Class SyteRoSalesBySupplierReportForm
     Private Sub SyteRoSalesBySupplierReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim MyCon As New FbConnection(My.Settings.CSReports)
         Dim MyRecord As New FbCommand
-        MyCon.Open()
         Try
+            MyCon.Open()
             MyRecord.Connection = MyCon
             MyRecord.CommandText = "delete from RPT_SALESBYSUPPLIER"
             MyRecord.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             MyCon.Close()
             MyCon.Dispose()
@@ -119,34 +121,31 @@ Public Class SyteRoSalesBySupplierReportForm
         Dim RecFirstSold As Date
         Dim RecLastSold As Date
         Dim RecLastSell As String = "none"
-        Dim RecToday As Date
-        Dim RecYearStr As String
+        Dim RecYearStart As Date
         Dim RecYear As Integer
         Dim RecDays As Long
 
         If Month(Date.Now) = 1 Or Month(Date.Now) = 2 Then
             RecYear = Year(Date.Now.Date) - 1
-            RecYearStr = ("3/1/" & RecYear) & ""
-            RecToday = [RecYearStr]
-            RecDays = DateDiff(DateInterval.Day, RecToday, Date.Now)
+            RecYearStart = New Date(RecYear, 3, 1)
+            RecDays = DateDiff(DateInterval.Day, RecYearStart, Date.Now)
         Else
             RecYear = Year(Date.Now.Date)
-            RecYearStr = ("3/1/" & RecYear) & ""
-            RecToday = [RecYearStr]
-            RecDays = DateDiff(DateInterval.Day, RecToday, Date.Now)
+            RecYearStart = New Date(RecYear, 3, 1)
+            RecDays = DateDiff(DateInterval.Day, RecYearStart, Date.Now)
         End If
 
 
-        MyCon.Open()
-        MyCon2101.Open()
-        MyCon2102.Open()
-        MyCon2201.Open()
-        MyCon2202.Open()
-        MyCon2203.Open()
-        MyCon2301.Open()
-        MyCon2003.Open()
-        MyCon2002.Open()
         Try
+            MyCon.Open()
+            MyCon2101.Open()
+            MyCon2102.Open()
+            MyCon2201.Open()
+            MyCon2202.Open()
+            MyCon2203.Open()
+            MyCon2301.Open()
+            MyCon2003.Open()
+            MyCon2002.Open()
             MyFBComm1.Connection = MyCon
             MyFBComm2.Connection = MyCon2101
             MyFBComm702.Connection = MyCon2102
@@ -324,8 +323,8 @@ Public Class SyteRoSalesBySupplierReportForm
                    "WHERE TH_STORE_ID IN (" & TraStore & ") " &
                    "AND PB_NAME = @Supplier " &
                    "AND TH_TYPE IN (0,1,2,3,34,35) " &
-                   "AND (TH_TRANSACTION_DATE > '" & TraDateFrom & "' OR (TH_TRANSACTION_DATE = '" & TraDateFrom & "' AND TH_TRANSACTION_TIME >= '" & TraTimeFrom & "')) " &
-                   "AND (TH_TRANSACTION_DATE < '" & TraDateTo & "' OR (TH_TRANSACTION_DATE = '" & TraDateTo & "' AND TH_TRANSACTION_TIME <= '" & TraTimeTo & "')) " &
+                   "AND (TH_TRANSACTION_DATE > '" & Format(CDate(TraDateFrom), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(TraDateFrom), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & TraTimeFrom & "')) " &
+                   "AND (TH_TRANSACTION_DATE < '" & Format(CDate(TraDateTo), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(TraDateTo), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & TraTimeTo & "')) " &
                    "GROUP BY TD_PRODUCTCODE " &
                    "ORDER BY MAX(TD_PRODUCTCODE), " &
                    "MAX((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR " &
@@ -421,7 +420,7 @@ Public Class SyteRoSalesBySupplierReportForm
                    "AND TH_TYPE IN (0,1,2,3,34,35) " &
                    "AND PB_NAME = @Supplier " &
                    "AND (TH_TRANSACTION_DATE > '" & DateFromP & "' OR (TH_TRANSACTION_DATE = '" & DateFromP & "' AND TH_TRANSACTION_TIME >= '" & TraTimeFrom & "')) " &
-                   "AND (TH_TRANSACTION_DATE < '" & DateToP & "' OR (TH_TRANSACTION_DATE = '" & DateToP & "' AND TH_TRANSACTION_TIME <= '" & TraTimeTo & "')) " &
+                   "AND (TH_TRANSACTION_DATE < '" & Format(CDate(DateToP), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(DateToP), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & TraTimeTo & "')) " &
                    "GROUP BY TD_PRODUCTCODE " &
                    "ORDER BY MAX(TD_PRODUCTCODE), " &
                    "MAX((SELECT (PXC_COLOUR_DESCRIPTION) FROM PRODUCT_COLOUR " &
@@ -491,7 +490,7 @@ Public Class SyteRoSalesBySupplierReportForm
                 Else
                     If Regex.IsMatch(MyReader99.GetString(8), "^[0-9.,]+$") Then
                         If MyReader99.GetString(8).Contains(".") Then
-                            RecTruv = CDec(Replace(MyReader99.GetString(8), ".", ","))
+                            RecTruv = Double.Parse(MyReader99.GetString(8), System.Globalization.CultureInfo.InvariantCulture)
                         Else
                             RecTruv = CDec(MyReader99.GetString(8))
                         End If
@@ -605,7 +604,7 @@ Public Class SyteRoSalesBySupplierReportForm
                     TempST = 0
                 End If
 
-                If Double.IsNaN(TempST) Then
+                If Double.IsNaN(TempST) Or Double.IsInfinity(TempST) Then
                     TempST = 0
                 End If
                 RecSellThru = CStr(TempST)
@@ -964,6 +963,8 @@ Public Class SyteRoSalesBySupplierReportForm
             MyCon2301.Dispose()
             MyCon2002.Close()
             MyCon2002.Dispose()
+            MyCon2003.Close()
+            MyCon2003.Dispose()
             SyteRoMainForm.PrgMain.Maximum = 100
             SyteRoMainForm.PrgMain.Value = 0
             SyteRoMainForm.lblStatus.Text = "Ready."

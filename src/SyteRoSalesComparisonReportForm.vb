@@ -8,11 +8,13 @@ Public Class SyteRoSalesComparisonReportForm
     Private Sub SyteRoSalesComparisonReportForm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim conn As New FbConnection(My.Settings.CSReports)
         Dim command As New FbCommand
-        conn.Open()
         Try
+            conn.Open()
             command.Connection = conn
             command.CommandText = "delete from RPT_SALESCOMPARISON"
             command.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             conn.Close()
             conn.Dispose()
@@ -143,7 +145,6 @@ Public Class SyteRoSalesComparisonReportForm
         Dim ColQTYONHAND As String
         Dim ColQTYONHAND_TOT As Decimal = 0
         Dim MONTH_DATE As Date
-        Dim MONTH_YEAR As String
         Dim STARTYEAR As Integer
         Dim CURRMONTH As Long
         Dim TEMPCONVER3 As Decimal
@@ -151,13 +152,11 @@ Public Class SyteRoSalesComparisonReportForm
 
         If Month(Now) = 1 Or Month(Now) = 2 Then
             STARTYEAR = Year(Now.Date) - 1
-            MONTH_YEAR = "3/1/" & STARTYEAR & ""
-            MONTH_DATE = CDate(MONTH_YEAR)
+            MONTH_DATE = New Date(STARTYEAR, 3, 1)
             CURRMONTH = DateDiff(DateInterval.Day, MONTH_DATE, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         Else
             STARTYEAR = Year(Now.Date)
-            MONTH_YEAR = "3/1/" & STARTYEAR & ""
-            MONTH_DATE = CDate(MONTH_YEAR)
+            MONTH_DATE = New Date(STARTYEAR, 3, 1)
             CURRMONTH = DateDiff(DateInterval.Day, MONTH_DATE, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         End If
 
@@ -247,6 +246,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     reader.Close()
@@ -275,14 +275,14 @@ Public Class SyteRoSalesComparisonReportForm
                     command.Connection = conn
                     command.CommandText = "SELECT MAX(TT_NAME) AS TT_NAME, MAX(TH_TYPE) AS TH_TYPE, MAX(TH_TRANSACTION_DATE) AS TH_TRANSACTION_DATE, MAX(CAST(SUBSTRING(TH_TRANSACTION_DATE FROM 1 FOR 7) || '-01' AS DATE)) AS TH_TRANSACTION_MONTH, MAX(RG_NAME) AS RG_NAME, MAX(ST_NAME || ST_ID) AS ST_NAME_ST_ID, (ST_ID) AS ST_ID, (ST_NAME) AS ST_NAME, MAX(DC_NAME || DC_ID) AS DC_NAME_DC_ID, MAX(DC_ID) AS DC_ID, MAX(DC_NAME) AS DC_NAME, MAX(WK_NAME || (WK_STORE_ID * 10000 + WK_ID)) AS WK_NAME_WK_STORE_ID_WK_ID, MAX(WK_NAME) AS WK_NAME, MAX(US_NAME || (US_STORE_ID * 10000 + US_ID)) AS US_NAME_US_STORE_ID_US_ID, MAX(US_NAME) AS US_NAME, MAX(SR_NAME || (SR_STORE_ID * 10000 + SR_ID)) AS SR_NAME_SR_STORE_ID_SR_ID, MAX(SR_NAME) AS SR_NAME, MAX(LC_NAME || LC_ID) AS LC_NAME_LC_ID, MAX(LC_NAME) AS LC_NAME, MAX(TH_ACCOUNTCODE) AS TH_ACCOUNTCODE, MAX(TH_CUSTOMER_NAME) AS TH_CUSTOMER_NAME, MAX(TH_CUSTOMER_NAME || ' (' || TH_ACCOUNTCODE || ')') AS TH_CUSTOMER_NAME_TH_ACCOUNTCODE, MAX(C1.CT_NAME || ' (' || TD_CATEGORY_ID1 || ')') AS C1_CT_NAME_C1_CT_CODE, MAX(C2.CT_NAME || ' (' || TD_CATEGORY_ID2 || ')') AS C2_CT_NAME_C2_CT_CODE, MAX(C3.CT_NAME || ' (' || TD_CATEGORY_ID3 || ')') AS C3_CT_NAME_C3_CT_CODE, MAX(C4.CT_NAME || ' (' || TD_CATEGORY_ID4 || ')') AS C4_CT_NAME_C4_CT_CODE, MAX(TD_CATEGORY_ID1) AS C1_CAT_CODE, MAX(TD_CATEGORY_ID2) AS C2_CAT_CODE, MAX(TD_CATEGORY_ID3) AS C3_CAT_CODE, MAX(TD_CATEGORY_ID4) AS C4_CAT_CODE, MAX(TD_PRODUCTCODE) AS TD_PRODUCTCODE, MAX(CASE CHAR_LENGTH(TD_SUB_TYPE1) WHEN 0 THEN TD_DESCRIPTION || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 ELSE SUBSTRING(TD_DESCRIPTION FROM 1 FOR 30) || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 END) AS TD_DESCRIPTION, SUM(-TD_SIGN * TD_QTY) AS TD_LINE_QTY, SUM(-TD_SIGN * ((TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) - (TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) * 00.00)) AS TD_LINE_VALUE, SUM(-TD_SIGN * (CASE TH_TRANSACTION_TAX_TYPE WHEN 0 THEN TD_DISCOUNT_AMOUNT + (TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) * 00.00 ELSE TD_DISCOUNT_AMOUNT + TD_LINE_VALUE_EXCLUSIVE * 00.00 End )) AS TD_DISCOUNT_AMOUNT, SUM(-TD_SIGN * (TD_LINE_TAX - TD_LINE_TAX * 00.00)) AS TD_LINE_TAX, SUM(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE - TD_LINE_VALUE_EXCLUSIVE * 00.00)) AS TD_LINE_VALUE_EXCLUSIVE, SUM(-TD_SIGN * TD_COST_VALUE) AS TD_COST_VALUE, SUM(-TD_SIGN * ((TD_LINE_VALUE_EXCLUSIVE - TD_LINE_VALUE_EXCLUSIVE * 00.00) - TD_COST_VALUE)) AS TD_GROSS_PROFIT, MIN(PL_QTYONHAND) AS PL_QTYONHAND FROM SALES_TRANSACTION_HEADER JOIN TRANSACTION_TYPES ON (TT_ID=TH_TYPE) LEFT OUTER JOIN STORES ON (ST_ID=TH_STORE_ID) LEFT OUTER JOIN REGIONS ON (RG_ID=ST_REGION_ID) LEFT OUTER JOIN WORKSTATION_SETUP ON (WK_ID=TH_WORKSTATION_ID AND WK_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN USERS ON (US_ID=TH_USER_ID AND US_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN DECORATORS ON (DC_ID=TH_DECORATOR_ID) Join SALES_TRANSACTION_DETAIL ON (TD_TYPE=TH_TYPE AND TD_STORE_ID=TH_STORE_ID AND TD_DOCUMENT_ID=TH_ID) LEFT OUTER JOIN LOCATIONS ON (LC_ID=TD_LOCATION_ID) LEFT OUTER JOIN PRODUCT_LEDGER ON (PL_STORE_ID=TH_STORE_ID AND PL_PRODUCTCODE=TD_PRODUCTCODE AND PL_SUBTYPE1=TD_SUB_TYPE1 AND PL_SUBTYPE2 = TD_SUB_TYPE2 AND PL_LOCATION_ID=TD_LOCATION_ID) LEFT OUTER JOIN SALES_REPS ON (SR_ID=TD_SALESREP_ID AND SR_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN CATEGORY C1 ON (C1.CT_CODE=TD_CATEGORY_ID1 AND C1.CT_TYPE='0') LEFT OUTER JOIN CATEGORY C2 ON (C2.CT_CODE=TD_CATEGORY_ID2 AND C2.CT_TYPE='1') LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') WHERE TH_STORE_ID IN (" & SelectedStore & ")" & _
                                         " AND TH_TYPE IN (0,1,2,3,34,35)" & _
-                                        " AND (TH_TRANSACTION_DATE > '" & TYDateFrom & "'" & _
-                                        " OR (TH_TRANSACTION_DATE = '" & TYDateFrom & "' AND TH_TRANSACTION_TIME >= '" & TYTimeFrom & "'))" & _
-                                        " AND (TH_TRANSACTION_DATE < '" & TYDateTo & "'" & _
-                                        " OR (TH_TRANSACTION_DATE = '" & TYDateTo & "' AND TH_TRANSACTION_TIME <= '" & TYTimeTo & "'))" & _
+                                        " AND (TH_TRANSACTION_DATE > '" & Format(CDate(TYDateFrom), "yyyy-MM-dd") & "'" & _
+                                        " OR (TH_TRANSACTION_DATE = '" & Format(CDate(TYDateFrom), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & TYTimeFrom & "'))" & _
+                                        " AND (TH_TRANSACTION_DATE < '" & Format(CDate(TYDateTo), "yyyy-MM-dd") & "'" & _
+                                        " OR (TH_TRANSACTION_DATE = '" & Format(CDate(TYDateTo), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & TYTimeTo & "'))" & _
                                         " AND TD_CATEGORY_ID1 IN (" & TYDepartment & ")" & _
                                         " AND TD_CATEGORY_ID4 IN (" & TYSeason & ")" & _
                                         " GROUP BY ST_NAME, ST_ID ORDER BY 8"
-                    PrgMainX = SyteRoMainForm.PrgMain.Value
+                    PrgMainX = SyteRoMainForm.PrgMain.Maximum
                     SyteRoMainForm.PrgMain.Value = 0
                     reader = command.ExecuteReader()
                     SyteRoMainForm.lblStatus.Text = "Loading sales comparison data"
@@ -316,7 +316,7 @@ Public Class SyteRoSalesComparisonReportForm
 
                         Dim ColTD_LINE_VALUE_EXCLUSIVEN = reader.GetOrdinal("TD_LINE_VALUE_EXCLUSIVE")
                         If reader.IsDBNull(ColTD_LINE_VALUE_EXCLUSIVEN) Then
-                            ColTD_LINE_VALUE_EXCLUSIVEX = FormatCurrency(0, 0, TriState.True, TriState.False, TriState.True)
+                            ColTD_LINE_VALUE_EXCLUSIVEX = "0"
                         Else
                             ColTD_LINE_VALUE_EXCLUSIVEX = reader.Item(ColTD_LINE_VALUE_EXCLUSIVEN)
                         End If
@@ -334,7 +334,7 @@ Public Class SyteRoSalesComparisonReportForm
                         End If
                         ColTD_GROSS_PROFITX = FormatCurrency(ColTD_GROSS_PROFITX, 0, TriState.True, TriState.False, TriState.True)
                         ' Gross profit / line value
-                        If ColTD_LINE_VALUE_EXCLUSIVEX = "0" Then
+                        If CDec(ColTD_LINE_VALUE_EXCLUSIVEX) = 0 Then
                             TEMPCONVER3 = CDec(0)
                         Else
                             TEMPCONVER3 = CDec(ColTD_GROSS_PROFITX) / CDec(ColTD_LINE_VALUE_EXCLUSIVEX)
@@ -381,6 +381,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     FbConnection.ClearPool(conn2)
@@ -407,17 +408,17 @@ Public Class SyteRoSalesComparisonReportForm
                     command.Connection = conn
                     command.CommandText = "SELECT MAX(TT_NAME) AS TT_NAME, MAX(TH_TYPE) AS TH_TYPE, MAX(TH_TRANSACTION_DATE) AS TH_TRANSACTION_DATE, MAX(CAST(SUBSTRING(TH_TRANSACTION_DATE FROM 1 FOR 7) || '-01' AS DATE)) AS TH_TRANSACTION_MONTH, MAX(RG_NAME) AS RG_NAME, MAX(ST_NAME || ST_ID) AS ST_NAME_ST_ID, (ST_ID) AS ST_ID, (ST_NAME) AS ST_NAME, MAX(DC_NAME || DC_ID) AS DC_NAME_DC_ID, MAX(DC_ID) AS DC_ID, MAX(DC_NAME) AS DC_NAME, MAX(WK_NAME || (WK_STORE_ID * 10000 + WK_ID)) AS WK_NAME_WK_STORE_ID_WK_ID, MAX(WK_NAME) AS WK_NAME, MAX(US_NAME || (US_STORE_ID * 10000 + US_ID)) AS US_NAME_US_STORE_ID_US_ID, MAX(US_NAME) AS US_NAME, MAX(SR_NAME || (SR_STORE_ID * 10000 + SR_ID)) AS SR_NAME_SR_STORE_ID_SR_ID, MAX(SR_NAME) AS SR_NAME, MAX(LC_NAME || LC_ID) AS LC_NAME_LC_ID, MAX(LC_NAME) AS LC_NAME, MAX(TH_ACCOUNTCODE) AS TH_ACCOUNTCODE, MAX(TH_CUSTOMER_NAME) AS TH_CUSTOMER_NAME, MAX(TH_CUSTOMER_NAME || ' (' || TH_ACCOUNTCODE || ')') AS TH_CUSTOMER_NAME_TH_ACCOUNTCODE, MAX(C1.CT_NAME || ' (' || TD_CATEGORY_ID1 || ')') AS C1_CT_NAME_C1_CT_CODE, MAX(C2.CT_NAME || ' (' || TD_CATEGORY_ID2 || ')') AS C2_CT_NAME_C2_CT_CODE, MAX(C3.CT_NAME || ' (' || TD_CATEGORY_ID3 || ')') AS C3_CT_NAME_C3_CT_CODE, MAX(C4.CT_NAME || ' (' || TD_CATEGORY_ID4 || ')') AS C4_CT_NAME_C4_CT_CODE, MAX(TD_CATEGORY_ID1) AS C1_CAT_CODE, MAX(TD_CATEGORY_ID2) AS C2_CAT_CODE, MAX(TD_CATEGORY_ID3) AS C3_CAT_CODE, MAX(TD_CATEGORY_ID4) AS C4_CAT_CODE, MAX(TD_PRODUCTCODE) AS TD_PRODUCTCODE, MAX(CASE CHAR_LENGTH(TD_SUB_TYPE1) WHEN 0 THEN TD_DESCRIPTION || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 ELSE SUBSTRING(TD_DESCRIPTION FROM 1 FOR 30) || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 END) AS TD_DESCRIPTION, SUM(-TD_SIGN * TD_QTY) AS TD_LINE_QTY, SUM(-TD_SIGN * ((TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) - (TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) * 00.00)) AS TD_LINE_VALUE, SUM(-TD_SIGN * (CASE TH_TRANSACTION_TAX_TYPE WHEN 0 THEN TD_DISCOUNT_AMOUNT + (TD_LINE_VALUE_EXCLUSIVE + TD_LINE_TAX) * 00.00 ELSE TD_DISCOUNT_AMOUNT + TD_LINE_VALUE_EXCLUSIVE * 00.00 End )) AS TD_DISCOUNT_AMOUNT, SUM(-TD_SIGN * (TD_LINE_TAX - TD_LINE_TAX * 00.00)) AS TD_LINE_TAX, SUM(-TD_SIGN * (TD_LINE_VALUE_EXCLUSIVE - TD_LINE_VALUE_EXCLUSIVE * 00.00)) AS TD_LINE_VALUE_EXCLUSIVE, SUM(-TD_SIGN * TD_COST_VALUE) AS TD_COST_VALUE, SUM(-TD_SIGN * ((TD_LINE_VALUE_EXCLUSIVE - TD_LINE_VALUE_EXCLUSIVE * 00.00) - TD_COST_VALUE)) AS TD_GROSS_PROFIT, MIN(PL_QTYONHAND) AS PL_QTYONHAND FROM SALES_TRANSACTION_HEADER JOIN TRANSACTION_TYPES ON (TT_ID=TH_TYPE) LEFT OUTER JOIN STORES ON (ST_ID=TH_STORE_ID) LEFT OUTER JOIN REGIONS ON (RG_ID=ST_REGION_ID) LEFT OUTER JOIN WORKSTATION_SETUP ON (WK_ID=TH_WORKSTATION_ID AND WK_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN USERS ON (US_ID=TH_USER_ID AND US_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN DECORATORS ON (DC_ID=TH_DECORATOR_ID) Join SALES_TRANSACTION_DETAIL ON (TD_TYPE=TH_TYPE AND TD_STORE_ID=TH_STORE_ID AND TD_DOCUMENT_ID=TH_ID) LEFT OUTER JOIN LOCATIONS ON (LC_ID=TD_LOCATION_ID) LEFT OUTER JOIN PRODUCT_LEDGER ON (PL_STORE_ID=TH_STORE_ID AND PL_PRODUCTCODE=TD_PRODUCTCODE AND PL_SUBTYPE1=TD_SUB_TYPE1 AND PL_SUBTYPE2 = TD_SUB_TYPE2 AND PL_LOCATION_ID=TD_LOCATION_ID) LEFT OUTER JOIN SALES_REPS ON (SR_ID=TD_SALESREP_ID AND SR_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN CATEGORY C1 ON (C1.CT_CODE=TD_CATEGORY_ID1 AND C1.CT_TYPE='0') LEFT OUTER JOIN CATEGORY C2 ON (C2.CT_CODE=TD_CATEGORY_ID2 AND C2.CT_TYPE='1') LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') WHERE TH_STORE_ID IN (" & SelectedStore & ")" & _
                                     " AND TH_TYPE IN (0,1,2,3,34,35)" & _
-                                    " AND (TH_TRANSACTION_DATE > '" & LYDateFrom & "'" & _
-                                    " OR (TH_TRANSACTION_DATE = '" & LYDateFrom & "' AND TH_TRANSACTION_TIME >= '" & TYTimeFrom & "'))" & _
-                                    " AND (TH_TRANSACTION_DATE < '" & LYDateTo & "'" & _
-                                    " OR (TH_TRANSACTION_DATE = '" & LYDateTo & "' AND TH_TRANSACTION_TIME <= '" & TYTimeTo & "'))" & _
+                                    " AND (TH_TRANSACTION_DATE > '" & Format(CDate(LYDateFrom), "yyyy-MM-dd") & "'" & _
+                                    " OR (TH_TRANSACTION_DATE = '" & Format(CDate(LYDateFrom), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & TYTimeFrom & "'))" & _
+                                    " AND (TH_TRANSACTION_DATE < '" & Format(CDate(LYDateTo), "yyyy-MM-dd") & "'" & _
+                                    " OR (TH_TRANSACTION_DATE = '" & Format(CDate(LYDateTo), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & TYTimeTo & "'))" & _
                                     " AND TD_CATEGORY_ID1 IN (" & TYDepartment & ")" & _
                                     " AND TD_CATEGORY_ID4 IN (" & TYSeason & ")" & _
                                     " GROUP BY ST_NAME, ST_ID ORDER BY 8"
 
                     SyteRoMainForm.lblStatus.Text = "Counting sales comparison last year rows."
                     Application.DoEvents()
-                    PrgMainX = SyteRoMainForm.PrgMain.Value
+                    PrgMainX = SyteRoMainForm.PrgMain.Maximum
                     SyteRoMainForm.PrgMain.Value = 0
                     reader = command.ExecuteReader()
                     SyteRoMainForm.lblStatus.Text = "Loading sales comparison last year data"
@@ -519,6 +520,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     FbConnection.ClearPool(conn2)
@@ -547,7 +549,7 @@ Public Class SyteRoSalesComparisonReportForm
                         " GROUP BY ST_NAME, ST_ID ORDER BY 6"
                     SyteRoMainForm.lblStatus.Text = "Counting sales comparison SOH."
                     Application.DoEvents()
-                    PrgMainX = SyteRoMainForm.PrgMain.Value
+                    PrgMainX = SyteRoMainForm.PrgMain.Maximum
                     SyteRoMainForm.PrgMain.Value = 0
                     reader = command.ExecuteReader()
                     SyteRoMainForm.lblStatus.Text = "Loading sales comparison SOH."
@@ -639,6 +641,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     FbConnection.ClearPool(conn2)
@@ -706,6 +709,8 @@ Public Class SyteRoSalesComparisonReportForm
                         ColTD_LINE_QTY_TOTP = ColTD_LINE_QTY_TOTP + CDec(reader.GetString(9)) 'retrieve column from select statement
                         ColTD_LINE_VALUE_EXCLUSIVE_TOTP = ColTD_LINE_VALUE_EXCLUSIVE_TOTP + CDec(reader.GetString(11)) 'retrieve column from select statement
                         ColTD_GROSS_PROFIT_TOTP = ColTD_GROSS_PROFIT_TOTP + CDec(reader.GetString(13)) 'retrieve column from select statement
+                        ColTD_GROSS_PROFIT_PERCENT_TOTP = ColTD_GROSS_PROFIT_PERCENT_TOTP + CDec(Replace(reader.GetString(15), "%", ""))
+                        ColTD_GROSS_PROFIT_PERCENT_TOT = ColTD_GROSS_PROFIT_PERCENT_TOT + CDec(Replace(reader.GetString(7), "%", ""))
                     Loop
                     If ColTD_LINE_VALUE_EXCLUSIVE_TOT = 0 Then
                         ColLINETOTAL_PER_TEMP = "0"
@@ -785,13 +790,11 @@ Public Class SyteRoSalesComparisonReportForm
                         If ColTD_GROSS_PROFIT_PERCENTPX.Contains("%") Then
                             ColTD_GROSS_PROFIT_PERCENTPX = Replace(ColTD_GROSS_PROFIT_PERCENTPX, "%", "")
                         End If
-                        ColTD_GROSS_PROFIT_PERCENT_TOTP = ColTD_GROSS_PROFIT_PERCENT_TOTP + CDec(ColTD_GROSS_PROFIT_PERCENTPX)
 
                         ColTD_GROSS_PROFIT_PERCENTX = reader.GetString(7)
                         If ColTD_GROSS_PROFIT_PERCENTX.Contains("%") Then
                             ColTD_GROSS_PROFIT_PERCENTX = Replace(ColTD_GROSS_PROFIT_PERCENTX, "%", "")
                         End If
-                        ColTD_GROSS_PROFIT_PERCENT_TOT = ColTD_GROSS_PROFIT_PERCENT_TOT + CDec(ColTD_GROSS_PROFIT_PERCENTX)
 
                         If ColTD_GROSS_PROFIT_PERCENTPX = "0" Or ColTD_GROSS_PROFIT_PERCENTX = "0" Then
                             ColTD_GROSS_PROFIT_PERCENTT = "0,00"
@@ -814,7 +817,7 @@ Public Class SyteRoSalesComparisonReportForm
                         Else
                             ColTD_GROSS_PROFIT_TOTT = ColTD_GROSS_PROFIT_TOT / ColTD_GROSS_PROFIT_TOTP * 1 - 1
                         End If
-                        ColTD_GROSS_PROFIT_PERCENT_TOTT = ColTD_GROSS_PROFIT_PERCENT_TOTP - ColTD_GROSS_PROFIT_PERCENT_TOT
+                        ColTD_GROSS_PROFIT_PERCENT_TOTT = ColTD_GROSS_PROFIT_PERCENT_TOT - ColTD_GROSS_PROFIT_PERCENT_TOTP
 
                         Dim ColTD_LINE_QTY_TOTT_PER As String = FormatPercent(ColTD_LINE_QTY_TOTT, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                         Dim ColTD_LINE_VALUE_EXCLUSIVE_TOTT_PER As String = FormatPercent(ColTD_LINE_VALUE_EXCLUSIVE_TOTT, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
@@ -891,6 +894,7 @@ Public Class SyteRoSalesComparisonReportForm
                             SyteRoMainForm.PrgMain.Value = 0
                             SyteRoMainForm.lblStatus.Text = "Ready."
                             Application.DoEvents()
+                            Return
                         End Try
                     Loop
                     FbConnection.ClearPool(conn2)
@@ -925,6 +929,7 @@ Public Class SyteRoSalesComparisonReportForm
             ds = DSSyteRo.RPT_SALESCOMPARISON.GetErrors()
 
             Debug.WriteLine("YourDataTable Errors:" & ds.Length)
+            If ds.Length = 0 Then MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
 
             For i As Integer = 0 To ds.Length - 1
                 Dim ddc As DataColumn() = ds(i).GetColumnsInError()

@@ -10,11 +10,13 @@ Public Class SyteRoSalesMarginByStoreReportForm
     Private Sub SyteRoSalesMarginByStoreReportForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim ConReports As New FbConnection(My.Settings.CSReports)
         Dim cmdDeleteReport As New FbCommand
-        ConReports.Open()
         Try
+            ConReports.Open()
             cmdDeleteReport.Connection = ConReports
             cmdDeleteReport.CommandText = "delete from RPT_SALESMARGINBYSTORE"
             cmdDeleteReport.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             ConReports.Close()
             ConReports.Dispose()
@@ -107,24 +109,22 @@ Public Class SyteRoSalesMarginByStoreReportForm
         Dim Days As Long
         If Month(Date.Now) = 1 Or Month(Date.Now) = 2 Then
             DaYr = Year(Date.Now.Date) - 1
-            Dim Date1 As String = "3/1/" & DaYr
-            Dim Day1 As Date = CDate(Date1)
+            Dim Day1 As Date = New Date(DaYr, 3, 1)
             Days = DateDiff(DateInterval.Day, Day1, Date.Now())
         Else
             DaYr = Year(Date.Now.Date)
-            Dim Date1 As String = "3/1/" & DaYr
-            Dim Day1 As Date = CDate(Date1)
+            Dim Day1 As Date = New Date(DaYr, 3, 1)
             Days = DateDiff(DateInterval.Day, Day1, Date.Now())
         End If
 
-        ConReports2.Open()
-        ConTraderStock.Open()
-        ConTrader.Open()
-        ConTrader4WK.Open()
-        ConTrader18WK.Open()
-        ConTrader1YR.Open()
-        ConTraderPurch.Open()
         Try
+            ConReports2.Open()
+            ConTraderStock.Open()
+            ConTrader.Open()
+            ConTrader4WK.Open()
+            ConTrader18WK.Open()
+            ConTrader1YR.Open()
+            ConTraderPurch.Open()
             CmdReports.Connection = ConReports2
             CmdTraderStock.Connection = ConTraderStock
             CmdTrader.Connection = ConTrader
@@ -264,8 +264,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & PV_DFROM & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROM & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & PV_DTO & "' OR (TH_TRANSACTION_DATE = '" & PV_DTO & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROM), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROM), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTO), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTO), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
@@ -330,8 +330,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & PV_DFROML4WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROML4WK & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & PV_DTOL4WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DTOL4WK & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROML4WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROML4WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTOL4WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTOL4WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
@@ -396,8 +396,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & PV_DFROML18WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROML18WK & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & PV_DTOL18WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DTOL18WK & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROML18WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROML18WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTOL18WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTOL18WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
@@ -462,8 +462,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & PV_DFROML1Y & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROML1Y & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & PV_DTOL1Y & "' OR (TH_TRANSACTION_DATE = '" & PV_DTOL1Y & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROML1Y), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROML1Y), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTOL1Y), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTOL1Y), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
@@ -589,6 +589,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
                     Application.DoEvents()
+                    Exit Sub
                 End Try
 
             End While
@@ -696,6 +697,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTrader.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
 
             End While
@@ -757,6 +759,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTrader4WK.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             Dr4Week.Close()
@@ -825,6 +828,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTrader18WK.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             Dr18Week.Close()
@@ -879,6 +883,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTrader1YR.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             Dr1Year.Close()
@@ -890,16 +895,16 @@ Public Class SyteRoSalesMarginByStoreReportForm
             DrTraderPurch = CmdTraderPurch.ExecuteReader()
             While DrTraderPurch.Read()
                 CountTot = CountTot + 1
-                dPL_QTYONHAND_CONT_TOT = dPL_QTYONHAND_CONT_TOT + CDec(DrTraderPurch.GetString(1))
-                dPM_RETAILVALUE_CONT_TOT = dPM_RETAILVALUE_CONT_TOT + CDec(DrTraderPurch.GetString(4))
-                dPM_COSTVALUE_CONT_TOT = dPM_COSTVALUE_CONT_TOT + CDec(DrTraderPurch.GetString(7))
-                dTD_LINE_QTY_CONT_TOT = dTD_LINE_QTY_CONT_TOT + CDec(DrTraderPurch.GetString(10))
-                dTD_DISCOUNT_AMOUNT_TOT = dTD_DISCOUNT_AMOUNT_TOT + CDec(DrTraderPurch.GetString(15))
-                dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT = dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT + CDec(DrTraderPurch.GetString(17))
-                dTD_GROSS_PROFIT_CONT_TOT = dTD_GROSS_PROFIT_CONT_TOT + CDec(IIf(Decimal.TryParse(DrTraderPurch.GetString(23), 0), DrTraderPurch.GetString(23), "0"))
-                dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT = dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT + CDec(DrTraderPurch.GetString(27))
-                dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT = dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT + CDec(DrTraderPurch.GetString(31))
-                dTD_LINE_QTY_1Y_TOT = dTD_LINE_QTY_1Y_TOT + CDec(DrTraderPurch.GetString(37))
+                dPL_QTYONHAND_CONT_TOT = dPL_QTYONHAND_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 1))
+                dPM_RETAILVALUE_CONT_TOT = dPM_RETAILVALUE_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 4))
+                dPM_COSTVALUE_CONT_TOT = dPM_COSTVALUE_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 7))
+                dTD_LINE_QTY_CONT_TOT = dTD_LINE_QTY_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 10))
+                dTD_DISCOUNT_AMOUNT_TOT = dTD_DISCOUNT_AMOUNT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 15))
+                dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT = dTD_LINE_VALUE_EXCLUSIVE_CONT_TOT + CDec(ReadStringOrZero(DrTraderPurch, 17))
+                dTD_GROSS_PROFIT_CONT_TOT = dTD_GROSS_PROFIT_CONT_TOT + CDec(IIf(Decimal.TryParse(ReadStringOrZero(DrTraderPurch, 23), 0), ReadStringOrZero(DrTraderPurch, 23), "0"))
+                dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT = dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT + CDec(ReadStringOrZero(DrTraderPurch, 27))
+                dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT = dTD_LINE_VALUE_EXCLUSIVE_18WK_TOT + CDec(ReadStringOrZero(DrTraderPurch, 31))
+                dTD_LINE_QTY_1Y_TOT = dTD_LINE_QTY_1Y_TOT + CDec(ReadStringOrZero(DrTraderPurch, 37))
                 If dPM_RETAILVALUE_CONT_TOT + dTD_LINE_VALUE_EXCLUSIVE_4WK_TOT = 0 Then
                     dSELL_OFF_4WK_TOT = 0
                 Else
@@ -1047,7 +1052,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     StTD_LINE_VALUE_EXCLUSIVE_18WK = DrTraderPurch.Item(ordTD_LINE_VALUE_EXCLUSIVE_18WK)
                 End If
                 Dim dWEEK_FWD_CVR As Decimal
-                If StTD_LINE_VALUE_EXCLUSIVE_18WK = "0" Then
+                If CDec(StTD_LINE_VALUE_EXCLUSIVE_18WK) = 0 Then
                     dWEEK_FWD_CVR = 0
                 Else
                     dWEEK_FWD_CVR = CDec(StPM_RETAILVALUE) / CDec(StTD_LINE_VALUE_EXCLUSIVE_18WK)
@@ -1142,6 +1147,7 @@ Public Class SyteRoSalesMarginByStoreReportForm
                     ConTraderPurch.Dispose()
                     SyteRoMainForm.PrgMain.Value = 0
                     SyteRoMainForm.lblStatus.Text = "Ready."
+                    Exit Sub
                 End Try
             End While
             DrTraderPurch.Close()
@@ -1173,5 +1179,10 @@ Public Class SyteRoSalesMarginByStoreReportForm
         Me.RPT_SALESMARGINBYSTORETableAdapter.Fill(Me.DSSyteRo.RPT_SALESMARGINBYSTORE)
         Me.SyteRoSalesMarginByStoreReportViewer.RefreshReport()
     End Sub
+
+    Private Function ReadStringOrZero(dr As FbDataReader, i As Integer) As String
+        If dr.IsDBNull(i) Then Return "0"
+        Return dr.GetString(i)
+    End Function
 
 End Class

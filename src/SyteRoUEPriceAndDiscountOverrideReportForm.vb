@@ -9,58 +9,62 @@ Public Class SyteRoUEPriceAndDiscountOverrideReportForm
 
         Dim SQLQuery As String
         ' Open the connection. 
-        Dim connString As String = "character set=WIN1251;data source=localhost;initial catalog=" & My.Settings.CSTrader & ";user id=SYSDBA;password=masterkey;Server Type=1"
-        conn.ConnectionString = connString
+        conn.ConnectionString = My.Settings.CSTrader
         conn.Open()
+        Try
 
-        ' Write the file.
-        SQLQuery = "SELECT PI_PRODUCTCODE, PI_IMAGE FROM PRODUCT_IMAGES"
-        cmd.Connection = conn
-        cmd.CommandText = SQLQuery
-        dr = cmd.ExecuteReader
-        Do While dr.Read
-            Try
-                Dim strImageFile As String = Path.Combine(SyteRoMainForm.strImageDir, dr("PI_PRODUCTCODE").ToString + ".jpg")
-                SyteRoMainForm.lblStatus.Text = strImageFile
-                Application.DoEvents()
-                If File.Exists(strImageFile) Then
-                    SyteRoMainForm.lblStatus.Text = SyteRoMainForm.lblStatus.Text & " File exists"
+            ' Write the file.
+            SQLQuery = "SELECT PI_PRODUCTCODE, PI_IMAGE FROM PRODUCT_IMAGES"
+            cmd.Connection = conn
+            cmd.CommandText = SQLQuery
+            dr = cmd.ExecuteReader
+            Do While dr.Read
+                Try
+                    Dim strImageFile As String = Path.Combine(SyteRoMainForm.strImageDir, dr("PI_PRODUCTCODE").ToString + ".jpg")
+                    SyteRoMainForm.lblStatus.Text = strImageFile
                     Application.DoEvents()
-                Else
-                    Using FS As New FileStream(strImageFile, FileMode.Create)
-                        If IsDBNull(dr("PI_IMAGE")) = False Then
-                            Dim Buffer() As Byte = CType(dr("PI_IMAGE"), Byte())
-                            FS.Write(Buffer, 0, Buffer.Length)
-                        End If
-                    End Using
+                    If File.Exists(strImageFile) Then
+                        SyteRoMainForm.lblStatus.Text = SyteRoMainForm.lblStatus.Text & " File exists"
+                        Application.DoEvents()
+                    Else
+                        Using FS As New FileStream(strImageFile, FileMode.Create)
+                            If IsDBNull(dr("PI_IMAGE")) = False Then
+                                Dim Buffer() As Byte = CType(dr("PI_IMAGE"), Byte())
+                                FS.Write(Buffer, 0, Buffer.Length)
+                            End If
+                        End Using
+                    End If
+                Catch ex As Exception
+                    MessageBox.Show("Errors where detected writing the image file." & ex.ToString, "Error",
+                    MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                End Try
+            Loop
+            Dim di As New IO.DirectoryInfo(SyteRoMainForm.strImageDir)
+            Dim aryFi As IO.FileInfo() = di.GetFiles()
+            Dim fi As IO.FileInfo
+
+            For Each fi In aryFi
+                If fi.Length = 0 Then
+                    fi.Delete()
                 End If
-            Catch ex As Exception
-                MessageBox.Show("Errors where detected writing the image file." & ex.ToString, "Error",
-                MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-            End Try
-        Loop
-        Dim di As New IO.DirectoryInfo(SyteRoMainForm.strImageDir)
-        Dim aryFi As IO.FileInfo() = di.GetFiles()
-        Dim fi As IO.FileInfo
+            Next
 
-        For Each fi In aryFi
-            If fi.Length = 0 Then
-                fi.Delete()
-            End If
-        Next
-
-        dr.Close()
-        conn.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            conn.Close()
+        End Try
     End Sub
 
     Private Sub SyteRoUEPriceAndDiscountOverride_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Connection As New FbConnection(My.Settings.CSReports)
         Dim Command As New FbCommand
-        Connection.Open()
         Try
+            Connection.Open()
             Command.Connection = Connection
             Command.CommandText = ("delete from RPT_UEPRICEANDDISCOUNTOVERRIDE")
             Command.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             Connection.Close()
             Connection.Dispose()
@@ -146,28 +150,25 @@ Public Class SyteRoUEPriceAndDiscountOverrideReportForm
         Dim FieldSR_NAME As String
 
         Dim FYFD As Integer
-        Dim FYSD As String
         Dim FYSDT As Date
         Dim daysofar As Long
         If DateAndTime.Month(Date.Now) = 1 Or DateAndTime.Month(Date.Now) = 2 Then
             FYFD = Year(Date.Now.Date) - 1
-            FYSD = "3/1/" & CStr(FYFD) & ""
-            FYSDT = FYSD
+            FYSDT = New Date(FYFD, 3, 1)
             daysofar = DateAndTime.DateDiff(DateInterval.Day, FYSDT, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         Else
             FYFD = Year(Date.Now.Date)
-            FYSD = "3/1/" & CStr(FYFD) & ""
-            FYSDT = FYSD
+            FYSDT = New Date(FYFD, 3, 1)
             daysofar = DateAndTime.DateDiff(DateInterval.Day, FYSDT, Date.Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         End If
 
-        ConnectionTraderUE.Open()
-        ConnectionTraderUERPT.Open()
         Try
+            ConnectionTraderUE.Open()
+            ConnectionTraderUERPT.Open()
             commandT.Connection = ConnectionTraderUE
             commandT2.Connection = ConnectionTraderUERPT
             commandT.CommandText = "SELECT (TT_NAME) AS TT_NAME, (TH_TYPE) As TH_TYPE, TH_TRANSACTION_DATE, TH_TRANSACTION_TIME, (ST_NAME || ST_ID) As ST_NAME_ST_ID, (ST_ID) AS ST_ID, (ST_NAME) As ST_NAME, (WK_NAME || (WK_STORE_ID * 10000 + WK_ID)) As WK_NAME_WK_STORE_ID_WK_ID, (WK_NAME) AS WK_NAME, (US_NAME || (US_STORE_ID * 10000 + US_ID)) AS US_NAME_US_STORE_ID_US_ID, (US_NAME) AS US_NAME, (LC_NAME || LC_ID) As LC_NAME_LC_ID, (LC_NAME) AS LC_NAME, (C1.CT_NAME || ' (' || TD_CATEGORY_ID1 || ')') AS C1_CT_NAME_C1_CT_CODE, (C2.CT_NAME || ' (' || TD_CATEGORY_ID2 || ')') AS C2_CT_NAME_C2_CT_CODE, (C3.CT_NAME || ' (' || TD_CATEGORY_ID3 || ')') AS C3_CT_NAME_C3_CT_CODE, (C4.CT_NAME || ' (' || TD_CATEGORY_ID4 || ')') AS C4_CT_NAME_C4_CT_CODE, (TD_CATEGORY_ID1) As C1_CAT_CODE, (TD_CATEGORY_ID2) AS C2_CAT_CODE, (TD_CATEGORY_ID3) AS C3_CAT_CODE, (TD_CATEGORY_ID4) AS C4_CAT_CODE, (TD_PRODUCTCODE) AS TD_PRODUCTCODE, CASE CHAR_LENGTH(TD_SUB_TYPE1) WHEN 0 THEN TD_DESCRIPTION || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 Else SUBSTRING(TD_DESCRIPTION FROM 1 FOR 30) || ' ' || TD_SUB_TYPE1 || ' ' || TD_SUB_TYPE2 End As TD_DESCRIPTION, TD_QTY, TD_COST_PRICE,  TD_RETAIL_PRICE, TD_DISCOUNT_AMOUNT, TD_ORIGINAL_RETAIL_PRICE, TD_ORIGINAL_DISCOUNT_AMOUNT, TD_PRICE_OVERRIDE, TD_DISCOUNT_OVERRIDE, (SR_NAME || (SR_STORE_ID * 10000 + SR_ID)) AS SR_NAME_SR_STORE_ID_SR_ID, (SR_NAME) AS SR_NAME, DR_ID, COALESCE(DR_NAME, 'NO DISCOUNT REASON') AS DR_NAME, CASE TD_ORIGINAL_RETAIL_PRICE * TD_QTY - TD_ORIGINAL_DISCOUNT_AMOUNT WHEN 0 THEN 100 ELSE CAST(100 * (TD_LINE_VALUE - (TD_ORIGINAL_RETAIL_PRICE * TD_QTY - TD_ORIGINAL_DISCOUNT_AMOUNT)) / (TD_ORIGINAL_RETAIL_PRICE * TD_QTY - TD_ORIGINAL_DISCOUNT_AMOUNT) AS NUMERIC(18,2)) END AS TD_MARKUP_CHANGE, CAST(TD_LINE_VALUE - (TD_ORIGINAL_RETAIL_PRICE * TD_QTY - TD_ORIGINAL_DISCOUNT_AMOUNT) As NUMERIC(18, 2)) As TD_VALUE_CHANGE FROM SALES_TRANSACTION_HEADER JOIN TRANSACTION_TYPES ON (TT_ID=TH_TYPE) LEFT OUTER JOIN STORES ON (ST_ID=TH_STORE_ID) LEFT OUTER JOIN REGIONS ON (RG_ID=ST_REGION_ID) LEFT OUTER JOIN WORKSTATION_SETUP ON (WK_ID=TH_WORKSTATION_ID And WK_STORE_ID=TH_STORE_ID) LEFT OUTER JOIN USERS ON (US_ID=TH_USER_ID And US_STORE_ID=TH_STORE_ID) JOIN SALES_TRANSACTION_DETAIL ON (TD_TYPE=TH_TYPE And TD_STORE_ID=TH_STORE_ID And TD_DOCUMENT_ID=TH_ID) LEFT OUTER JOIN LOCATIONS ON (LC_ID=TD_LOCATION_ID) LEFT OUTER JOIN CATEGORY C1 ON (C1.CT_CODE=TD_CATEGORY_ID1 And C1.CT_TYPE='0') LEFT OUTER JOIN CATEGORY C2 ON (C2.CT_CODE=TD_CATEGORY_ID2 And C2.CT_TYPE='1') LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 And C3.CT_TYPE='2') LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 And C4.CT_TYPE='3') LEFT OUTER JOIN DISCOUNT_REASONS ON (DR_ID=TD_DISCOUNT_REASON_CODE) LEFT OUTER JOIN SALES_REPS ON (SR_ID=TD_SALESREP_ID And (SR_STORE_ID=TH_STORE_ID Or SR_GLOBAL_ID <> 0)) WHERE TH_TRANSACTION_DATE > '1900-01-01' AND TD_DISCOUNT_REASON_CODE <> -1 And (TD_DISCOUNT_OVERRIDE <> 0 Or TD_PRICE_OVERRIDE <> 0) And TH_TYPE In (0, 1, 2, 3, 34, 35)  And TH_STORE_ID IN (" & strStores & ") " & _
-            " And (TH_TRANSACTION_DATE > '" & DateFrom & "' OR (TH_TRANSACTION_DATE = '" & DateFrom & "' AND TH_TRANSACTION_TIME >= '" & TimeFrom & "')) AND (TH_TRANSACTION_DATE < '" & DateTo & "' OR (TH_TRANSACTION_DATE = '" & DateTo & "' AND TH_TRANSACTION_TIME <= '" & TimeTo & "')) ORDER BY 32, C2.CT_NAME, C2.CT_CODE, 3, 4"
+            " And (TH_TRANSACTION_DATE > '" & Format(CDate(DateFrom), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(DateFrom), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & TimeFrom & "')) AND (TH_TRANSACTION_DATE < '" & Format(CDate(DateTo), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(DateTo), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & TimeTo & "')) ORDER BY 32, C2.CT_NAME, C2.CT_CODE, 3, 4"
             'REQUIRED SELECT: SR_NAME, C2_CT_NAME_C2_CT_CODE, TH_TRANSACTION_DATE, TD_PRODUCTCODE, TD_DESCRIPTION, TD_QTY, TD_COST_PRICE, TD_ORIGINAL_RETAIL_PRICE, TD_RETAIL_PRICE, TD_ORIGINAL_DISCOUNT_AMOUNT, TD_DISCOUNT_AMOUNT, TD_MARKUP_CHANGE, TD_VALUE_CHANGE
             commandT2.CommandText = "SELECT SR_NAME, C2_CT_NAME_C2_CT_CODE, TH_TRANSACTION_DATE, TD_PRODUCTCODE, TD_DESCRIPTION, TD_QTY, TD_COST_PRICE, TD_ORIGINAL_RETAIL_PRICE, TD_RETAIL_PRICE, TD_ORIGINAL_DISCOUNT_AMOUNT, TD_DISCOUNT_AMOUNT, TD_MARKUP_CHANGE, TD_VALUE_CHANGE"
             SyteRoMainForm.lblStatus.Text = "Loading product data"

@@ -4,18 +4,14 @@ Public Class SyteRoUEProductListingReportForm
 
 
     ''' <summary>
-    ''' Writes each PRODUCT_IMAGES row to the image folder as the product code plus ".jpg". Only the
-    ''' database name comes from the CSTrader setting; the rest of the connection string is fixed
-    ''' here.
+    ''' Writes each PRODUCT_IMAGES row to the image folder as the product code plus ".jpg". The
+    ''' connection string comes from the CSTrader setting.
     ''' </summary>
     Sub TraderImageUpdate()
         Dim conImage As New FirebirdSql.Data.FirebirdClient.FbConnection
         Dim cmdImage As New FirebirdSql.Data.FirebirdClient.FbCommand
 
-        Dim ImageConnection As String
-
-        ImageConnection = "character set=WIN1251;data source=localhost;initial catalog=" & My.Settings.CSTrader & ";user id=SYSDBA;password=YOUR_PASSWORD;Server Type=1"
-        conImage.ConnectionString = ImageConnection
+        conImage.ConnectionString = My.Settings.CSTrader
         conImage.Open()
         Dim strQueryImage As String
         strQueryImage = "SELECT PI_PRODUCTCODE, PI_IMAGE FROM PRODUCT_IMAGES"
@@ -84,13 +80,15 @@ Public Class SyteRoUEProductListingReportForm
     Private Sub SyteRoUEProductListing_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim conReports As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         Dim cmdReports As New FirebirdSql.Data.FirebirdClient.FbCommand
-        conReports.Open()
         Try
+            conReports.Open()
             cmdReports.Connection = conReports
             ' Clearing on close keeps rows from this run out of the next one. It runs before the
             ' table adapter and binding source are disposed.
             cmdReports.CommandText = "delete from RPT_UEPRODUCTLISTING"
             cmdReports.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             conReports.Close()
             conReports.Dispose()
@@ -157,8 +155,7 @@ Public Class SyteRoUEProductListingReportForm
             Fday = Year(Date.Now.Date)
         End If
 
-        Dim Fd0101 As String = "3/1/" & Fday & ""
-        Dim dFd0101 As Date = Fd0101
+        Dim dFd0101 As Date = New Date(Fday, 3, 1)
         Dim n1 As Long = DateDiff(DateInterval.Day, dFd0101, DateTime.Now)
 
 
@@ -178,13 +175,12 @@ Public Class SyteRoUEProductListingReportForm
         Dim conReportC As New FirebirdSql.Data.FirebirdClient.FbConnection(My.Settings.CSReports)
         Dim cmdReportC As New FirebirdSql.Data.FirebirdClient.FbCommand
 
-        conTrader.Open()
-        conReportSrc.Open()
-        conTraderImage.Open()
-        conReport.Open()
-        conReportC.Open()
-
         Try
+            conTrader.Open()
+            conReportSrc.Open()
+            conTraderImage.Open()
+            conReport.Open()
+            conReportC.Open()
             cmdTrader.Connection = conTrader
             cmdReportSrc.Connection = conReportSrc
 
@@ -492,6 +488,9 @@ Public Class SyteRoUEProductListingReportForm
             cmdTrader.Dispose()
             conTrader.Close()
             conTrader.Dispose()
+            cmdTraderImage.Dispose()
+            conTraderImage.Close()
+            conTraderImage.Dispose()
             cmdReport.Dispose()
             conReport.Close()
             conReport.Dispose()
