@@ -37,12 +37,12 @@ Public Class SyteRoSalesMarginByStoreReportForm
         Dim PV_TTO As String = SyteRoSelectionForm.TimeTo
         Dim PV_TraSeasonID As String = SyteRoSelectionForm.TraSeasonID
         Dim PV_TraDepartmentID As String = SyteRoSelectionForm.TraDepartmentID
-        Dim PV_DFROML4WK As String = SyteRoSelectionForm.DateFrom.AddDays(-21)
-        Dim PV_DTOL4WK As String = SyteRoSelectionForm.DateTo.AddDays(0)
-        Dim PV_DFROML18WK As String = SyteRoSelectionForm.DateFrom.AddDays(-119)
-        Dim PV_DTOL18WK As String = SyteRoSelectionForm.DateTo.AddDays(0)
-        Dim PV_DFROML1Y As String = SyteRoSelectionForm.DateFrom.AddDays(-365)
-        Dim PV_DTOL1Y As String = SyteRoSelectionForm.DateTo.AddDays(-365)
+        Dim PV_DFROML4WK As String = Format(SyteRoSelectionForm.DateFrom.AddDays(-21), "yyyy-MM-dd")
+        Dim PV_DTOL4WK As String = Format(SyteRoSelectionForm.DateTo.AddDays(0), "yyyy-MM-dd")
+        Dim PV_DFROML18WK As String = Format(SyteRoSelectionForm.DateFrom.AddDays(-119), "yyyy-MM-dd")
+        Dim PV_DTOL18WK As String = Format(SyteRoSelectionForm.DateTo.AddDays(0), "yyyy-MM-dd")
+        Dim PV_DFROML1Y As String = Format(SyteRoSelectionForm.DateFrom.AddDays(-365), "yyyy-MM-dd")
+        Dim PV_DTOL1Y As String = Format(SyteRoSelectionForm.DateTo.AddDays(-365), "yyyy-MM-dd")
 
         Dim DateFrom As New ReportParameter("DateFrom", PV_DFROM)
         Dim DateTo As New ReportParameter("DateTo", PV_DTO)
@@ -330,8 +330,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROML4WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROML4WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTOL4WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTOL4WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & PV_DFROML4WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROML4WK & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & PV_DTOL4WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DTOL4WK & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
@@ -396,8 +396,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROML18WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROML18WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTOL18WK), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTOL18WK), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & PV_DFROML18WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROML18WK & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & PV_DTOL18WK & "' OR (TH_TRANSACTION_DATE = '" & PV_DTOL18WK & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
@@ -462,8 +462,8 @@ Public Class SyteRoSalesMarginByStoreReportForm
             "LEFT OUTER JOIN CATEGORY C3 ON (C3.CT_CODE=TD_CATEGORY_ID3 AND C3.CT_TYPE='2') " &
             "LEFT OUTER JOIN CATEGORY C4 ON (C4.CT_CODE=TD_CATEGORY_ID4 AND C4.CT_TYPE='3') " &
             "WHERE TH_STORE_ID IN (" & PV_STORE & ") AND TH_TYPE IN (0,1,2,3,34,35) AND " &
-            "(TH_TRANSACTION_DATE > '" & Format(CDate(PV_DFROML1Y), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DFROML1Y), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
-            "(TH_TRANSACTION_DATE < '" & Format(CDate(PV_DTOL1Y), "yyyy-MM-dd") & "' OR (TH_TRANSACTION_DATE = '" & Format(CDate(PV_DTOL1Y), "yyyy-MM-dd") & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
+            "(TH_TRANSACTION_DATE > '" & PV_DFROML1Y & "' OR (TH_TRANSACTION_DATE = '" & PV_DFROML1Y & "' AND TH_TRANSACTION_TIME >= '" & PV_TFROM & "')) AND " &
+            "(TH_TRANSACTION_DATE < '" & PV_DTOL1Y & "' OR (TH_TRANSACTION_DATE = '" & PV_DTOL1Y & "' AND TH_TRANSACTION_TIME <= '" & PV_TTO & "')) " &
             "AND TD_CATEGORY_ID1 IN (" & PV_TraDepartmentID & ") " &
             "AND TD_CATEGORY_ID4 IN (" & PV_TraSeasonID & ") " &
             "GROUP BY ST_NAME, ST_ID " &
