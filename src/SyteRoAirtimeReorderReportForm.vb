@@ -344,7 +344,9 @@ Public Class SyteRoAirtimeReorderReportForm
                 Dim strstronh As String = FBDR3.GetString(5)
                 Dim strsmtdsale As String = FBDR3.GetString(6)
                 ' Sales in the range divided by stock on hand: 30 sold against 120 on hand gives 0.25.
-                Dim strfwdcover As String = strsmtdsale / strstronh
+                ' With no stock on hand the cover is 0.
+                Dim strfwdcover As String = "0"
+                If CDbl(strstronh) <> 0 Then strfwdcover = strsmtdsale / strstronh
                 If IsDBNull(strfwdcover) Or IsNothing(strfwdcover) Or strfwdcover = "" Or strfwdcover = "0" Then
                     strfwdcover = "0"
                 End If

@@ -14,6 +14,8 @@ Public Class InventoryGlobalReportsTests
         ' Bayview (PELTEVO prefix dropped) AT050: 3 on hand, 4 sold on 2026-11-10, cover 4 / 3.
         Dim bayview As DataRow = Row(rows, "ST_NAME = 'BAYVIEW' AND PM_PRODUCTCODE = 'AT050'")
         Assert.Equal({"3", "4", "1,33"}, {bayview("PL_QTYONHAND"), bayview("TD_LINE_QTY"), bayview("FWD_COVER")})
+        ' Head office has no AT050 on hand: its cover is 0.
+        Assert.Equal("0,00", Row(rows, "ST_NAME = 'HEAD OFFICE' AND PM_PRODUCTCODE = 'AT050'")("FWD_COVER"))
         ' Riverside AT010: 5 on hand at cost 9.00 = 45.00, at 11.50 incl = 57.50 / 1.15 = 50.00; YTD 7, minimum 5.
         Dim riverside As DataRow = Row(rows, "ST_NAME = 'SHOPCO @ RIVERSIDE' AND PM_PRODUCTCODE = 'AT010'")
         Assert.Equal({"R45,00", "R50,00", "7", "5"}, {riverside("PM_COSTVALUE"), riverside("PM_RETAILVALUE"), riverside("PL_SALES_QTY_YTD"), riverside("PL_MIN_REORDER_LEVEL")})
