@@ -435,6 +435,7 @@ Public Class SyteRoMainForm
                                 PrgMain.Value = 0
                                 lblStatus.Text = "Ready."
                                 Application.DoEvents()
+                                Exit Sub
                             End Try
                         Loop
                         myreader.Close()
@@ -506,6 +507,7 @@ Public Class SyteRoMainForm
                                 PrgMain.Value = 0
                                 lblStatus.Text = "Ready."
                                 Application.DoEvents()
+                                Exit Sub
                             End Try
                         Loop
                         myreader.Close()
@@ -576,6 +578,7 @@ Public Class SyteRoMainForm
                                 PrgMain.Value = 0
                                 lblStatus.Text = "Ready."
                                 Application.DoEvents()
+                                Exit Sub
                             End Try
                         Loop
                         myreader.Close()
@@ -644,6 +647,7 @@ Public Class SyteRoMainForm
                                 PrgMain.Value = 0
                                 lblStatus.Text = "Ready."
                                 Application.DoEvents()
+                                Exit Sub
                             End Try
                         Loop
                         myreader.Close()

@@ -113,6 +113,11 @@ Friend Module Program
 
     ''' <summary>Runs a main-window job (see Jobs) in a copy of the started program's home.</summary>
     Public Function Job(name As String, ParamArray steps As String()) As DataSet
+        Return JobAfter({}, name, steps)
+    End Function
+
+    ''' <summary>Runs a main-window job once the copy's reports database has taken the SQL statements given.</summary>
+    Public Function JobAfter(reportsSql As String(), name As String, ParamArray steps As String()) As DataSet
         If Directory.Exists(JobHome) Then Directory.Delete(JobHome, True)
         For Each folder As String In Directory.GetDirectories(Home, "*", SearchOption.AllDirectories)
             Directory.CreateDirectory(folder.Replace(Home, JobHome))
@@ -120,6 +125,14 @@ Friend Module Program
         For Each file As String In Directory.GetFiles(Home, "*", SearchOption.AllDirectories)
             IO.File.Copy(file, file.Replace(Home, JobHome))
         Next
+        Using con As New FbConnection(ReportsConnection().Replace(Home, JobHome))
+            con.Open()
+            For Each sql As String In reportsSql
+                Using cmd As New FbCommand(sql, con)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
         Dim shown As DataSet = RunChild(JobHome, {name}.Concat(steps))
         If shown.Tables.Contains("Exception") Then Assert.True(False, String.Join(vbLf, Messages(shown)) & vbLf & CStr(shown.Tables("Exception").Rows(0)(0)))
         Return shown

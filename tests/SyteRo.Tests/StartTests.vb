@@ -25,4 +25,14 @@ Public Class StartTests
         Next
         Assert.Equal(9, ds.STORES.Count)
     End Sub
+
+    <Fact>
+    Public Sub AStoreThatTheListCannotHoldStopsTheListsAndKeepsTheTraderCopy()
+        ' A reports database whose store names hold 15 characters: SHOPCO @ HILLCREST does not fit.
+        Dim shown As DataSet = JobAfter({"DROP TABLE STORES", "CREATE TABLE STORES (ST_ID SMALLINT, ST_NAME VARCHAR(15), ST_STORE_SIZE INTEGER)"}, "Main")
+        Assert.Single(Messages(shown).Where(Function(m) m.StartsWith("Error: Errors where detected in this line:")))
+        Assert.DoesNotContain(Messages(shown), Function(m) m.StartsWith("Error: The following error occured"))
+        Assert.True(File.Exists(Path.Combine(JobHome, "TraderDB", "TRADEROLD.FDB")))
+        Assert.Equal("Ready.", State(shown, "lblStatus"))
+    End Sub
 End Class
