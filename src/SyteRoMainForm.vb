@@ -115,11 +115,10 @@ Public Class SyteRoMainForm
                 ' A UNC server name from the settings loses its leading backslashes before the
                 ' ping. For example, "\\host" becomes "host".
                 strServer = Replace(strTraderRemoteServer, "\\", "")
-                ' Ping.Send returns a reply object even when the host does not answer in time.
-                ' SrvAvail therefore means only that the name could be pinged without an
-                ' exception, not that the host replied.
+                ' Ping.Send returns a reply object even when the host does not answer in time,
+                ' so SrvAvail is taken from the reply's status.
                 reply = ping.Send(strServer)
-                SrvAvail = True
+                SrvAvail = (reply.Status = IPStatus.Success)
             Catch ex As Exception
                 MessageBox.Show(" Server " & strServer & " not found on network", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 SrvAvail = False
@@ -1107,6 +1106,7 @@ Public Class SyteRoMainForm
         lblStatus.Text = "Checking if trader database exists."
         Application.DoEvents()
         Try
+            NetAvailable()
             UpdTrader()
             If ExitSub = True Then
                 ExitSub = False
@@ -1340,6 +1340,7 @@ Public Class SyteRoMainForm
         ' copy, then lists.
         If AppStart = False Then
             AppDB()
+            NetAvailable()
             UpdTrader()
             ClrStores()
         End If

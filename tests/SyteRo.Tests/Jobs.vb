@@ -2,7 +2,8 @@
 ''' Main-window jobs for Child. "Options" opens Tools > Options' dialog; "Main" shows the main
 ''' window, whose Shown is the program's start (its options pointed at the test share first, as a
 ''' user sets them), then acts on the menu. Steps are Name=Text (a text box or the brand combo) or
-''' Click=Name (a button or menu item), done in order (Pick=Folder sets the folder browser's choice); the settings and status are then recorded.
+''' Click=Name (a button or menu item), done in order (Pick=Folder sets the folder browser's choice;
+''' Setting=Value sets an option before the start); the settings and status are then recorded.
 ''' </summary>
 Friend Module Jobs
     Public Sub Run(job As String, steps As String(), shown As DataSet)
@@ -15,6 +16,11 @@ Friend Module Jobs
                 settings(brand & "DBServerName") = "\\localhost"
                 settings(brand & "DBServerPath") = "\TraderShare"
             Next
+            ' A step named after a setting is the user's option before the start.
+            For Each [step] As String In steps.Where(Function(s) settings.Properties(s.Split("="c)(0)) IsNot Nothing)
+                settings([step].Split("="c)(0)) = [step].Substring([step].IndexOf("="c) + 1)
+            Next
+            steps = steps.Where(Function(s) settings.Properties(s.Split("="c)(0)) Is Nothing).ToArray()
             settings.Save()
             form = SyteRo.My.MyProject.Forms.SyteRoMainForm
             Dim started As Boolean = False

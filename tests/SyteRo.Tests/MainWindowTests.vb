@@ -41,6 +41,15 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub TheBrandComboAsksTheNewBrandsServer()
+        ' Cre@tivity's server is not on the network, so the start keeps its local copy; DMF's answers.
+        Dim chosen As DataSet = Job("Main", "CreativityDBServerName=\\nohost.invalid", "ToolStripDB=DMF")
+        Assert.Equal("Information:  Server nohost.invalid not found on network", Messages(chosen).First())
+        Assert.Contains(Path.Combine(JobHome, "TraderDB", "TRADERDMF.FDB") & ";", State(chosen, "CSTrader"))
+        Assert.Equal("Ready.", State(chosen, "lblStatus"))
+    End Sub
+
+    <Fact>
     Public Sub OptionsSaveOnlyWithEveryServerAndPath()
         Dim boxes As String() = {"Creativity", "Dmf", "Art", "Ihk", "Agt"}.SelectMany(Function(b) {"txt" & b & "DBServerName=\\host" & b, "txt" & b & "DBServerPath=\path" & b}).ToArray()
         ' The last path is missing: Save refuses; once it is typed, all ten are saved.
