@@ -1379,6 +1379,7 @@ Public Class SyteRoMainForm
             fs.Close()
         Catch error_ As Exception
             MessageBox.Show("The following error occurred:" & vbCrLf & error_.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            fileError = True
             Application.DoEvents()
         End Try
         If BkwCopy.CancellationPending Then
