@@ -1345,6 +1345,7 @@ Public Class SyteRoMainForm
             ClrStores()
         End If
         MnuMain.Enabled = True
+        PrgMain.Maximum = 100
         PrgMain.Value = 0
         rowcount = 0
         lblStatus.Text = "Ready."
