@@ -125,14 +125,16 @@ Friend Module Program
         For Each file As String In Directory.GetFiles(Home, "*", SearchOption.AllDirectories)
             IO.File.Copy(file, file.Replace(Home, JobHome))
         Next
-        Using con As New FbConnection(ReportsConnection().Replace(Home, JobHome))
-            con.Open()
-            For Each sql As String In reportsSql
-                Using cmd As New FbCommand(sql, con)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
+        If reportsSql.Length > 0 Then
+            Using con As New FbConnection(ReportsConnection().Replace(Home, JobHome))
+                con.Open()
+                For Each sql As String In reportsSql
+                    Using cmd As New FbCommand(sql, con)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+        End If
         Dim shown As DataSet = RunChild(JobHome, {name}.Concat(steps))
         If shown.Tables.Contains("Exception") Then Assert.True(False, String.Join(vbLf, Messages(shown)) & vbLf & CStr(shown.Tables("Exception").Rows(0)(0)))
         Return shown
